@@ -1,0 +1,98 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Keeps process ids as values under one LocalMachine key and finds other running copies of
+''' programs by name.
+''' </summary>
+Module modProcess
+    ''# Create registry key if it does not exist
+    Private Sub createRegistryKey()
+        Dim rk As RegistryKey
+
+        ''# Check if company key has been created
+        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo")
+
+        If IsNothing(rk) Then
+            ''# Create company key
+            Registry.LocalMachine.CreateSubKey("Software\BrateTo")
+        End If
+
+        ''# Check if "OATS.NET" key under company key has been created
+        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET")
+
+        If IsNothing(rk) Then
+            ''# Create "OATS.NET" key under company key
+            Registry.LocalMachine.CreateSubKey("Software\BrateTo\OATS.NET")
+        End If
+    End Sub
+
+    Public Sub writeProcessIDToRegistry(ByVal key As String, ByVal id As Integer)
+        Dim rk As RegistryKey
+
+        ''#Create registry path
+        createRegistryKey()
+
+        ' Opened for writing; createRegistryKey has just made sure the key exists.
+        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET", True)
+
+        rk.SetValue(key, id)
+    End Sub
+
+    Public Function getProcessIDFromRegistry(ByVal key As String) As Integer
+        Dim rk As RegistryKey
+
+        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET", False)
+
+        ' A value that was never written comes back as Nothing, which CInt turns into 0.
+        getProcessIDFromRegistry = CInt(rk.GetValue(key))
+    End Function
+
+    ''# Get list of process with same name (processName)
+    Public Function getProcessList(ByVal processName() As String) As Collection
+        ''#Declare variable
+        Dim processes() As System.Diagnostics.Process
+        Dim col As Collection
+        Dim rtnCol As Collection
+        Dim i, j As Integer
+        Dim currentProcess As Process
+
+        col = New Collection
+        rtnCol = New Collection
+
+        ''# Get current process info
+        currentProcess = Process.GetCurrentProcess
+
+        Try
+            ''# Check matches for all process name
+            For i = 0 To processName.Length - 1
+
+                ''# Get process which has same name (processName)
+                processes = System.Diagnostics.Process.GetProcessesByName(processName(i))
+
+                ''# Check if suitable process is array 
+                If processes.Length > 0 Then
+
+                    ''# Scan for all suitable process
+                    For j = 0 To processes.Length - 1
+
+                        ''# Add process into collection
+                        ''  except current one (ensure single instance)
+                        If processes(j).Id <> currentProcess.Id Then
+                            ' The current process is left out by Id, so the result holds only
+                            ' other copies; an empty collection means none run.
+                            col.Add(processes(j), , , )
+                        End If
+                    Next
+                End If
+            Next
+
+            getProcessList = col
+        Catch ex As Exception
+            ' Any failure while listing gives an empty collection, the same as finding no copies.
+            getProcessList = New Collection
+
+        End Try
+
+    End Function
+
+End Module
