@@ -44,14 +44,11 @@ Partial Public Class frmMain
     Private Delegate Sub _postFilterRowsCallback()
 
     Private Delegate Sub fgONMARefDelegate()
-    Private Delegate Sub fgOORefDelegate()
-    Private Delegate Sub fgODoneRefDelegate()
     Private Delegate Sub fgOPRefDelegate()
 
 
     Private Delegate Sub RefreshAmdOrderDelegate()
     Private Delegate Sub displayWDSStatusDelegate(ByVal b As System.Windows.Forms.Button, ByVal status As Integer)
-    Private Delegate Sub fgODoneAddDelegate(ByVal recvOrd As clsOrder)
     Public Delegate Sub showPopUpWindowDelegate(ByVal f As Object)
     Public Delegate Sub ShowExForm()
 #End Region

@@ -149,7 +149,7 @@ Module modLogFile
     End Sub
 
 
-    Public Sub writeErrorLog(ByRef originator As String, ByRef whichFunction As String, ByRef ex As Exception, ByRef miscMessage1 As String, ByRef miscMessage2 As String, ByVal writeServer As Boolean)
+    Public Sub writeErrorLog(ByRef originator As String, ByRef whichFunction As String, ByRef ex As Exception, Optional ByRef miscMessage1 As String = "", Optional ByRef miscMessage2 As String = "", Optional ByVal writeServer As Boolean = False)
         Try
             Dim excpt As String
 
