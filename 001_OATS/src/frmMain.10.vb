@@ -625,4 +625,11 @@ Partial Public Class frmMain
 
 	End Sub
 
+	''' <summary>
+	''' The notification requests are read afresh whenever the order feed (re)connects.
+	''' </summary>
+	Private Sub ResetNotifiRequest()
+		GetReqList()
+	End Sub
+
 End Class

@@ -45,6 +45,85 @@ Partial Public Class frmMain
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Loads the positions of curAcct, day trades ("D") into AVDTList and all ("A") into AVAllList,
+    ''' and sums them for the P/L grid. Each reply is a comma list of 14-field records: contract,
+    ''' B qty, A qty, net qty, last price, settlement price, market value, margin, cover qty,
+    ''' average buy, average sell, P/L, net long open, net short open.
+    ''' </summary>
+    Public Sub loadAvgPrice()
+        Try
+            Dim lists(1) As ArrayList
+            Dim kinds() As String = {"D", "A"}
+            PLLongOpt = 0 : PLShortOpt = 0 : PLNetDT = 0 : PLNewAll = 0
+            For k As Integer = 0 To 1
+                lists(k) = New ArrayList
+                Dim v() As String = Split(rmOATS.GetAvgPrice(curAcct, kinds(k)), ",")
+                For i As Integer = 0 To (UBound(v) + 1) \ 14 - 1
+                    Dim ap As New clsAvgPrice
+                    With ap
+                        .Contract = v(14 * i)
+                        .Bid = CInt(v(14 * i + 1))
+                        .Ask = CInt(v(14 * i + 2))
+                        .Net = CInt(v(14 * i + 3))
+                        .LastPrice = CDbl(v(14 * i + 4))
+                        .SetPrice = CDbl(v(14 * i + 5))
+                        .MV = CDbl(v(14 * i + 6))
+                        .Margin = CDbl(v(14 * i + 7))
+                        .Cover = CInt(v(14 * i + 8))
+                        .avgBid = CDbl(v(14 * i + 9))
+                        .avgAsk = CDbl(v(14 * i + 10))
+                        .PL = CDbl(v(14 * i + 11))
+                        .netLongOpen = CInt(v(14 * i + 12))
+                        .netShortOpen = CInt(v(14 * i + 13))
+                        .CallPut = LangStr(IIf(isValidC(.Contract), 106, 107))
+                        .ExpiryDate = clsContract.findExpiredDate(.Contract)
+                    End With
+                    lists(k).Add(ap)
+                    If k = 0 Then
+                        PLNetDT += ap.PL
+                    Else
+                        If ap.MV >= 0 Then PLLongOpt += ap.MV Else PLShortOpt += ap.MV
+                        PLNewAll += ap.PL
+                    End If
+                Next
+            Next
+            PLNetAll = PLLongOpt + PLShortOpt
+            AVDTList = lists(0)
+            AVAllList = lists(1)
+        Catch ex As Exception
+            writeErrorLog("frmMain", "loadAvgPrice", ex, curAcct, "", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends a background loadAvgPrice (the delegate is the state) and shows the result.
+    ''' </summary>
+    Private Sub loadAvgPriceCallback(ByVal ar As IAsyncResult)
+        Try
+            CType(ar.AsyncState, _loadAvgPrice).EndInvoke(ar)
+            If Not isFormClosing Then Me.BeginInvoke(New MethodInvoker(Sub()
+                                                                          fgMDAVRef()
+                                                                          fgMDEqtRef()
+                                                                          fgMDPLRef()
+                                                                      End Sub))
+        Catch ex As Exception
+            writeErrorLog("frmMain", "loadAvgPriceCallback", ex, "", "", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the login session on the server alive; returns the server's reply.
+    ''' </summary>
+    Private Function ExtendSession() As String
+        Try
+            Return rmOATS.ExtendSession()
+        Catch ex As Exception
+            writeErrorLog("frmMain", "ExtendSession", ex, "", "", False)
+            Return ""
+        End Try
+    End Function
+
     Sub loadAPPreLS(ByVal lAcct As String)
         On Error GoTo L0
         Dim i, j As Long
@@ -174,7 +253,7 @@ L0: Resume Next
                 Array.Sort(listArray)
                 sorted = New ArrayList(pricelist)
                 sorted.Sort()
-                rStock = curStock.PreCls()
+                rStock = curStock.PreCls
                 r = CInt(txtCenStrikeNo.Text)
                 mid = Array.IndexOf(listArray, rStock)
 
@@ -369,7 +448,7 @@ quit:
 
 
             For i = 0 To optSel.Count - 1
-                m = getMthCompareFactor(optSel.Item(i))
+                m = New clsOptMthCmp().getMthCompareFactor("C" & optSel.Item(i))
                 ' Hashtable.Add throws on a repeated key, so two codes with the same compare
                 ' factor end in the logged exception.
                 orderList.Add(m, optSel.Item(i))

@@ -276,7 +276,7 @@ Partial Public Class frmMain
         If cboAdvAcct.Text.Length = 0 Then MsgBox(LangStr(13), MsgBoxStyle.Exclamation) : cboAdvAcct.Focus() : Exit Sub
 
         ' The account must be in acctList, because its name is passed to the confirmation form.
-        If Me.acctList.ContainsKey(cboAdvAcct.Text) Then
+        If acctList.ContainsKey(cboAdvAcct.Text) Then
             aname = acctList(cboAdvAcct.Text).Name
         Else
             MsgBox(LangStr(14), MsgBoxStyle.Exclamation)

@@ -393,7 +393,7 @@ Public Class frmUserDefineCon
             Next
 
             For i = 0 To optList.Count - 1
-                tmpKey = getMthCompareFactor(optList(i))
+                tmpKey = New clsOptMthCmp().getMthCompareFactor("C" & optList(i))
                 ' Two months with the same compare factor make Add throw. The combo is then left
                 ' holding only the "all" entry.
                 mthHash.Add(tmpKey, optList(i))

@@ -102,3 +102,31 @@ Public Class clsAmdOrder
     Public CoverPut As Boolean
     Public OrderFlag As Integer
 End Class
+
+''' <summary>
+''' Orders ListView items by one column: as numbers when both texts are numbers, else as text.
+''' </summary>
+Public Class ListViewItemComparer
+    Implements IComparer
+
+    Private col As Integer
+    Private order As SortOrder
+
+    Public Sub New(ByVal column As Integer, ByVal order As SortOrder)
+        col = column
+        Me.order = order
+    End Sub
+
+    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
+        Dim a As String = CType(x, ListViewItem).SubItems(col).Text
+        Dim b As String = CType(y, ListViewItem).SubItems(col).Text
+        Dim result As Integer
+        If IsNumeric(a) AndAlso IsNumeric(b) Then
+            result = CDbl(a).CompareTo(CDbl(b))
+        Else
+            result = String.Compare(a, b)
+        End If
+        If order = SortOrder.Descending Then Return -result
+        Return result
+    End Function
+End Class

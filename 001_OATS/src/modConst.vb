@@ -139,6 +139,17 @@ Module modConst
     Public Const EXCEL_SPREAD As Double = 0.25
     Public Const CONT_LIMIT_HEDGE As Integer = 150
     Public Const CONT_LIMIT_COMMON As Integer = 30
+
+    Public Const LANG_ENG As Integer = 0
+    ''' <summary>
+    ''' Open/close of an order as clsStoredOrder.OOC and the server hold it.
+    ''' </summary>
+    Public Const pubCONST_OC_Open As Integer = 1
+    Public Const pubCONST_OC_Close As Integer = 2
+    ''' <summary>
+    ''' End of transmission: a character that never occurs in the data.
+    ''' </summary>
+    Public Const vbEOT As String = ChrW(4)
 #End Region
 
 End Module

@@ -62,3 +62,25 @@ Public Class clsAccount
 
 
 End Class
+
+''' <summary>
+''' Bits of an order's flag, combined with Or.
+''' </summary>
+<Flags()> Public Enum OrderFlagMask
+    Advisory = 1
+End Enum
+
+''' <summary>
+''' Side of an order as clsOrder.buy and clsStoredOrder.OBuySell hold it.
+''' </summary>
+Public Enum o_b_s
+    sell = 0
+    buy = 1
+End Enum
+
+''' <summary>
+''' What the account search looks up.
+''' </summary>
+Public Enum SearchFor
+    AcctNo = 0
+End Enum

@@ -288,4 +288,20 @@ Module modFids
     ''' Differs from FID_FEEDER_TIME "201" only by the P prefix.
     ''' </summary>
     Public Const FID_HKFE_Time As String = "P201" 'for Message Time (Revised 2.7)
+
+    ''' <summary>
+    ''' The fields subscribed for an option contract: those clsContract.updateField stores.
+    ''' </summary>
+    Public FuturesListFids() As String = {FID_HKFE_Open_Inrst, FID_HKFE_Year, FID_HKFE_Month, FID_HKFE_Day, FID_HKFE_Last, FID_HKFE_Open,
+        FID_HKFE_High, FID_HKFE_Low, FID_HKFE_LastVol, FID_HKFE_Turnover,
+        FID_HKFE_Bid_P_1, FID_HKFE_Bid_P_2, FID_HKFE_Bid_P_3, FID_HKFE_Bid_P_4, FID_HKFE_Bid_P_5,
+        FID_HKFE_Ask_P_1, FID_HKFE_Ask_P_2, FID_HKFE_Ask_P_3, FID_HKFE_Ask_P_4, FID_HKFE_Ask_P_5,
+        FID_HKFE_Bid_Q_1, FID_HKFE_Bid_Q_2, FID_HKFE_Bid_Q_3, FID_HKFE_Bid_Q_4, FID_HKFE_Bid_Q_5,
+        FID_HKFE_Ask_Q_1, FID_HKFE_Ask_Q_2, FID_HKFE_Ask_Q_3, FID_HKFE_Ask_Q_4, FID_HKFE_Ask_Q_5}
+
+    ''' <summary>
+    ''' The fields subscribed for a stock: those clsStock.updateField stores.
+    ''' </summary>
+    Public StockFids() As String = {FID_NOMI_PRICE, FID_PREV_CLOSE, FID_OPEN_PRICE, FID_DAY_HIGH, FID_DAY_LOW, FID_TURNOVER,
+        FID_LOT_SIZE, FID_BID_PRICE, FID_ASK_PRICE}
 End Module

@@ -191,6 +191,17 @@ Module modLogFile
 
     End Sub
 
+    ''' <summary>
+    ''' Sends the entry to the server's error log under the login name. Nothing is sent before
+    ''' login, and a failure is dropped, since logging it would call this again.
+    ''' </summary>
+    Public Sub writeServerLog(ByVal message As String)
+        Try
+            If rmOATS IsNot Nothing Then rmOATS.WriteErrorLog(LoginAcct, message, Format(Now, "yyyy-MM-dd HH:mm:ss"))
+        Catch ex As Exception
+        End Try
+    End Sub
+
     Public Sub writeApproveLog(ByVal isApprove As Boolean, ByVal isSuccessful As Boolean, ByRef description As String)
         Try
             Dim desc As String
