@@ -18,6 +18,7 @@ Module modGlobal
     Public BCMsg As New ArrayList
 
     Public fMain As frmMain
+    Public fMsg As frmMsg
     Public f2FA As frm2FA
 
     ' Accounts: code -> clsAccount; the user's own list keyed by code, and alias -> code.
