@@ -127,7 +127,7 @@ Module modSetting
         writeConfig(FILE_LAYOUT, {String.Join(",", colOrder.ToArray())})
     End Sub
 
-    Private Function loadUILayoutSetting() As ArrayList
+    Friend Function loadUILayoutSetting() As ArrayList
         Dim order As New ArrayList
         Try
             If System.IO.File.Exists(configPath(FILE_LAYOUT)) Then
