@@ -22,7 +22,9 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(value As Object)
                 Dim c As Column = Grid.Cols(col)
-                If value IsNot Nothing AndAlso c.DataType IsNot Nothing AndAlso Not c.DataType.IsInstanceOfType(value) Then
+                ' Cells below the fixed rows take the column's DataType.
+                If value IsNot Nothing AndAlso c.DataType IsNot Nothing AndAlso Not c.DataType.IsInstanceOfType(value) AndAlso
+                   Grid.Rows.List.IndexOf(Me) >= Grid.Rows.Fixed Then
                     value = If(c.DataType Is GetType(Boolean), CBool(value), Convert.ChangeType(value, c.DataType))
                 End If
                 Values(c) = value
