@@ -412,7 +412,8 @@ Namespace C1.Win.C1FlexGrid
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
-            If Not e.Handled AndAlso Not Char.IsControl(e.KeyChar) AndAlso e.KeyChar <> " "c AndAlso _rowSel >= _rows.Fixed Then
+            If Not e.Handled AndAlso Not Char.IsControl(e.KeyChar) AndAlso e.KeyChar <> " "c AndAlso _rowSel >= _rows.Fixed AndAlso
+               _cols(_colSel).DataType IsNot GetType(Boolean) Then
                 StartEdit(_rowSel, _colSel, e.KeyChar.ToString())
             End If
         End Sub
