@@ -16,17 +16,33 @@ Public Class GlobalsTests
     End Sub
 
     <Fact>
-    Public Sub OrderConfirmationTakesCallPutAndMonthFromTheCode()
+    Public Sub MonthCodesAndYearsShowAsTheFormsReadThem()
         Session()
+        Dim d = CStr(Year(Now) Mod 10)
+        For Each code In {"XYZ50.00C" & d, "XYZ50.00B" & d}
+            If OATS.tradeContracts.getContractByString(code) Is Nothing Then OATS.tradeContracts.addContract(code, 1.0, 0, 0, 0, 0)
+        Next
+        Dim noDividend As Date
+        Dim stocks As New OATS.clsStock
+        stocks.addStock(7, "XYZ Co", "XYZ", 50, 1000, noDividend, False)
         UI.Run(Sub()
                    Dim f As New OATS.frmOrderCfm
                    f.initForm("ABC100.00O4", 2, 0, 2, "A1", 1.5, False, 0)
-                   Assert.Equal(OATS.LangStr(20), f.lblPC.Text)
-                   Assert.Equal("3", f.lblBGText.Text)
+                   Assert.Equal({OATS.LangStr(20), "3"}, {f.lblPC.Text, f.lblBGText.Text})
                    f.initForm("ABC100.00L4", 2, 0, 2, "A1", 1.5, False, 0)
-                   Assert.Equal(OATS.LangStr(19), f.lblPC.Text)
-                   Assert.Equal("12", f.lblBGText.Text)
+                   Assert.Equal({OATS.LangStr(19), "12"}, {f.lblPC.Text, f.lblBGText.Text})
                    f.Dispose()
+
+                   Dim m = OATS.frmMonthCode.getInstance()
+                   m.initfgMonthCode()
+                   Assert.Equal({"MAR", "C", "O", "H"}, {m.fgMonthCode(3, 0), m.fgMonthCode(3, 1), m.fgMonthCode(3, 2), m.fgMonthCode(3, 3)})
+                   m.Dispose()
+
+                   ' The months of a stock's calls, in time order, with the year the last digit stands for.
+                   Dim u = OATS.frmUserDefineCon.getInstance()
+                   u.initForm(OATS.tradeContracts, stocks.sList, OATS.optSel, 0)
+                   Assert.Equal({OATS.LangStr(280), "FEB " & Year(Now), "MAR " & Year(Now)}, u.cboMthYr.Items.Cast(Of String))
+                   u.Dispose()
                End Sub)
     End Sub
 
