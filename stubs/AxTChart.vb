@@ -74,7 +74,7 @@ Namespace AxTeeChart
             MyBase.OnPaint(e)
             Dim g = e.Graphics
             Dim plot = PlotArea()
-            TextRenderer.DrawText(g, String.Join(vbCrLf, Header.Text.Lines), Font, New Rectangle(0, 4, Width, plot.Top - 4), ForeColor, TextFormatFlags.HorizontalCenter)
+            TextRenderer.DrawText(g, String.Join(vbCrLf, Header.Text.Lines), Font, New Rectangle(0, 4, Width, plot.Top - 4), ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.NoPrefix)
             g.DrawRectangle(Pens.Gray, plot)
             For Each ax In Axis.All
                 ax.Draw(g, Font)
@@ -103,7 +103,7 @@ Namespace AxTeeChart
                         g.FillRectangle(b, box)
                     End Using
                     g.DrawRectangle(Pens.Black, box)
-                    TextRenderer.DrawText(g, t.asAnnotation.Text, Font, New Point(box.Left + 3, box.Top + 2), Color.Black)
+                    TextRenderer.DrawText(g, t.asAnnotation.Text, Font, New Point(box.Left + 3, box.Top + 2), Color.Black, TextFormatFlags.NoPrefix)
                 End If
             Next
         End Sub
