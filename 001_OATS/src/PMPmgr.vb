@@ -25,6 +25,35 @@ Partial Public Class PMPmgr
     Private isWaitReconn As Boolean
     Private clsLockObj As Object
     Protected uID As String
+    Private Shared lastUID As Integer
+
+    ''' <summary>
+    ''' Each manager gets its own uID, which its events carry; reconnInterval is the wait in ms
+    ''' between the tries of Reconnect.
+    ''' </summary>
+    Public Sub New(Optional ByVal reconnInterval As Integer = 5000)
+        lockObj = New Object
+        clsLockObj = New Object
+        uID = CStr(Threading.Interlocked.Increment(lastUID))
+        Me.reconnInterval = reconnInterval
+        pmpClient = New client
+        rcwHandle = System.Runtime.InteropServices.GCHandle.Alloc(pmpClient)
+        AddHandler pmpClient.MessageReceived, AddressOf OnMessageReceived
+        AddHandler pmpClient.CloseReceived, AddressOf OnCloseRecieved
+        AddHandler pmpClient.OpenReceived, AddressOf OnOpenRecieved
+    End Sub
+
+    ''' <summary>
+    ''' Opens the connection again every reconnInterval ms until it is open or the manager is
+    ''' disposed, then lets the client reopen by itself again.
+    ''' </summary>
+    Private Sub Reconnect(ByVal state As Object)
+        Do Until Not rcwHandle.IsAllocated OrElse Connect()
+            Threading.Thread.Sleep(reconnInterval)
+        Loop
+        pmpClient.OpenParam.AutoReOpen = True
+        isWaitReconn = False
+    End Sub
 
 
     ''' <summary>

@@ -28,8 +28,7 @@ Public Class TradingServer
         http = New HttpListener()
         http.Prefixes.Add("http://127.0.0.1:" & port & "/")
         http.Start()
-        Dim t As New Thread(AddressOf Listen) With {.IsBackground = True}
-        t.Start()
+        http.BeginGetContext(AddressOf Accepted, Nothing)
     End Sub
 
     Public Sub [Stop]()
@@ -37,18 +36,18 @@ Public Class TradingServer
         Feed.Stop()
     End Sub
 
-    Private Sub Listen()
-        Do
-            Try
-                ThreadPool.QueueUserWorkItem(AddressOf Serve, http.GetContext())
-            Catch ex As Exception
-                If Not http.IsListening Then Exit Do
-            End Try
-        Loop
+    Private Sub Accepted(ByVal ar As IAsyncResult)
+        Dim ctx As HttpListenerContext
+        Try
+            ctx = http.EndGetContext(ar)
+        Catch ex As Exception
+            Return ' closed
+        End Try
+        http.BeginGetContext(AddressOf Accepted, Nothing)
+        Serve(ctx)
     End Sub
 
-    Private Sub Serve(ByVal state As Object)
-        Dim ctx As HttpListenerContext = state
+    Private Sub Serve(ByVal ctx As HttpListenerContext)
         Dim p = Uri.UnescapeDataString(ctx.Request.Url.AbsolutePath)
         Dim base = "http://" & ctx.Request.Url.Authority
         Try
