@@ -124,5 +124,9 @@ Public Class GlobalsTests
         Assert.Equal("language=2", File.ReadAllLines(Path.Combine(dir, "globeSetting.txt"))(0))
         OATS_Launcher.modSetting.loadGlobalSettings()
         Assert.Equal("Test Securities Ltd", OATS_Launcher.modSetting.companyName)
+        OATS.modSetting.saveGlobalSettings()
+        For Each f In {"ACCOUNT.TXT", "SETTING.TXT", "so.txt", "layoutSetting.txt"}
+            File.Delete(Path.Combine(dir, f))
+        Next
     End Sub
 End Class

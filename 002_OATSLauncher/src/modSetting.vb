@@ -81,6 +81,7 @@ Module modSetting
                         loadingColor = buf.Substring(pos + 1)
                     End If
                 End If
+                sReader.Close()
 
             End If
 
