@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports OATS_Launcher
-
 ''' <summary>Starts the server stand-in in the test process.</summary>
 Public Module TestServer
     ''' <summary>
@@ -21,7 +18,7 @@ Public Module TestServer
 End Module
 
 Public Class ServerTests
-    Private Const Hidden = BindingFlags.NonPublic Or BindingFlags.Instance
+    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     <Fact>
     Public Sub LauncherFindsServerByGuidancePageAndSeesNewerVersionWithItsFiles()
@@ -29,19 +26,69 @@ Public Class ServerTests
         Try
             File.WriteAllText(Path.Combine(s.Data.Folder, "version.txt"), "99.0.0.0")
             UI.Run(Sub()
-                       Dim f As New frmLoading
+                       Dim f As New OATS_Launcher.frmLoading
+                       Dim t = f.GetType()
                        Dim page = "http://127.0.0.1:" & s.Port & "/ats/oatsip.asp"
-                       GetType(frmLoading).GetField("guidanceAddressArray", Hidden).SetValue(f, New String() {page, page})
-                       Dim h = f.Handle
+                       t.GetField("guidanceAddressArray", Hidden).SetValue(f, New String() {page, page})
+                       Dim h = f.Handle ' checkUpdate reports through Invoke, which needs the window
                        f.initGuidanceParameter()
-                       GetType(frmLoading).GetMethod("checkUpdate", Hidden).Invoke(f, Nothing)
-                       Assert.True(CBool(GetType(frmLoading).GetField("updateRequired", Hidden).GetValue(f)))
-                       Assert.Equal({"ReleaseNotes.txt"}, GetType(frmLoading).GetField("filesName", Hidden).GetValue(f))
-                       Assert.Equal({New FileInfo(Path.Combine(s.Data.Folder, "update", "ReleaseNotes.txt")).Length}, GetType(frmLoading).GetField("filesSizeFromServer", Hidden).GetValue(f))
+                       t.GetMethod("checkUpdate", Hidden).Invoke(f, Nothing)
+                       Assert.True(CBool(t.GetField("updateRequired", Hidden).GetValue(f)))
+                       Assert.Equal({"ReleaseNotes.txt"}, t.GetField("filesName", Hidden).GetValue(f))
+                       Assert.Equal({New FileInfo(Path.Combine(s.Data.Folder, "update", "ReleaseNotes.txt")).Length}, t.GetField("filesSizeFromServer", Hidden).GetValue(f))
                        f.Dispose()
                    End Sub)
         Finally
             s.Stop()
+            Directory.Delete(s.Data.Folder, True)
+        End Try
+    End Sub
+End Class
+
+Public Class FeedTests
+    <Fact>
+    Public Sub SubscribedContractGetsTheDataFilePriceAndItsChangesThroughPMPmgr()
+        Dim s = StartServer()
+        Try
+            OATS.tradeContracts.addContract("HSI24000.00A7", 512, 0, 0, 0, 0)
+            OATS.hkfePMP = New OATS.PMPmgr()
+            ' frmMain.updateFid's dispatch of the HKFE connection
+            AddHandler OATS.hkfePMP.OnMsgReceived, Sub(id, feeder, key, fid, value) OATS.tradeContracts.updateField(key, fid, value)
+            OATS.idxConnID = OATS.hkfePMP.StartConnect("127.0.0.1:" & s.Feed.Port, False, True)
+            OATS.tradeContracts.addMonitorContract("HSI24000.00A7")
+            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("HSI24000.00A7", "P11") = 520))
+            Dim p = Path.Combine(s.Data.Folder, "contracts.txt")
+            File.WriteAllText(p, File.ReadAllText(p).Replace("HSI24000.00A7|512|3250|2027|1|28|520|", "HSI24000.00A7|512|3250|2027|1|28|533|"))
+            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("HSI24000.00A7", "P11") = 533))
+            OATS.hkfePMP.StopPMP()
+            OATS.hkfePMP.Dispose()
+        Finally
+            s.Stop()
+            Directory.Delete(s.Data.Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FeedLostReportsClosedThenReconnectsWhenServerIsBack()
+        Dim s = StartServer()
+        Dim events As New List(Of String)
+        Dim m As New OATS.PMPmgr(200)
+        AddHandler m.OnClosed, Sub(id, state) events.Add("closed " & state)
+        AddHandler m.OnConnected, Sub(address, id) events.Add("connected")
+        Dim s2 As New Server.TradingServer()
+        Try
+            Assert.NotEqual("0", m.StartConnect("127.0.0.1:" & s.Feed.Port, False, True))
+            Assert.True(UI.WaitFor(Function() events.Contains("connected")))
+            s.Stop()
+            Assert.True(UI.WaitFor(Function() events.Contains("closed 2") AndAlso m.ConnID = "0"))
+            Threading.Thread.Sleep(1500)
+            events.Clear()
+            s2.Start(s.Port, s.Feed.Port, s.Data.Folder)
+            Assert.True(UI.WaitFor(Function() events.Contains("connected") AndAlso m.Connected))
+        Finally
+            m.StopPMP()
+            m.Dispose()
+            s2.Stop()
             Directory.Delete(s.Data.Folder, True)
         End Try
     End Sub

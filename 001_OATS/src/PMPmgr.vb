@@ -52,7 +52,7 @@ Partial Public Class PMPmgr
             Threading.Thread.Sleep(reconnInterval)
         Loop
         pmpClient.OpenParam.AutoReOpen = True
-        isWaitReconn = False
+        Threading.Volatile.Write(isWaitReconn, False)
     End Sub
 
 
@@ -238,8 +238,8 @@ Partial Public Class PMPmgr
                 If Me._connID = "0" Then
 
                     pmpClient.OpenParam.AutoReOpen = False
-                    If Not Threading.Thread.VolatileRead(isWaitReconn) Then
-                        Threading.Thread.VolatileWrite(isWaitReconn, True)
+                    If Not Threading.Volatile.Read(isWaitReconn) Then
+                        Threading.Volatile.Write(isWaitReconn, True)
                         Threading.ThreadPool.QueueUserWorkItem(AddressOf Reconnect)
                     End If
 

@@ -50,8 +50,8 @@ Module modGlobal
     Public muxUpdateBuffer As New Threading.Mutex
 
     ' Feeds: the managers and the connection id each one reports ("0" = not connected).
-    Public hkfePMP As Object
-    Public stkPMP As Object
+    Public hkfePMP As PMPmgr
+    Public stkPMP As PMPmgr
     Public idxConnID As String = "0"
     Public stkConnID As String = "0"
     Public optConnID As String = "0"
