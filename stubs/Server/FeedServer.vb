@@ -144,9 +144,9 @@ Public Class FeedServer
                 Dim f = line.Split(ControlChars.Tab)
                 Dim topic = f(1)
                 Dim fids = If(f.Length > 2, f(2).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).ToList(), New List(Of String))
-                Dim known = data.FeedRow(topic) IsNot Nothing OrElse
-                    (topic.StartsWith(ServerData.OrderFeed, StringComparison.OrdinalIgnoreCase) AndAlso data.Users.ContainsKey(topic.Substring(ServerData.OrderFeed.Length)))
                 SyncLock data
+                    Dim known = data.FeedRow(topic) IsNot Nothing OrElse
+                        (topic.StartsWith(ServerData.OrderFeed, StringComparison.OrdinalIgnoreCase) AndAlso data.Users.ContainsKey(topic.Substring(ServerData.OrderFeed.Length)))
                     If f(0) = "UNSUB" OrElse Not known Then
                         c.Subs.Remove(topic)
                         c.Send(topic, "ErrorCode_Unsubscribed", {})
