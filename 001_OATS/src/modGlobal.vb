@@ -45,7 +45,9 @@ Module modGlobal
     Public comList As New Hashtable
     Public amdOrderList As New Hashtable
     Public storedOrderList As New ArrayList
-    Public orderUpdateBlock As Boolean
+    ' Flags read with Thread.VolatileRead/VolatileWrite are Integer (0 = False): those have no Boolean
+    ' overload, and their Object overload stops Mono's JIT.
+    Public orderUpdateBlock As Integer
     Public orderUpdateBuffer As New ArrayList
     Public muxUpdateBuffer As New Threading.Mutex
 
@@ -60,7 +62,7 @@ Module modGlobal
     ' The user's rights and limits.
     Public IsSupervisor As Boolean
     Public IsBranchManager As Boolean
-    Public IsInternetAE As Boolean
+    Public IsInternetAE As Integer
     Public EnableSMS As Boolean
     Public passOCWarn As Boolean
     Public SkipDisOC As Boolean
