@@ -45,8 +45,8 @@ Module modGlobal
     Public comList As New Hashtable
     Public amdOrderList As New Hashtable
     Public storedOrderList As New ArrayList
-    ' Flags read with Thread.VolatileRead/VolatileWrite are Integer (0 = False): those have no Boolean
-    ' overload, and their Object overload stops Mono's JIT.
+    ' Flags read with Thread.VolatileRead are Integer (0 = False): it has no Boolean overload, and
+    ' its Object overload, which a Boolean would take, stops Mono's JIT.
     Public orderUpdateBlock As Integer
     Public orderUpdateBuffer As New ArrayList
     Public muxUpdateBuffer As New Threading.Mutex
