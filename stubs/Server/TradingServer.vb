@@ -13,6 +13,7 @@ Public Class TradingServer
 
     Public Data As ServerData
     Public Feed As FeedServer
+    Public Exchange As Exchange
     Public Port As Integer
     Private http As HttpListener
 
@@ -24,6 +25,7 @@ Public Class TradingServer
         Data = New ServerData(If(dataFolder, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServerData")))
         Feed = New FeedServer(Data)
         Feed.Start(feedPort)
+        Exchange = New Exchange(Data, Feed)
         Me.Port = port
         http = New HttpListener()
         http.Prefixes.Add("http://127.0.0.1:" & port & "/")
@@ -33,6 +35,7 @@ Public Class TradingServer
 
     Public Sub [Stop]()
         http.Close()
+        Exchange.Stop()
         Feed.Stop()
     End Sub
 
