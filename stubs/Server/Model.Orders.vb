@@ -58,20 +58,24 @@ Public Class OrderRecord
     End Function
 End Class
 
-''' <summary>A position in one contract: brought forward (positions.txt) and today's fills.</summary>
+''' <summary>An option position of an account: brought forward (positions.txt) and today's fills.</summary>
 Public Class Position
     Public Contract As String
-    ''' <summary>Brought-forward quantity (long +, short −) and its average price.</summary>
-    Public PrevQty As Long
-    Public PrevPrice As Double
+    ''' <summary>Contracts bought and sold, brought forward and today.</summary>
     Public Bought As Long
-    Public BoughtValue As Double
     Public Sold As Long
+    ''' <summary>Of a short call, the contracts covered by the account's shares.</summary>
+    Public Covered As Long
+    ''' <summary>What positions.txt brought forward.</summary>
+    Public BroughtLong As Long
+    Public BroughtShort As Long
+    ''' <summary>Today's fills: Σ quantity × price, bought and sold.</summary>
+    Public BoughtValue As Double
     Public SoldValue As Double
 
     Public ReadOnly Property Net As Long
         Get
-            Return PrevQty + Bought - Sold
+            Return Bought - Sold
         End Get
     End Property
 End Class
@@ -101,21 +105,11 @@ Partial Public Class Account
     Public ReadOnly Events As New List(Of OrderRecord)
     Public ReadOnly Fills As New List(Of OrderRecord)
     Public ReadOnly CashMoves As New List(Of CashMove)
-    Public ReadOnly Positions As New Dictionary(Of String, Position)(StringComparer.OrdinalIgnoreCase)
     Public ReadOnly Amendments As New List(Of Amendment)
 
     ''' <summary>The opening balance (accounts.txt) and every cash movement since.</summary>
     Public Function Cash() As Double
         Return Val(Row("balance")) + CashMoves.Sum(Function(c) c.Amount)
-    End Function
-
-    Public Function Position(ByVal contract As String) As Position
-        Dim p As Position = Nothing
-        If Not Positions.TryGetValue(contract, p) Then
-            p = New Position With {.Contract = contract}
-            Positions(contract) = p
-        End If
-        Return p
     End Function
 
     ''' <summary>"T" in the approval column: its orders wait for a supervisor (PANO).</summary>
@@ -145,9 +139,34 @@ Partial Public Class ServerData
     Public ReadOnly QuoteRequests As New Dictionary(Of String, DateTime)
     Public Shared QuoteInterval As TimeSpan = TimeSpan.FromSeconds(30)
     Public ReadOnly SentSMS As New List(Of String)
-    ''' <summary>Short margin per contract = lot × max(settle + MarginRisk × underlying − out of the money, settle + MarginFloor × underlying).</summary>
-    Public Const MarginRisk As Double = 0.15
-    Public Const MarginFloor As Double = 0.1
+
+    Private _positions As Dictionary(Of String, Dictionary(Of String, Position))
+
+    ''' <summary>Option positions: account → contract → position (positions.txt, then the fills).</summary>
+    Public ReadOnly Property Positions As Dictionary(Of String, Dictionary(Of String, Position))
+        Get
+            If _positions Is Nothing Then
+                _positions = New Dictionary(Of String, Dictionary(Of String, Position))(StringComparer.OrdinalIgnoreCase)
+                For Each r In New Table(Path.Combine(Folder, "positions.txt")).Rows
+                    PositionsOf(r("account"))(r("contract")) = New Position With {.Contract = r("contract"), .Bought = CLng(r("long")), .Sold = CLng(r("short")),
+                        .BroughtLong = CLng(r("long")), .BroughtShort = CLng(r("short")), .Covered = CLng(r("covered"))}
+                Next
+            End If
+            Return _positions
+        End Get
+    End Property
+
+    Public Function PositionsOf(ByVal account As String) As Dictionary(Of String, Position)
+        If Not Positions.ContainsKey(account) Then Positions(account) = New Dictionary(Of String, Position)(StringComparer.OrdinalIgnoreCase)
+        Return Positions(account)
+    End Function
+
+    ''' <summary>The account's position in a contract (a new empty one when it has none).</summary>
+    Public Function PositionOf(ByVal account As String, ByVal contract As String) As Position
+        Dim ps = PositionsOf(account)
+        If Not ps.ContainsKey(contract) Then ps(contract) = New Position With {.Contract = contract}
+        Return ps(contract)
+    End Function
 
     Public Function NextOrderNo() As Long
         lastOrderNo += 1
@@ -186,11 +205,6 @@ Partial Public Class ServerData
         Return Val(contract.Substring(3, contract.Length - 5))
     End Function
 
-    ''' <summary>Month letters A-L are calls, M-X puts.</summary>
-    Public Shared Function IsCall(ByVal contract As String) As Boolean
-        Return contract(contract.Length - 2) < "M"c
-    End Function
-
     ''' <summary>A contract's price field (P11 last, P400 bid 1 …), 0 when empty or "-".</summary>
     Public Function Price(ByVal contract As String, ByVal fid As String) As Double
         Dim r = Me.Contract(contract)
@@ -198,14 +212,17 @@ Partial Public Class ServerData
         Return Val(r(fid))
     End Function
 
-    ''' <summary>Margin of one short contract (see MarginRisk); the underlying of an index option is taken at the strike.</summary>
+    ''' <summary>
+    ''' Margin of one short contract: its settlement price plus 15% of the stock's previous close less the
+    ''' amount it is out of the money (at least 5% of the close), times the lot; 0 for a contract of no stock.
+    ''' </summary>
     Public Function MarginPerContract(ByVal contract As String) As Double
         Dim s = Underlying(contract)
+        If s Is Nothing OrElse Me.Contract(contract) Is Nothing Then Return 0
+        Dim close = Val(s("P6"))
         Dim k = Strike(contract)
-        Dim u = If(s Is Nothing, k, Val(s("P5")))
-        Dim settle = Val(If(Me.Contract(contract)?("settle"), "0"))
-        Dim otm = Math.Max(0, If(IsCall(contract), k - u, u - k))
-        Return Math.Round(Lot(contract) * Math.Max(settle + MarginRisk * u - otm, settle + MarginFloor * u), 2)
+        Dim otm = Math.Max(0, If(contract(contract.Length - 2) < "M"c, k - close, close - k))
+        Return Math.Round((Val(Me.Contract(contract)("settle")) + Math.Max(0.15 * close - otm, 0.05 * close)) * Lot(contract), 2)
     End Function
 
     ''' <summary>Cash that covers one short put: the stock bought at the strike.</summary>
@@ -223,7 +240,7 @@ Partial Public Class ServerData
     ''' orders to open would take (a buy's premium, a sell's margin or cover).
     ''' </summary>
     Public Function Available(ByVal a As Account) As Double
-        Dim need = a.Positions.Values.Where(Function(p) p.Net < 0).Sum(Function(p) -p.Net * MarginPerContract(p.Contract))
+        Dim need = PositionsOf(a.Code).Values.Where(Function(p) p.Net < 0).Sum(Function(p) -p.Net * MarginPerContract(p.Contract))
         For Each o In a.Orders.Where(Function(x) x.IsLive AndAlso x.OpenClose = 1)
             If o.Buy = 1 Then
                 need += o.Remaining * Lot(o.Contract) * o.Price
@@ -248,18 +265,9 @@ Public Class Exchange
     Private ReadOnly feed As FeedServer
     Private ReadOnly timer As Timer
 
-    ''' <summary>Loads the brought-forward positions (positions.txt) and starts ticking.</summary>
     Public Sub New(ByVal data As ServerData, ByVal feed As FeedServer)
         Me.data = data
         Me.feed = feed
-        Dim p = Path.Combine(data.Folder, "positions.txt")
-        If File.Exists(p) Then
-            For Each r In New Table(p).Rows
-                Dim pos = data.Accounts(r("account")).Position(r("contract"))
-                pos.PrevQty = CLng(r("qty"))
-                pos.PrevPrice = Val(r("price"))
-            Next
-        End If
         timer = New Timer(AddressOf Tick, Nothing, 100, 100)
     End Sub
 
@@ -329,7 +337,7 @@ Public Class Exchange
         If o.Remaining = 0 Then o.Status = "DNOG"
         o.ExecTime = f.ExecTime
         o.ExecPrice = price
-        Dim pos = o.Account.Position(o.Contract)
+        Dim pos = data.PositionOf(o.Account.Code, o.Contract)
         Dim value = qty * data.Lot(o.Contract) * price
         If o.Buy = 1 Then
             pos.Bought += qty
@@ -356,7 +364,7 @@ Public Class Exchange
         If o.Account.Row("status") <> "A" Then Return "Account not active"
         If o.OpenClose = 2 Then
             ' A close may not exceed the position left after the other live closes of the same side.
-            Dim net = o.Account.Position(o.Contract).Net
+            Dim net = data.PositionOf(o.Account.Code, o.Contract).Net
             Dim held = If(o.Buy = 1, -net, net)
             Dim closing = o.Account.Orders.Where(Function(x) x IsNot o AndAlso x.Status = "OSOG" AndAlso x.OpenClose = 2 AndAlso x.Buy = o.Buy AndAlso x.Contract = o.Contract).Sum(Function(x) x.Remaining)
             If o.Qty > held - closing Then Return "Not enough position to close"

@@ -1,5 +1,5 @@
 ' Stands in for the RM web service's order methods: entry and its checks, withdrawal and amendment, the
-' order lists, supervisor approval, quote requests, the done SMS and the stock snapshot (formats of the
+' order lists, supervisor approval, quote requests and the done SMS (formats of the
 ' callers in OATS; the order book is Model.Orders.vb).
 Partial Public Class RM
     Private Const RecSep As String = "~%~"
@@ -70,7 +70,7 @@ Partial Public Class RM
         Dim a = MyAccount(accode)
         If a Is Nothing Then Return ""
         Dim all As New List(Of KeyValuePair(Of String, Double))
-        For Each p In a.Positions.Values.Where(Function(x) x.Net < 0)
+        For Each p In Data.PositionsOf(a.Code).Values.Where(Function(x) x.Net < 0)
             all.Add(New KeyValuePair(Of String, Double)(p.Contract, Data.Notional(p.Contract, -p.Net)))
         Next
         For Each o In a.Orders.Where(Function(x) x.IsLive AndAlso x.Buy = 0 AndAlso x.OpenClose = 1)
@@ -91,7 +91,7 @@ Partial Public Class RM
     End Function
 
     ''' <summary>
-    ''' The brought-forward positions (today's fills are the done orders): comma-separated records of
+    ''' The positions brought forward (today's fills are the done orders): comma-separated records of
     ''' contract, long, short, net, last, settlement, net × lot × last, net × lot × settlement. "D" (day
     ''' trades) has none.
     ''' </summary>
@@ -99,11 +99,12 @@ Partial Public Class RM
         Dim a = MyAccount(accode)
         If a Is Nothing OrElse dayTrade = "D" Then Return ""
         Dim recs As New List(Of String)
-        For Each p In a.Positions.Values.Where(Function(x) x.PrevQty <> 0)
+        For Each p In Data.PositionsOf(a.Code).Values.Where(Function(x) x.BroughtLong <> 0 OrElse x.BroughtShort <> 0)
+            Dim net = p.BroughtLong - p.BroughtShort
             Dim last = Data.Price(p.Contract, "P11")
             Dim settle = Val(If(Data.Contract(p.Contract)?("settle"), "0"))
             Dim lot = Data.Lot(p.Contract)
-            recs.Add(String.Join(",", p.Contract, Math.Max(p.PrevQty, 0), Math.Max(-p.PrevQty, 0), p.PrevQty, Num(last), Num(settle), Num(p.PrevQty * lot * last), Num(p.PrevQty * lot * settle)))
+            recs.Add(String.Join(",", p.Contract, p.BroughtLong, p.BroughtShort, net, Num(last), Num(settle), Num(net * lot * last), Num(net * lot * settle)))
         Next
         Return String.Join(",", recs)
     End Function
@@ -206,10 +207,4 @@ Partial Public Class RM
         Return "T"
     End Function
 
-    ''' <summary>A stock's nominal, previous close, bid, ask and turnover (stocks.txt), "" for an unknown one.</summary>
-    Public Function GetSnapshotStockPrice(ByVal StockCode As Integer) As String
-        Dim s = Data.Tables("stocks").Find(CStr(StockCode))
-        If s Is Nothing Then Return ""
-        Return String.Join(Sep, s("P5"), s("P6"), s("P32"), s("P33"), s("P14"))
-    End Function
 End Class
