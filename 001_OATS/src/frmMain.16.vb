@@ -368,6 +368,12 @@ Partial Public Class frmMain
                     End If
                     QReqRmvOld()
                 End If
+
+                Dim fPop As frmPopQuoteReq = frmPopQuoteReq.getInstance()
+                fPop.Owner = Me
+                fPop.initForm(context)
+                fPop.Show()
+                fPop.BringToFront()
             End If
 
 

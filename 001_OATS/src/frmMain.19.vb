@@ -190,6 +190,22 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub txtEOPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEOPrice.LostFocus
+        Try
+            ' The typed price is shown in the format of the spin buttons: three decimals for "X"
+            ' series, else two or three with thousand separators. Other text is left for CheckOE.
+            If IsNumeric(txtEOPrice.Text) Then
+                If txtEOID.Text.StartsWith("X") Then
+                    txtEOPrice.Text = Format(CDbl(txtEOPrice.Text), "#0.000")
+                Else
+                    txtEOPrice.Text = Format(CDbl(txtEOPrice.Text), "#,##0.00#")
+                End If
+            End If
+        Catch ex As Exception
+            writeErrorLog("frmMain", "txtEOPrice_LostFocus", ex, "", "", False)
+        End Try
+    End Sub
+
 
     Private Sub txtEOQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEOQty.KeyPress
         If Char.IsNumber(e.KeyChar) = False Then

@@ -446,6 +446,41 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
+    ''' A pending order opens frmCOrder in its withdraw-only mode, under the same login rules as
+    ''' fgOO_DoubleClick.
+    ''' </summary>
+    Private Sub fgOP_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles fgOP.DoubleClick
+        If usertype = "0" AndAlso programMode <> "H" Then
+            If Not IsBranchManager OrElse programMode <> "B" Then
+                MessageBox.Show("Supervisor can only login at company main office!", title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+        End If
+        If usertype = "2" AndAlso programMode = "I" Then
+            If System.Threading.Thread.VolatileRead(IsInternetAE) = False Then
+                MessageBox.Show("You cannot input/ withdraw any orders when you login outside company area.", title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+        End If
+
+        Dim sender As C1.Win.C1FlexGrid.C1FlexGrid = CType(eventSender, C1.Win.C1FlexGrid.C1FlexGrid)
+        If sender.MouseRow >= sender.Rows.Fixed Then
+            If sender.MouseRow > sender.Rows.Count - 1 Then Exit Sub
+
+            Dim cKey As String = sender.Rows(sender.RowSel).Item(10)
+            If penList.ContainsKey(cKey) Then
+                Dim frmOList As frmCOrder = frmCOrder.getInstance()
+                frmOList.Owner = Me
+                frmOList.whenThisFormClose = AddressOf notifiedFromCOrder
+                frmOList.initForm(penList.Item(cKey), False)
+                frmOList.BringToFront()
+                frmOList.Focus()
+                frmOList.Show()
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Returns 0 when data has fewer than 10 fields. A non-numeric field makes CDbl throw to the
     ''' caller, because there is no Try here.
     ''' </summary>

@@ -62,8 +62,8 @@ Partial Public Class frmMain
                         Exit Sub
                     End If
                     OrderNo = CType(Me.fgOP.Rows(Me.fgOP.RowSel)(10), String)
-                    If outList.ContainsKey(OrderNo) Then
-                        OrderQty = CType(outList.Item(OrderNo).order_qty - outList.Item(OrderNo).part_quan, Int32)
+                    If penList.ContainsKey(OrderNo) Then
+                        OrderQty = CType(penList.Item(OrderNo).order_qty - penList.Item(OrderNo).part_quan, Int32)
 
                         If rmOATS.ReduceOrder(CType(OrderNo, Int64), OrderQty, LoginAcct) = False Then
                             MsgBox(LangStr(54), MsgBoxStyle.Exclamation)
@@ -231,6 +231,30 @@ Partial Public Class frmMain
 
 #Region "fgOP"
     Private Sub fgOP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgOP.Click
+        Dim SelectedGrid As C1FlexGrid
+        SelectedGrid = CType(sender, C1FlexGrid)
+
+        If SelectedGrid.MouseRow < SelectedGrid.Rows.Fixed Then Exit Sub
+        If SelectedGrid.MouseRow > (SelectedGrid.Rows.Count - 1) Then Exit Sub
+
+        Dim op_code As String
+        op_code = CType(SelectedGrid.Rows(SelectedGrid.RowSel)(0), String)
+        If Not showContract(op_code) Then
+            txt5BAID.Text = ViewingOption
+            txtEOID.Text = ViewingOption
+        Else
+            txt5BAID.Text = op_code
+            txtEOID.Text = op_code
+        End If
+
+        txtEOPrice.Text = "0"
+        txtEOQty.Text = CStr(DefQty)
+        SetOpenCloseEmpty()
+        chkCvPut.Checked = False
+        chkAdvisory.Checked = False
+    End Sub
+
+    Private Sub fgONMA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgONMA.Click
         Dim SelectedGrid As C1FlexGrid
         SelectedGrid = CType(sender, C1FlexGrid)
 

@@ -119,6 +119,16 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub txtFilterAC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilterAC.KeyPress
+        ' As txtAdvFilterAC: "+" is entered as "M"; only letters, digits and Backspace get through.
+        If e.KeyChar = "+"c Then
+            e.Handled = True
+            txtFilterAC.SelectedText = "M"
+        ElseIf Not (e.KeyChar = Chr(Keys.Back)) And Not (Char.IsLetterOrDigit(e.KeyChar)) Then
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub cboEOAcct_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEOAcct.SelectionChangeCommitted
     End Sub
 

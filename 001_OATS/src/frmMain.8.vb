@@ -101,6 +101,12 @@ Partial Public Class frmMain
                 DeleSenwdsStatus = New displayWDSStatusDelegate(AddressOf displayWDSStatus)
                 b.BeginInvoke(DeleSenwdsStatus, New Object() {b, status})
             Else
+                ' The light's tooltip names its feed and says whether it is connected.
+                If b Is btn_Price Then
+                    toolTipStatusPrice.SetToolTip(b, LangStr(369) & LangStr(If(status = 1, 371, 372)))
+                ElseIf b Is btn_Order Then
+                    toolTipStatusOrder.SetToolTip(b, LangStr(370) & LangStr(If(status = 1, 371, 372)))
+                End If
                 ' Only status 1 shows OK; every other value shows the fail colour.
                 If status = 1 Then
                     If Not b.BackColor.Equals(constStatusOKColour) Then
@@ -123,6 +129,18 @@ Partial Public Class frmMain
         Catch ex As Exception
             Call writeErrorLog("frmMain", "displayWDSStatus", ex, "", "", False)
         End Try
+    End Sub
+
+    Private Sub btn_WebService_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_WebService.MouseLeave
+        toolTipStatusWeb.Hide(btn_WebService)
+    End Sub
+
+    Private Sub btn_Price_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Price.MouseLeave
+        toolTipStatusPrice.Hide(btn_Price)
+    End Sub
+
+    Private Sub btn_Order_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Order.MouseLeave
+        toolTipStatusOrder.Hide(btn_Order)
     End Sub
 
     Public Sub updateStatus(ByVal conID As String, ByVal State As Integer)
