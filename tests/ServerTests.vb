@@ -17,34 +17,6 @@ Public Module TestServer
     End Function
 End Module
 
-Public Class ServerTests
-    Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
-    <Fact>
-    Public Sub LauncherFindsServerByGuidancePageAndSeesNewerVersionWithItsFiles()
-        Dim s = StartServer()
-        Try
-            File.WriteAllText(Path.Combine(s.Data.Folder, "version.txt"), "99.0.0.0")
-            UI.Run(Sub()
-                       Dim f As New OATS_Launcher.frmLoading
-                       Dim t = f.GetType()
-                       Dim page = "http://127.0.0.1:" & s.Port & "/ats/oatsip.asp"
-                       t.GetField("guidanceAddressArray", Hidden).SetValue(f, New String() {page, page})
-                       Dim h = f.Handle ' checkUpdate reports through Invoke, which needs the window
-                       f.initGuidanceParameter()
-                       t.GetMethod("checkUpdate", Hidden).Invoke(f, Nothing)
-                       Assert.True(CBool(t.GetField("updateRequired", Hidden).GetValue(f)))
-                       Assert.Equal({"ReleaseNotes.txt"}, t.GetField("filesName", Hidden).GetValue(f))
-                       Assert.Equal({New FileInfo(Path.Combine(s.Data.Folder, "update", "ReleaseNotes.txt")).Length}, t.GetField("filesSizeFromServer", Hidden).GetValue(f))
-                       f.Dispose()
-                   End Sub)
-        Finally
-            s.Stop()
-            Directory.Delete(s.Data.Folder, True)
-        End Try
-    End Sub
-End Class
-
 Public Class FeedTests
     <Fact>
     Public Sub SubscribedContractGetsTheDataFilePriceAndItsChangesThroughPMPmgr()

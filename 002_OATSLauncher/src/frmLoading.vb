@@ -89,7 +89,7 @@ Partial Public Class frmLoading
                 For j As Integer = 1 To processList.Count
                     Dim previousProcess As Process = processList.Item(j)
 
-                    If getProcessIDFromRegistry(previousProcess.ProcessName) = previousProcess.Id Then
+                    If getProcessIDFromRegistry(getProcessName(previousProcess)) = previousProcess.Id Then
                         MessageBox.Show("OATS.NET is already running!", "OATS.NET", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
                         Me.Close()
                         Return
@@ -139,12 +139,14 @@ Partial Public Class frmLoading
 
     End Sub
 
-    Private Sub frmLoading_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    ' Also on Shown: with no window manager (Xvfb) a form is never activated; Mono raises Shown
+    ' even for a form closed in Load, which is disposed by then.
+    Private Sub frmLoading_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
 
         Static firstTime As Boolean = False
 
         Try
-            If firstTime = False Then
+            If firstTime = False AndAlso Not IsDisposed Then
                 ''this procedure is only run once when the user first starts the application
                 Dim p As Process = Process.GetCurrentProcess
                 Try
@@ -197,7 +199,10 @@ Partial Public Class frmLoading
             startInfo.WindowStyle = ProcessWindowStyle.Normal
             p.Start()
             System.Threading.Thread.Sleep(200)
-            SetForegroundWindow(p.MainWindowHandle.ToInt32)
+            Try
+                SetForegroundWindow(p.MainWindowHandle.ToInt32)
+            Catch ee As Exception
+            End Try
 
             Me.Close()
 
@@ -375,6 +380,8 @@ Partial Public Class frmLoading
                 If filesName(k).EndsWith(".bat") Then
                     Dim p As System.Diagnostics.Process
                     Dim psi As ProcessStartInfo = New ProcessStartInfo(filesName(k))
+                    ' Windows runs a .bat through cmd; here the shell runs it
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then psi = New ProcessStartInfo("sh", filesName(k))
                     psi.RedirectStandardOutput = True
                     psi.WindowStyle = ProcessWindowStyle.Hidden
                     psi.UseShellExecute = False
@@ -396,6 +403,17 @@ Partial Public Class frmLoading
 
 
     Public Sub initGuidanceParameter()
+
+		' GUIDANCE_ADDRESS in config.txt beside the program (comma-separated) replaces guidanceAddressArray
+		config = New ConfigFile(Application.StartupPath & "\config.txt")
+		Try
+			config.loadFile()
+			If config.getValue("GUIDANCE_ADDRESS") <> "" Then
+				guidanceAddressArray = Split(Replace(config.getValue("GUIDANCE_ADDRESS"), " ", ""), ",")
+				ReDim Preserve guidanceAddressDelayPenaltyArray(guidanceAddressArray.Length - 1)
+			End If
+		Catch ex As Exception
+		End Try
 
 		Dim tempString As String
 		Dim allDone(guidanceAddressArray.Length - 1) As System.Threading.AutoResetEvent

@@ -10,19 +10,19 @@ Module modProcess
         Dim rk As RegistryKey
 
         ''# Check if company key has been created
-        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo")
+        rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities")
 
         If IsNothing(rk) Then
             ''# Create company key
-            Registry.LocalMachine.CreateSubKey("Software\BrateTo")
+            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
         End If
 
         ''# Check if "OATS.NET" key under company key has been created
-        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET")
+        rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET")
 
         If IsNothing(rk) Then
             ''# Create "OATS.NET" key under company key
-            Registry.LocalMachine.CreateSubKey("Software\BrateTo\OATS.NET")
+            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\OATS.NET")
         End If
     End Sub
 
@@ -33,7 +33,7 @@ Module modProcess
         createRegistryKey()
 
         ' Opened for writing; createRegistryKey has just made sure the key exists.
-        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET", True)
+        rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", True)
 
         rk.SetValue(key, id)
     End Sub
@@ -41,10 +41,28 @@ Module modProcess
     Public Function getProcessIDFromRegistry(ByVal key As String) As Integer
         Dim rk As RegistryKey
 
-        rk = Registry.LocalMachine.OpenSubKey("Software\BrateTo\OATS.NET", False)
+        rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", False)
 
         ' A value that was never written comes back as Nothing, which CInt turns into 0.
         getProcessIDFromRegistry = CInt(rk.GetValue(key))
+    End Function
+
+    ''' <summary>
+    ''' The name of the program a process runs ("" once it has exited). Mono names every program's
+    ''' process after the runtime (mono-sgen); there the program is the file its command line names,
+    ''' if it is this folder's.
+    ''' </summary>
+    Public Function getProcessName(ByVal p As Process) As String
+        Try
+            If Not IsNothing(Type.GetType("Mono.Runtime")) Then
+                Dim args As String() = IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(Chr(0))
+                Dim prog As String = IO.Path.GetFileName(args.Skip(1).FirstOrDefault(Function(a) Not a.StartsWith("-")))
+                If Not IsNothing(prog) AndAlso prog.EndsWith(".exe") AndAlso IO.File.ReadAllText("/proc/" & p.Id & "/maps").Contains(IO.Path.Combine(Application.StartupPath, prog)) Then Return IO.Path.GetFileNameWithoutExtension(prog)
+            End If
+            Return p.ProcessName
+        Catch ex As Exception
+            Return ""
+        End Try
     End Function
 
     ''# Get list of process with same name (processName)
@@ -67,7 +85,7 @@ Module modProcess
             For i = 0 To processName.Length - 1
 
                 ''# Get process which has same name (processName)
-                processes = System.Diagnostics.Process.GetProcessesByName(processName(i))
+                processes = Array.FindAll(System.Diagnostics.Process.GetProcesses(), Function(p) String.Compare(getProcessName(p), processName(i), True) = 0)
 
                 ''# Check if suitable process is array 
                 If processes.Length > 0 Then

@@ -1,0 +1,1 @@
+echo OATS.NET update applied> update.log
