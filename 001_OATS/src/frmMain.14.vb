@@ -49,8 +49,11 @@ Partial Public Class frmMain
 		Try
 			Select Case formAction
 				Case frmSearchCont.ACTION_OK
-					' If the contract cannot be shown, both boxes go back to ViewingOption.
-					If Not showContract(rtnCont) Then
+					' The stored-order search fills its own box. For the others, if the contract
+					' cannot be shown, both boxes go back to ViewingOption.
+					If contSearchOwner = "cmdSOOdContS" Then
+						txtSOOdCont.Text = rtnCont
+					ElseIf Not showContract(rtnCont) Then
 						txt5BAID.Text = ViewingOption
 						txtEOID.Text = ViewingOption
 					Else
