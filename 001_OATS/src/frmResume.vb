@@ -24,7 +24,7 @@ Public Class frmResume
         Try
             ' The session to resume is the one the web service's cookie names.
             Dim session As System.Net.Cookie = rmOATS.CookieContainer.GetCookies(New Uri(rmOATS.Url))("ASP.NET_SessionId")
-            If rmOATS.ResumeSession(LoginAcct, txtPwd.Text, machinename, IIf(IsNothing(session), "", session.Value)) = "T" Then
+            If rmOATS.ResumeSession(LoginAcct, txtPwd.Text, machinename, If(IsNothing(session), "", session.Value)) = "T" Then
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             Else
                 MsgBox(LangStr(3), MsgBoxStyle.Exclamation)
