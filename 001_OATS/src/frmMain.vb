@@ -12,6 +12,11 @@ Partial Public Class frmMain
 
 #Region " Windows Form Designer generated code "
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' The designer adds non-visual components such as the tooltips to this container so they can
     ''' be disposed together with the form.
