@@ -77,8 +77,7 @@ Public Class GlobalsTests
     End Sub
 
     ''' <summary>
-    ''' frmMain writes and reads these files and cannot be built yet, so its module routines are
-    ''' called here directly.
+    ''' The module routines that frmMain writes and reads these files with, called directly.
     ''' </summary>
     <Fact>
     Public Sub SettingsFilesReadBackWhatWasWritten()
