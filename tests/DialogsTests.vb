@@ -17,11 +17,6 @@ Public Class DialogsTests
         Next
     End Sub
 
-    ''' <summary>Runs a frmMain handler as its control's event would.</summary>
-    Private Shared Sub Handle(m As OATS.frmMain, handler As String, Optional sender As Object = Nothing)
-        GetType(OATS.frmMain).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {sender, EventArgs.Empty})
-    End Sub
-
     ''' <summary>Points rmOATS at the server stand-in, signed in as the user.</summary>
     Private Shared Sub Connect(s As Server.TradingServer, Optional user As String = "DEMO", Optional pwd As String = "demo123")
         OATS.rmOATS = New OATS.WebServ.RM With {.Url = "http://127.0.0.1:" & s.Port & "/RM_OATS/RM.asmx", .CookieContainer = New Net.CookieContainer}
@@ -30,6 +25,7 @@ Public Class DialogsTests
         Assert.EndsWith("P", OATS.rmOATS.CheckLogin_2FA(user, pwd, "PC"))
     End Sub
 
+    ''' <summary>Runs a form's event handler as its control's event would.</summary>
     Private Shared Sub Raise(f As Form, handler As String)
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, EventArgs.Empty})
     End Sub
@@ -43,8 +39,8 @@ Public Class DialogsTests
         Session()
         Dim m As OATS.frmMain = UI.Run(Function() New OATS.frmMain)
         Try
-            UI.Run(Sub() Handle(m, "cmdEOAcctS_Click"))
-            Assert.Equal({OATS.LangStr(415)}, UI.MessagesDuring(Sub() Handle(m, "cmdMDAVAcctS_Click")))
+            UI.Run(Sub() Raise(m, "cmdEOAcctS_Click"))
+            Assert.Equal({OATS.LangStr(415)}, UI.MessagesDuring(Sub() Raise(m, "cmdMDAVAcctS_Click")))
             UI.Run(Sub()
                        Dim s = Open(Of OATS.frmSearchAcct)()
                        Assert.Equal(3, s.fgSearchAcct.Rows.Count)
@@ -67,7 +63,7 @@ Public Class DialogsTests
         Dim m As OATS.frmMain = UI.Run(Function() New OATS.frmMain)
         Try
             UI.Run(Sub()
-                       Handle(m, "cmdEOIDS_Click")
+                       Raise(m, "cmdEOIDS_Click")
                        Dim s = Open(Of OATS.frmSearchCont)()
                        s.cboCommodity.SelectedIndex = drt
                        Assert.Equal({"DRT380.00A7", "DRT380.00M7", "DRT400.00M7"}, Enumerable.Range(1, s.fgSearchList.Rows.Count - 1).Select(Function(r) CStr(s.fgSearchList(r, 0))))
@@ -80,7 +76,7 @@ Public Class DialogsTests
                        Assert.Equal({"DRT400.00M7", "DRT400.00M7"}, {m.txtEOID.Text, m.txt5BAID.Text})
 
                        ' The stored-order search fills the stored-order box only.
-                       Handle(m, "cmdSOOdContS_Click")
+                       Raise(m, "cmdSOOdContS_Click")
                        s = Open(Of OATS.frmSearchCont)()
                        s.cboCommodity.SelectedIndex = drt
                        s.cmdOK.PerformClick()
@@ -103,7 +99,7 @@ Public Class DialogsTests
             UI.Run(Sub()
                        GetType(OATS.frmMain).GetMethod("fgSORef", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, Nothing)
                        m.fgSO.RowSel = 2
-                       Handle(m, "cmdSOCdAmd_Click")
+                       Raise(m, "cmdSOCdAmd_Click")
                        f = Open(Of OATS.frmSOChg)()
                        Assert.Equal({"I2222", "DRT380.00M7", "7.60", "1", OATS.LangStr(45)}, {f.txtAcct.Text, f.txtCont.Text, f.txtPrice.Text, f.txtQty.Text, f.cboBuySell.Text})
                        f.txtPrice.Text = "0"
@@ -116,7 +112,7 @@ Public Class DialogsTests
                        f.cmdAmend.PerformClick()
                        Assert.Equal({"7.80", "3", Nothing}, {m.fgSO(2, 2), CStr(m.fgSO(2, 3)), m.fgSO(2, 4)})
                        m.fgSO.RowSel = 1
-                       Handle(m, "cmdSOCdAmd_Click")
+                       Raise(m, "cmdSOCdAmd_Click")
                        f = Open(Of OATS.frmSOChg)()
                    End Sub)
             UI.Answer = DialogResult.Yes
@@ -239,7 +235,7 @@ Public Class DialogsTests
         Try
             Connect(s)
             UI.Run(Sub()
-                       Handle(m, "cmdMDShowTab_Click")
+                       Raise(m, "cmdMDShowTab_Click")
                        Dim f = Open(Of OATS.frmMarginTable)()
                        f.cboCommodity.SelectedIndex = drt
                        Assert.Equal({"DRT380.00A7", "DRT380.00M7"}, {f.fgMargin(1, 0), f.fgMargin(2, 0)})
@@ -271,7 +267,7 @@ Public Class DialogsTests
         Try
             UI.Run(Sub()
                        m.ViewingOption = "DRT380.00A7"
-                       Handle(m, "cmdAddCont_Click")
+                       Raise(m, "cmdAddCont_Click")
                        Dim f = Open(Of OATS.frmPLExcelChart)()
                        Assert.Equal({"DRT380.00A7", OATS.LangStr(19), "100", "0", "0", "0", "0"}, Enumerable.Range(0, 7).Select(Function(c) CStr(f.fgStoredContracts(1, c))))
                        f.numQuantity.Text = "2"
