@@ -169,6 +169,12 @@ Partial Public Class frmMain
         Try
             timercounter = timercounter + 1
             PlaceAmdOrder()
+            ' The web-service light: a heartbeat on the first tick and every HEARTBEAT_TICKS after,
+            ' off the UI thread.
+            If timercounter Mod HEARTBEAT_TICKS = 1 Then
+                Dim heartBeat As New _displayWebServiceStatus(AddressOf checkWebService)
+                heartBeat.BeginInvoke(Nothing, Nothing)
+            End If
             ' A zero interval makes Mod throw. The outer handler logs it and the rest of this tick
             ' is skipped, including the supervisor alert.
             If timercounter Mod MDataRefreshInterval = 0 Then

@@ -10,6 +10,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private WithEvents tmAmdGrid As Timers.Timer
+    Private Const HEARTBEAT_TICKS As Integer = 10
 
     Public Sub updateFid(ByVal conID As String, ByVal SvcName As String, ByVal Key As String, ByVal Fid As String, ByVal Value As String)
         Try
@@ -51,6 +52,22 @@ Partial Public Class frmMain
         Catch ex As Exception
             Call writeErrorLog("frmMain", "updateFid", ex, "", "", False)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Asks the web service for its heartbeat and shows the answer on the W light: T, TIMEOUT (no
+    ''' answer in time), ERROR (another answer) or EX-ERROR (the call failed).
+    ''' </summary>
+    Private Sub checkWebService()
+        Try
+            webServiceStatus = IIf(rmOATS.GetHeartBeat() = "T", "T", "ERROR")
+        Catch ex As System.Net.WebException When ex.Status = System.Net.WebExceptionStatus.Timeout
+            webServiceStatus = "TIMEOUT"
+        Catch ex As Exception
+            webServiceStatus = "EX-ERROR"
+            Call writeErrorLog("frmMain", "checkWebService", ex, "", "", False)
+        End Try
+        displayWebServiceStatus()
     End Sub
 
     Public Sub displayWebServiceStatus()

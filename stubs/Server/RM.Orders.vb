@@ -62,6 +62,26 @@ Partial Public Class RM
         Return "T," & Num(Math.Round(Data.Available(a), 2)) & "," & Num(Math.Round(a.Cash(), 2))
     End Function
 
+    ''' <summary>The notional-value bands of one stock's options (notional.txt, kind ind): floor~:~ratio~:~ceiling~:~ratio, "~%~"-separated.</summary>
+    Public Function GetNotionalLUT() As String
+        Return NotionalBands("ind")
+    End Function
+
+    ''' <summary>The notional-value bands of all options (notional.txt, kind tot), as GetNotionalLUT.</summary>
+    Public Function GetTotNotionalLUT() As String
+        Return NotionalBands("tot")
+    End Function
+
+    Private Function NotionalBands(ByVal kind As String) As String
+        Dim t As New Table(Path.Combine(Data.Folder, "notional.txt"))
+        Return String.Join(RecSep, t.Rows.Where(Function(r) r("kind") = kind).Select(Function(r) String.Join(Sep, r("floor"), r("ratio"), r("ceiling"), r("ceilingratio"))))
+    End Function
+
+    ''' <summary>"T": the web service answers (the W light).</summary>
+    Public Function GetHeartBeat() As String
+        Return "T"
+    End Function
+
     ''' <summary>
     ''' "D2~:~D1": the notional value (at the strike) of the account's short positions and live sell-to-open
     ''' orders, in the contract's stock, then in all.
