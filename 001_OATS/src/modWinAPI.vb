@@ -63,10 +63,14 @@ Module modWinAPI
         Dim returnString As String
 
         ' The MCI command string is split on spaces, so the short path keeps a path that contains
-        ' spaces as a single argument.
-        playSound = "play " & getShortFileName(filename)
+        ' spaces as a single argument. Where kernel32 or winmm is missing the caller goes on
+        ' without the sound, as with playSoundFile.
+        Try
+            playSound = "play " & getShortFileName(filename)
 
-        Call mciSendString(playSound, returnString, 0, 0)
+            Call mciSendString(playSound, returnString, 0, 0)
+        Catch ex As Exception
+        End Try
 
     End Sub
 End Module
