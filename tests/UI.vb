@@ -18,6 +18,8 @@ Public Module UI
     Public Answer As DialogResult = DialogResult.OK
     ''' <summary>Called on the UI thread for each other modal window that opens.</summary>
     Public OnDialog As Action(Of Form)
+    ''' <summary>How many times the program asked to end (Application.Exit); refused, so the tests go on.</summary>
+    Public ExitCalls As Integer
 
     Private Sub EnsureStarted()
         SyncLock started
@@ -34,6 +36,15 @@ Public Module UI
     Private Sub MessageLoop()
         host = New Form With {.ShowInTaskbar = False}
         Dim handle = host.Handle
+        ' Shown once, it is the first open form: its refusal stops Application.Exit before any form closes.
+        host.Show()
+        host.Hide()
+        AddHandler host.FormClosing, Sub(sender, e)
+                                         If e.CloseReason = CloseReason.ApplicationExitCall Then
+                                             e.Cancel = True
+                                             ExitCalls += 1
+                                         End If
+                                     End Sub
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler t.Tick, AddressOf Answer_Tick
         t.Start()

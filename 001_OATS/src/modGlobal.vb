@@ -18,6 +18,7 @@ Module modGlobal
     Public BCMsg As New ArrayList
 
     Public fMain As frmMain
+    Private _fLogin As frmLogin
     Public fMsg As frmMsg
     Public f2FA As frm2FA
 
@@ -56,6 +57,10 @@ Module modGlobal
     Public stkConnID As String = "0"
     Public optConnID As String = "0"
     Public isPriceFeed As Boolean
+    ' The feed addresses ("host:port") that the guidance page names after the web service.
+    Public HKFEFeedIP As String = ""
+    Public SEHKFeedIP As String = ""
+    Public OrderFeedIP As String = ""
 
     ' The user's rights and limits.
     Public IsSupervisor As Boolean
@@ -97,6 +102,14 @@ Module modGlobal
     ' Seconds a quote request stays open: a repeat for the same contract within it is refused.
     Private Const QUOTE_REQ_SECONDS As Integer = 20
     Private quoteReqs As New ArrayList
+
+    ''' <summary>The login form, made when first asked for.</summary>
+    Public ReadOnly Property fLogin As frmLogin
+        Get
+            If _fLogin Is Nothing OrElse _fLogin.IsDisposed Then _fLogin = New frmLogin
+            Return _fLogin
+        End Get
+    End Property
 
     ''' <summary>
     ''' Month letter of a contract: A-L are the call months January-December (0-11), M-X the put

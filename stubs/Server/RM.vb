@@ -35,7 +35,8 @@ Partial Public Class RM
 
     ''' <summary>
     ''' "F" unknown user or wrong password, "S" suspended, "X" signed in on another live session;
-    ''' else "n~:~P" (signed in), or for a 2FA user "n~:~2FA" and, until bound, "~:~code~:~image address".
+    ''' else "n~:~P" (signed in), "n~:~I" (signed in, but the password has expired: flag EXPIRED), or for a
+    ''' 2FA user "n~:~2FA" and, until bound, "~:~code~:~image address".
     ''' </summary>
     Public Function CheckLogin_2FA(ByVal userid As String, ByVal pwd As String, ByVal computerName As String) As String
         Dim u As User = Nothing
@@ -44,7 +45,7 @@ Partial Public Class RM
         If Data.Sessions.Values.Any(Function(s) s IsNot Session AndAlso s.User Is u AndAlso s.LoggedIn AndAlso s.LastSeen > Now.AddMinutes(-Data.SessionMinutes)) Then Return "X"
         Session.User = u
         Session.LoggedIn = Not u.HasFlag("2FA")
-        If Session.LoggedIn Then Return Session.Number & Sep & "P"
+        If Session.LoggedIn Then Return Session.Number & Sep & If(u.HasFlag("EXPIRED"), "I", "P")
         Session.PasscodeDue = Now.AddMinutes(5)
         If u.Bound Then Return Session.Number & Sep & "2FA"
         Return Session.Number & Sep & "2FA" & Sep & u.Secret & Sep & BaseUrl & "/2fa/" & u.ID & ".png"
@@ -102,6 +103,8 @@ Partial Public Class RM
         If u Is Nothing OrElse Not u.ID.Equals(userid, StringComparison.OrdinalIgnoreCase) OrElse ValidatePwd(userid, Opwd, Npwd) <> "T" Then Return False
         u.OldPasswords.Add(u.Password)
         u.Password = Npwd
+        u.Flags = u.Flags.Where(Function(f) Not f.Equals("EXPIRED", StringComparison.OrdinalIgnoreCase)).ToArray()
+        u.Row("pwchanged") = Today.ToString("yyyy-MM-dd")
         Return True
     End Function
 

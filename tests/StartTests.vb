@@ -1,0 +1,135 @@
+Imports System.Reflection
+Imports OATS
+
+''' <summary>
+''' The start of OATS against the server stand-in, which config.txt names: language choice, login,
+''' two-factor passcode, password change, the agreement and the main window.
+''' </summary>
+Public Class StartTests
+    Implements IDisposable
+
+    Private ReadOnly server As Global.Server.TradingServer
+
+    Public Sub New()
+        server = StartServer()
+        File.WriteAllText(Path.Combine(Application.StartupPath, "config.txt"), "GUIDANCE_ADDRESS=http://127.0.0.1:" & server.Port & "/ats/oatsip.asp" & vbLf)
+        modSetting.languageChosen = 0
+        InitLangStr()
+        UI.Run(Sub()
+                   rmOATS = Nothing
+                   fLogin.Dispose()
+               End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.OnDialog = Nothing
+        server.Stop()
+        Directory.Delete(server.Data.Folder, True)
+    End Sub
+
+    ''' <summary>Types into the login form and clicks Login; the message boxes shown meanwhile.</summary>
+    Private Shared Function Login(user As String, pwd As String) As List(Of String)
+        Return UI.MessagesDuring(Sub()
+                                     fLogin.Show()
+                                     fLogin.txtLogin.Text = user
+                                     fLogin.txtPwd.Text = pwd
+                                     fLogin.cmdLogin.PerformClick()
+                                 End Sub)
+    End Function
+
+    Private Shared Function Agreement() As frmAgreement
+        Return UI.Run(Function() Application.OpenForms.OfType(Of frmAgreement).LastOrDefault(Function(f) f.Visible))
+    End Function
+
+    <Fact>
+    Public Sub LanguageChoiceLoadsItsTextsAndOpensTheLoginOnTheServer()
+        UI.Run(Sub()
+                   Dim f As New frmLangSel
+                   f.opt_tradchi.Checked = True
+                   GetType(frmLangSel).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.cmdOK, EventArgs.Empty})
+                   Assert.Equal(1, modSetting.languageChosen)
+                   Assert.True(fLogin.Visible)
+                   Assert.Equal("登入", fLogin.cmdLogin.Text)
+                   Assert.Equal("http://127.0.0.1:" & server.Port & "/RM_OATS/RM.asmx", rmOATS.Url)
+                   Assert.Equal("127.0.0.1:" & server.Feed.Port, OrderFeedIP)
+                   fLogin.Hide()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoginRefusesAnEmptyNameAWrongPasswordAndASuspendedUser()
+        Assert.Equal({LangStr(81)}, Login("", "demo123"))
+        Assert.Equal({LangStr(3)}, Login("DEMO", "wrong1"))
+        Assert.Equal({LangStr(1)}, Login("FROZEN", "frozen1"))
+        Assert.True(UI.Run(Function() fLogin.Visible))
+        UI.Run(Sub() fLogin.Hide())
+    End Sub
+
+    <Fact>
+    Public Sub GoodLoginLoadsTheSessionAndShowsTheAgreement()
+        Assert.Empty(Login("DEMO", "demo123"))
+        Assert.Equal("DEMO", LoginAcct)
+        Assert.Equal("Chan Siu Ming", acctList("I2223").Name)
+        Assert.True(acctList("I2223").isHedged)
+        Assert.Equal(512.0, tradeContracts.getContractByString("HSI24000.00A7").SettlementPrice)
+        Assert.Equal(New Date(2027, 2, 25), clsContract.findExpiredDate("HBK60.00B7"))
+        Assert.Equal({"HSI24000.00A7", "HSI24000.00M7", "DRT380.00A7", "DRT380.00M7"}, defaultContract.Cast(Of String))
+        Assert.True(isPriceFeed And EnableSMS And Not IsSupervisor)
+        Assert.Equal(100, MaxDContract)
+        Assert.Equal(1.25, IM)
+        Assert.False(UI.Run(Function() fLogin.Visible))
+        Assert.StartsWith("Client Agreement", UI.Run(Function() Agreement().txtMsg.Text))
+
+        ' Refused: the program ends.
+        Dim exits = UI.ExitCalls
+        UI.Run(Sub() Agreement().cmdDAgree.PerformClick())
+        Assert.Equal(exits + 1, UI.ExitCalls)
+        UI.Run(Sub() Agreement().Hide())
+    End Sub
+
+    <Fact>
+    Public Sub TwoFactorLoginShowsTheBindingThenTakesOnlyTheRightPasscode()
+        Dim bindings = 0
+        UI.OnDialog = Sub(d)
+                          If TypeOf d Is frm2FA Then
+                              bindings += 1
+                              d.Close()
+                          End If
+                      End Sub
+        Assert.Empty(Login("KEYUSER", "key789"))
+        Assert.Equal(1, bindings)
+        Assert.Equal(LangStr(447), UI.Run(Function() fLogin.lblPwd.Text))
+        Assert.Equal({LangStr(454)}, Login("KEYUSER", "12"))
+        Assert.Equal({LangStr(451)}, Login("KEYUSER", If(Global.Server.RM.Passcode("KEYSECRET2026", Now) = "000000", "000001", "000000")))
+        Assert.Equal(2, bindings)
+        Assert.Empty(Login("KEYUSER", Global.Server.RM.Passcode("KEYSECRET2026", Now)))
+        Assert.Equal("KEYUSER", LoginAcct)
+        Assert.Equal("key789", LoginPwd)
+        Assert.True(acctList.ContainsKey("I4001"))
+        UI.Run(Sub() Agreement().Hide())
+    End Sub
+
+    <Fact>
+    Public Sub PasswordChangedFromTheLoginFormHoldsForTheNextLogin()
+        UI.OnDialog = Sub(d)
+                          Dim c = TryCast(d, frmChgPwd)
+                          If c Is Nothing Then Return
+                          c.BeginInvoke(Sub()
+                                            c.txtOPwd.Text = "trade456"
+                                            c.txtNPwd.Text = "newpass7"
+                                            c.txtCNPwd.Text = "newpass7"
+                                            c.cmdConfirm.PerformClick()
+                                        End Sub)
+                      End Sub
+        Dim shown = UI.MessagesDuring(Sub()
+                                          fLogin.Show()
+                                          fLogin.txtLogin.Text = "TRADER2"
+                                          fLogin.cmdChgPwd.PerformClick()
+                                      End Sub)
+        Assert.Equal({LangStr(85)}, shown)
+        Assert.Equal("TRADER2", UI.Run(Function() fLogin.txtLogin.Text))
+        Assert.Equal({LangStr(3)}, Login("TRADER2", "trade456"))
+        Assert.Empty(Login("TRADER2", "newpass7"))
+        UI.Run(Sub() Agreement().Hide())
+    End Sub
+End Class
