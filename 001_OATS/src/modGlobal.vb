@@ -46,13 +46,15 @@ Module modGlobal
     Public comList As New Hashtable
     Public amdOrderList As New Hashtable
     Public storedOrderList As New ArrayList
-    Public orderUpdateBlock As Boolean
+    ' Flags read with Thread.VolatileRead are Integer (0 = False): it has no Boolean overload, and
+    ' its Object overload, which a Boolean would take, stops Mono's JIT.
+    Public orderUpdateBlock As Integer
     Public orderUpdateBuffer As New ArrayList
     Public muxUpdateBuffer As New Threading.Mutex
 
     ' Feeds: the managers and the connection id each one reports ("0" = not connected).
-    Public hkfePMP As Object
-    Public stkPMP As Object
+    Public hkfePMP As PMPmgr
+    Public stkPMP As PMPmgr
     Public idxConnID As String = "0"
     Public stkConnID As String = "0"
     Public optConnID As String = "0"
@@ -65,7 +67,7 @@ Module modGlobal
     ' The user's rights and limits.
     Public IsSupervisor As Boolean
     Public IsBranchManager As Boolean
-    Public IsInternetAE As Boolean
+    Public IsInternetAE As Integer
     Public EnableSMS As Boolean
     Public passOCWarn As Boolean
     Public SkipDisOC As Boolean

@@ -1,27 +1,9 @@
 ' Stands in for the RM web service: the web methods that OATS calls right after a login to load the
 ' session (accounts, the user's rights and limits, stocks, contracts and their expiries, contract groups,
-' margin factors, notification types, the order lists, the password reminder). Replies are computed from
+' margin factors, notification types, the password reminder). Replies are computed from
 ' the data files (README "Server stand-in"); each method says its format.
 
 Partial Public Class ServerData
-    ''' <summary>The day's order records so far (orders.txt): the 18 fields of an order-feed record each.</summary>
-    Public ReadOnly Property Orders As List(Of String())
-        Get
-            If _orders Is Nothing Then
-                _orders = New List(Of String())
-                Dim p = Path.Combine(Folder, "orders.txt")
-                If File.Exists(p) Then
-                    Dim t As New Table(p)
-                    For Each r In t.Rows
-                        _orders.Add(t.Columns.Select(Function(c) r(c)).ToArray())
-                    Next
-                End If
-            End If
-            Return _orders
-        End Get
-    End Property
-    Private _orders As List(Of String())
-
     ''' <summary>The contract groups that each account saved (SetDefinedGroup), kept for the server's life.</summary>
     Public ReadOnly DefinedGroups As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
@@ -42,22 +24,20 @@ Partial Public Class User
 End Class
 
 Partial Public Class RM
-    Private Const RecSep As String = "~%~"
-
     Private Function FlagOf(ByVal userid As String, ByVal flag As String) As String
         Dim u As User = Nothing
         Return If(Data.Users.TryGetValue(userid & "", u) AndAlso u.HasFlag(flag), "T", "F")
     End Function
 
     ''' <summary>
-    ''' The user's accounts, records "~%~", fields "~:~": code, status, "T" when the account has orders
-    ''' today, name, AE code, balance, mobile, hedged (T/F).
+    ''' The accounts the user sees (a supervisor: all), records "~%~", fields "~:~": code, status, "T" when
+    ''' the account has orders today, name, AE code, balance, mobile, hedged (T/F).
     ''' </summary>
     Public Function GetAcct(ByVal userid As String) As String
         Dim u As User = Nothing
         If Not Data.Users.TryGetValue(userid & "", u) Then Return ""
-        Return String.Join(RecSep, u.Accounts.Select(Function(a) String.Join(Sep, {a.Code, a.Row("status"),
-            If(Data.Orders.Any(Function(o) o(1).Equals(a.Code, StringComparison.OrdinalIgnoreCase)), "T", "F"),
+        Return String.Join(RecSep, Data.Accounts.Values.Where(Function(a) u.Sees(a)).Select(Function(a) String.Join(Sep, {a.Code, a.Row("status"),
+            If(a.Orders.Any(), "T", "F"),
             a.Row("name"), a.Row("ae"), a.Row("balance"), a.Row("mobile"), a.Row("hedged")})))
     End Function
 
@@ -162,17 +142,6 @@ Partial Public Class RM
     Public Function RequestList(ByVal userid As String) As String
         Dim u As User = Nothing
         Return If(Data.Users.TryGetValue(userid & "", u), u.Row("requests").Replace(" ", ""), "")
-    End Function
-
-    ''' <summary>
-    ''' The day's orders that the user entered or that are on the user's accounts: records "~%~", each the
-    ''' 18 "~:~" fields of an order-feed record.
-    ''' </summary>
-    Public Function RecoverAllOrders_2(ByVal userid As String) As String
-        Dim u As User = Nothing
-        If Not Data.Users.TryGetValue(userid & "", u) Then Return ""
-        Return String.Join(RecSep, Data.Orders.Where(Function(o) o(14).Equals(u.ID, StringComparison.OrdinalIgnoreCase) OrElse
-            u.Accounts.Any(Function(a) a.Code.Equals(o(1), StringComparison.OrdinalIgnoreCase))).Select(Function(o) String.Join(Sep, o)))
     End Function
 
     ''' <summary>
