@@ -15,14 +15,22 @@ Public Class StartTests
         File.WriteAllText(Path.Combine(Application.StartupPath, "config.txt"), "GUIDANCE_ADDRESS=http://127.0.0.1:" & server.Port & "/ats/oatsip.asp" & vbLf)
         modSetting.languageChosen = 0
         InitLangStr()
+        FreshSession()
         UI.Run(Sub()
                    rmOATS = Nothing
                    fLogin.Dispose()
                End Sub)
     End Sub
 
+    ''' <summary>The stocks and contracts of the other tests' sessions are not this server's.</summary>
+    Private Shared Sub FreshSession()
+        tradeContracts = New clsContract
+        tradeStock = New clsStock
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.OnDialog = Nothing
+        FreshSession()
         server.Stop()
         Directory.Delete(server.Data.Folder, True)
     End Sub
