@@ -31,6 +31,7 @@ Public Class StartTests
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.OnDialog = Nothing
         FreshSession()
+        File.Delete(Path.Combine(Application.StartupPath, "config.txt"))
         server.Stop()
         Directory.Delete(server.Data.Folder, True)
     End Sub
@@ -139,5 +140,37 @@ Public Class StartTests
         Assert.Equal({LangStr(3)}, Login("TRADER2", "trade456"))
         Assert.Empty(Login("TRADER2", "newpass7"))
         UI.Run(Sub() Agreement().Hide())
+    End Sub
+
+    <Fact>
+    Public Sub AgreedLoginOpensTheMainWindowWithTheSessionAndItsOrdersAndClosingLogsOut()
+        ' An order of the day on DEMO's account, entered by a supervisor before DEMO logs in.
+        Dim url = "http://127.0.0.1:" & server.Port & "/RM_OATS/RM.asmx"
+        Dim other As New WebServ.RM With {.Url = url, .CookieContainer = New Net.CookieContainer}
+        other.CheckLogin_2FA("SUPER1", "super789", "PC")
+        Assert.True(other.InputOrderWithFlag("I2222", "HBK60.00B7", 2, 2027, "HKFE", 1, 2.0, 5, "AE01", 1, "SUPER1", 0, "super789", 1, "F", 0))
+
+        Assert.Empty(Login("DEMO", "demo123"))
+        UI.Run(Sub() Agreement().cmdAgree.PerformClick())
+        Assert.StartsWith("[2026-12-14 09:10]: New option series", UI.Run(Function() fMsg.txtMsg.Text))
+        UI.Run(Sub() fMsg.cmdOK.PerformClick())
+        Assert.True(UI.WaitFor(Function() fMain.fgOO.Rows.Count > 1 AndAlso CStr(fMain.fgOO(1, 0)) = "HBK60.00B7"))
+        UI.Run(Sub()
+                   Assert.True(fMain.Visible)
+                   Assert.Equal({"I2222", "I2223", "I2224"}, fMain.cboEOAcct.Items.Cast(Of String))
+                   Assert.Equal(3, fMain.cboMDSC.Items.Count)
+                   Assert.Equal(fMsg.txtMsg.Text, fMain.txtBCMsg.Text)
+                   Assert.Equal(url, fMain.lblWebservices.Text)
+               End Sub)
+
+        ' Closing asks, then logs out and ends the program.
+        Dim exits = UI.ExitCalls
+        UI.Answer = DialogResult.Yes
+        Dim asked = UI.MessagesDuring(Sub() fMain.Close())
+        UI.Answer = DialogResult.OK
+        Assert.Equal(LangStr(359), asked(0))
+        Assert.Equal(exits + 1, UI.ExitCalls)
+        Assert.EndsWith("P", New WebServ.RM With {.Url = url, .CookieContainer = New Net.CookieContainer}.CheckLogin_2FA("DEMO", "demo123", "PC"))
+        UI.Run(Sub() fMsg.Hide())
     End Sub
 End Class

@@ -365,12 +365,20 @@ Public Class frmLogin
         fLoad.Close()
     End Sub
 
-    ''' <summary>GetAcct: records "~%~" of the eight fields of clsAccount's constructor, keyed by the upper-cased code.</summary>
+    ''' <summary>
+    ''' GetAcct: records "~%~" of the eight fields of clsAccount's constructor, keyed by the upper-cased
+    ''' code. They are the user's account list too until the Settings tab has saved one.
+    ''' </summary>
     Private Sub loadAccounts()
         acctList.Clear()
+        uAcctCollection = New Collection
+        uAcctAliasCollection = New Collection
         For Each rec As String In Split(rmOATS.GetAcct(LoginAcct), "~%~")
             Dim f() As String = Split(rec, "~:~")
-            If f.Length >= 8 Then acctList(UCase(f(0))) = New clsAccount(f(0), f(1), f(2), f(3), f(4), Val(f(5)), f(6), f(7))
+            If f.Length >= 8 Then
+                acctList(UCase(f(0))) = New clsAccount(f(0), f(1), f(2), f(3), f(4), Val(f(5)), f(6), f(7))
+                If Not uAcctCollection.Contains(f(0)) Then uAcctCollection.Add(New clsAccount(f(0), "", ""), f(0))
+            End If
         Next
     End Sub
 

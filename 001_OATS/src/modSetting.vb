@@ -49,12 +49,13 @@ Module modSetting
     ''' <summary>
     ''' Reads the account list that the Settings tab saves (alias, code, telephone in UTF-16 comma
     ''' text) into uAcctCollection (keyed by code) and uAcctAliasCollection (alias -> code); rows
-    ''' without a code are skipped and the first row of a code or alias wins.
+    ''' without a code are skipped and the first row of a code or alias wins. Without the file the
+    ''' list keeps the session's accounts.
     ''' </summary>
     Public Sub loadSetAcctFile()
+        If Not System.IO.File.Exists(configPath(FILE_ACCOUNT)) Then Exit Sub
         uAcctCollection = New Collection
         uAcctAliasCollection = New Collection
-        If Not System.IO.File.Exists(configPath(FILE_ACCOUNT)) Then Exit Sub
         Try
             Using p As New FileIO.TextFieldParser(configPath(FILE_ACCOUNT), System.Text.Encoding.Unicode)
                 p.SetDelimiters(",")

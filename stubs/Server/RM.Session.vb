@@ -41,6 +41,12 @@ Partial Public Class RM
             a.Row("name"), a.Row("ae"), a.Row("balance"), a.Row("mobile"), a.Row("hedged")})))
     End Function
 
+    ''' <summary>True for an account whose hedged column is T.</summary>
+    Public Function CheckHedgedAccount(ByVal inAccode As String) As Boolean
+        Dim a As Account = Nothing
+        Return Data.Accounts.TryGetValue(inAccode & "", a) AndAlso a.Row("hedged") = "T"
+    End Function
+
     ''' <summary>"T" for a user flagged SUPERVISOR, else "F".</summary>
     Public Function CheckSupervisor(ByVal userid As String) As String
         Return FlagOf(userid, "SUPERVISOR")
