@@ -382,7 +382,10 @@ Public Class frmLogin
         Next
     End Sub
 
-    ''' <summary>The user's rights ("T" = yes), limits and margin factors ("MM~:~IM").</summary>
+    ''' <summary>
+    ''' The user's rights ("T" = yes), limits, margin factors ("MM~:~IM") and the notional-value
+    ''' margin bands of the sell check.
+    ''' </summary>
     Private Sub loadRights()
         IsSupervisor = rmOATS.CheckSupervisor(LoginAcct) = "T"
         IsBranchManager = rmOATS.CheckBranchManager(LoginAcct) = "T"
@@ -394,6 +397,8 @@ Public Class frmLogin
         Dim factors() As String = Split(rmOATS.GetMarginFactor(), "~:~")
         MM = Val(factors(0))
         IM = Val(factors(1))
+        NotionalValue.SetIndLUTByWebSvrResult(rmOATS.GetNotionalLUT())
+        NotionalValue.SetTotLUTByWebSvrResult(rmOATS.GetTotNotionalLUT())
     End Sub
 
     ''' <summary>
