@@ -106,6 +106,8 @@ Public Class TradingServer
                     svc.Session = Data.NewSession()
                     ctx.Response.AppendCookie(New Cookie(SessionCookie, svc.Session.ID, "/"))
                 End If
+                ' A login that made no call for SessionMinutes has expired (ExtendSession answers "F").
+                If svc.Session.LoggedIn AndAlso svc.Session.LastSeen < Now.AddMinutes(-Data.SessionMinutes) Then svc.Session.LoggedIn = False
                 result = m.Invoke(svc, args)
                 svc.Session.LastSeen = Now
             End SyncLock
