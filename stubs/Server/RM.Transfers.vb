@@ -1,23 +1,8 @@
 ' Stands in for the RM web service: the web methods of the Transfer/Cover tab — the shares an account
 ' holds, its short calls and their cover, stock transfers between a stock account and an option account
 ' and cover/uncover instructions (duplicate check, input, cancel, log) — and SetMaxDContract of the
-' Settings tab. Shares (holdings.txt) and positions brought forward (positions.txt) are loaded once and
-' then changed by the transfers carried out; everything is kept for the server's life.
-
-''' <summary>An option position of an account.</summary>
-Public Class Position
-    Public Contract As String
-    Public Bought As Long
-    Public Sold As Long
-    ''' <summary>Of a short call, the contracts covered by the account's shares.</summary>
-    Public Covered As Long
-
-    Public ReadOnly Property Net As Long
-        Get
-            Return Bought - Sold
-        End Get
-    End Property
-End Class
+' Settings tab. Shares (holdings.txt) are loaded once, positions are those of the orders' model
+' (Model.Orders.vb); both are changed by the transfers carried out and kept for the server's life.
 
 ''' <summary>A stock transfer (type 0 stock A/C → option A/C, 1 the reverse) or a cover/uncover (type 2).</summary>
 Public Class StockTransfer
@@ -45,7 +30,6 @@ End Class
 
 Partial Public Class ServerData
     Private _holdings As Dictionary(Of String, Dictionary(Of String, Long))
-    Private _positions As Dictionary(Of String, Dictionary(Of String, Position))
     Public ReadOnly Transfers As New List(Of StockTransfer)
 
     ''' <summary>Shares held: account → stock number → quantity (holdings.txt, then the transfers carried out).</summary>
@@ -64,25 +48,6 @@ Partial Public Class ServerData
     Public Function HoldingsOf(ByVal account As String) As Dictionary(Of String, Long)
         If Not Holdings.ContainsKey(account) Then Holdings(account) = New Dictionary(Of String, Long)
         Return Holdings(account)
-    End Function
-
-    ''' <summary>Option positions: account → contract → position (positions.txt, then what changes them).</summary>
-    Public ReadOnly Property Positions As Dictionary(Of String, Dictionary(Of String, Position))
-        Get
-            If _positions Is Nothing Then
-                _positions = New Dictionary(Of String, Dictionary(Of String, Position))(StringComparer.OrdinalIgnoreCase)
-                For Each r In New Table(Path.Combine(Folder, "positions.txt")).Rows
-                    PositionsOf(r("account"))(r("contract")) = New Position With {.Contract = r("contract"),
-                        .Bought = CLng(r("long")), .Sold = CLng(r("short")), .Covered = CLng(r("covered"))}
-                Next
-            End If
-            Return _positions
-        End Get
-    End Property
-
-    Public Function PositionsOf(ByVal account As String) As Dictionary(Of String, Position)
-        If Not Positions.ContainsKey(account) Then Positions(account) = New Dictionary(Of String, Position)(StringComparer.OrdinalIgnoreCase)
-        Return Positions(account)
     End Function
 
     ''' <summary>The stocks.txt row of a stock number, or of the stock a contract's first three letters name.</summary>
