@@ -113,11 +113,14 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Keeps the login session on the server alive; returns the server's reply.
+    ''' Keeps the login session on the server alive; returns the server's reply. "F" means the
+    ''' session has expired: the user resumes it (frmResume) or the program ends.
     ''' </summary>
     Private Function ExtendSession() As String
         Try
-            Return rmOATS.ExtendSession()
+            ExtendSession = rmOATS.ExtendSession()
+            If ExtendSession = "F" Then ShowExtendForm()
+            Return ExtendSession
         Catch ex As Exception
             writeErrorLog("frmMain", "ExtendSession", ex, "", "", False)
             Return ""

@@ -234,7 +234,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdSOOdAcctS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdSOOdAcctS_Click(sender As System.Object, e As System.EventArgs) Handles cmdSOOdAcctS.Click
         Try
             Dim fa As frmSearchAcct = frmSearchAcct.getInstance(0)
 

@@ -26,7 +26,7 @@ Partial Public Class frmMain
     ''' Rebuilds the account collections and combos from the SET AC grid, saves the grid to
     ''' ACCOUNT.TXT, and then redisplays the result.
     ''' </summary>
-    Private Sub cmdSetACOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdSetACOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetACOK.Click
 
         Dim newAct As clsAccount
         Dim strSAC As String
@@ -111,7 +111,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdSetACS_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
+    Private Sub cmdSetACS_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdSetACS.Click
         Try
             Dim frmSearch As frmSearchAcct
             ' When getInstance returns Nothing, the user is told to close the search form instead.
@@ -242,7 +242,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdSetEOOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdSetEOOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetEOOK.Click
 
         Dim result As String
 
@@ -370,7 +370,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chkIPWarn_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkIPWarn_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkIPWarn.CheckStateChanged
 
         If chkIPWarn.Checked Then
             txtIPDevWarn.ReadOnly = False
@@ -384,7 +384,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub chkPerWarn_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkPerWarn_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPerWarn.CheckStateChanged
 
         If chkPerWarn.Checked Then
             txtPerWarn.ReadOnly = False

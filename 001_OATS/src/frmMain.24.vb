@@ -226,7 +226,7 @@ Partial Public Class frmMain
             cmd5BADis.PerformClick()
         End If
     End Sub
-    Private Sub cboSOOdAcct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cboSOOdAcct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboSOOdAcct.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             Exit Sub
         End If
@@ -238,7 +238,7 @@ Partial Public Class frmMain
             e.Handled = True
         End If
     End Sub
-    Private Sub cboSOOdAcct_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboSOOdAcct_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSOOdAcct.TextChanged
         ' The account chosen here is mirrored into the other two account boxes.
         cboEOAcct.Text = cboSOOdAcct.Text
         cboMDAVAcct.Text = cboSOOdAcct.Text
@@ -265,7 +265,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub cmdSOOdContS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSOOdContS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSOOdContS.Click
         Try
             Dim myForm As frmSearchCont
             myForm = frmSearchCont.getInstance(0)
@@ -311,13 +311,13 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub txtSOOdCont_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSOOdCont_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSOOdCont.KeyPress
         If e.KeyChar <> ChrW(Keys.Back) And Not Char.IsLetterOrDigit(e.KeyChar) And e.KeyChar <> "."c Then e.Handled = True
     End Sub
-    Private Sub txtSOOdPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSOOdPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSOOdPrice.KeyPress
         If Not Char.IsNumber(e.KeyChar) And e.KeyChar <> "."c And e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True
     End Sub
-    Private Sub txtSOOdQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSOOdQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSOOdQty.KeyPress, txtAdvQty1.KeyPress, txtAdvQty2.KeyPress, txtAdvQty3.KeyPress
         If Not Char.IsNumber(e.KeyChar) And e.KeyChar <> ChrW(Keys.Back) Then e.Handled = True
     End Sub
 #End Region
@@ -366,6 +366,33 @@ Partial Public Class frmMain
             End With
         Catch ex As Exception
             writeErrorLog("frmMain", "cmdSOCdRmv_Click", ex, "", "", False)
+        End Try
+    End Sub
+
+    Private Sub cmdSOSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSOSubmit.Click
+        Dim aSO As clsStoredOrder
+        Try
+            If storedOrderList.Count = 0 Then Exit Sub
+            If MsgBox(LangStr(35), MsgBoxStyle.YesNo, LangStr(71)) <> Microsoft.VisualBasic.MsgBoxResult.Yes Then Exit Sub
+            ' The orders go in list order and each one sent leaves the list; the first that fails
+            ' its check or its send stays, with those after it.
+            Do While storedOrderList.Count > 0
+                aSO = CType(storedOrderList(0), clsStoredOrder)
+                If Not CheckStoredOE(aSO) Then Exit Do
+                With aSO
+                    If Not wInputOrder(.Acct, .OCont, .OBuySell, .OPrice, .OQty, CStr(acctList(.Acct).AECode), _
+                         1, LoginAcct, LoginPwd, .OOC, .CoverPut, .OrderFlag) Then
+                        MsgBox(LangStr(18), MsgBoxStyle.Exclamation)
+                        Exit Do
+                    End If
+                End With
+                storedOrderList.RemoveAt(0)
+            Loop
+        Catch ex As Exception
+            writeErrorLog("frmMain", "cmdSOSubmit_Click", ex, "", "", False)
+        Finally
+            fgSORef()
+            writeSOFile()
         End Try
     End Sub
 

@@ -28,7 +28,7 @@ Partial Public Class frmMain
 
 #Region "Order Entry"
 
-    Private Sub cmdResetLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdResetLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetLayout.Click
         Dim answer As DialogResult
         answer = MessageBox.Show(LangStr(475), title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If answer = Windows.Forms.DialogResult.Yes Then

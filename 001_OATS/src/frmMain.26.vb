@@ -417,7 +417,7 @@ Final_Exit:
                         .OCont = txtEOID.Text
                         .OPrice = CDbl(txtEOPrice.Text)
                         .OQty = CInt(txtEOQty.Text)
-                        .OBuySell = o_b_s.buy
+                        .OBuySell = o_b_s.sell
                         If optEOOpen.Checked = True Then
                             .OOC = pubCONST_OC_Open
                         Else

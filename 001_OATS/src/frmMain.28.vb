@@ -146,6 +146,7 @@ Partial Public Class frmMain
     Private Sub cboAdvStock1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdvStock1.SelectedIndexChanged
         Dim aStockNum As String
         Dim aStock As clsStock.stock
+        If VB.Len(cboAdvStock1.Text) = 0 Then Exit Sub
         aStockNum = Me.cboAdvStock1.Text.Substring(cboAdvStock1.Text.Length - 3)
         aStock = tradeStock.getSortedItem(aStockNum)
         ' Picking a stock resets the quantity to one lot, replacing whatever was typed.
@@ -175,6 +176,7 @@ Partial Public Class frmMain
     Private Sub cboAdvStock2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdvStock2.SelectedIndexChanged
         Dim aStockNum As String
         Dim aStock As clsStock.stock
+        If VB.Len(cboAdvStock2.Text) = 0 Then Exit Sub
         aStockNum = Me.cboAdvStock2.Text.Substring(cboAdvStock2.Text.Length - 3)
         aStock = tradeStock.getSortedItem(aStockNum)
         txtAdvQty2.Text = aStock.LotSize
@@ -183,6 +185,7 @@ Partial Public Class frmMain
     Private Sub cboAdvStock3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboAdvStock3.SelectedIndexChanged
         Dim aStockNum As String
         Dim aStock As clsStock.stock
+        If VB.Len(cboAdvStock3.Text) = 0 Then Exit Sub
         aStockNum = Me.cboAdvStock3.Text.Substring(cboAdvStock3.Text.Length - 3)
         aStock = tradeStock.getSortedItem(aStockNum)
         txtAdvQty3.Text = aStock.LotSize
@@ -372,6 +375,121 @@ Partial Public Class frmMain
 
             End Try
         End If
+    End Sub
+
+    Private Sub cmdAdvClear1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdvClear1.Click
+        txtAdvStockAC1.Text = ""
+        txtAdvStockAC2.Text = ""
+        cboAdvStock1.SelectedIndex = -1
+        cboAdvStock2.SelectedIndex = -1
+        txtAdvQty1.Text = "0"
+        txtAdvQty2.Text = "0"
+    End Sub
+
+    Private Sub cmdAdvClear3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdvClear3.Click
+        Dim rr As Integer
+        For rr = fgMiniPositions.Rows.Fixed To fgMiniPositions.Rows.Count - 1
+            fgMiniPositions.Item(rr, 0) = False
+            fgMiniPositions.Item(rr, 7) = Nothing
+        Next rr
+        cboAdvStock3.SelectedIndex = -1
+        txtAdvQty3.Text = "0"
+    End Sub
+
+    ''' <summary>
+    ''' Covers or uncovers short calls with the stock of cboAdvStock3: the Action cell of a ticked
+    ''' row (0 when ticked) covers that contract when above 0 and uncovers it when below 0. One
+    ''' contract of each kind at most; with both, the uncovered shares cover the other contract.
+    ''' One contract is one board lot. Executed today, at the cover cut-off.
+    ''' </summary>
+    Private Sub cmdAdvSubmit2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdvSubmit2.Click
+        Dim fmCfm As frmTransferCfm
+        Dim rr As Integer
+        Dim coverRow As Integer = -1
+        Dim uncoverRow As Integer = -1
+        Dim aStock As clsStock.stock
+        Dim shortStock As String
+        Dim tradeQty As Integer
+        Dim advFrom As String = ""
+        Dim advTo As String = ""
+        Dim value2 As Integer
+        Try
+            If VB.Len(txtAdvOptionAC3.Text) = 0 Then MsgBox(LangStr(358), MsgBoxStyle.Exclamation) : cboAdvAcct.SelectAll() : Exit Sub
+
+            For rr = fgMiniPositions.Rows.Fixed To fgMiniPositions.Rows.Count - 1
+                If fgMiniPositions.GetCellCheck(rr, 0) = CheckEnum.Checked Then
+                    If Val(CStr(fgMiniPositions.Item(rr, 7))) > 0 Then
+                        If coverRow >= 0 Then MsgBox(LangStr(353), MsgBoxStyle.Exclamation) : Exit Sub
+                        coverRow = rr
+                    ElseIf Val(CStr(fgMiniPositions.Item(rr, 7))) < 0 Then
+                        If uncoverRow >= 0 Then MsgBox(LangStr(354), MsgBoxStyle.Exclamation) : Exit Sub
+                        If CDbl(fgMiniPositions.Item(rr, 6)) = 0 Then MsgBox(LangStr(352), MsgBoxStyle.Exclamation) : Exit Sub
+                        uncoverRow = rr
+                    End If
+                End If
+            Next rr
+            If coverRow < 0 AndAlso uncoverRow < 0 Then MsgBox(LangStr(356), MsgBoxStyle.Exclamation) : Exit Sub
+
+            If VB.Len(cboAdvStock3.Text) = 0 Then MsgBox(LangStr(361), MsgBoxStyle.Exclamation) : Exit Sub
+            If VB.Len(txtAdvQty3.Text) = 0 Then MsgBox(LangStr(362), MsgBoxStyle.Exclamation) : txtAdvQty3.SelectAll() : Exit Sub
+            shortStock = Me.cboAdvStock3.Text.Substring(0, Me.cboAdvStock3.Text.IndexOf(" "))
+            aStock = tradeStock.getSortedItem(Me.cboAdvStock3.Text.Substring(cboAdvStock3.Text.Length - 3))
+            tradeQty = CInt(txtAdvQty3.Text)
+            If tradeQty < 1 Then
+                MsgBox(LangStr(466))
+                Me.txtAdvQty3.Text = "0"
+                Me.txtAdvQty3.Focus()
+                Exit Sub
+            End If
+            If tradeQty < aStock.LotSize Then MsgBox(LangStr(345), MsgBoxStyle.Exclamation) : Exit Sub
+            If tradeQty Mod aStock.LotSize <> 0 Then MsgBox(LangStr(346), MsgBoxStyle.Exclamation) : Exit Sub
+
+            If uncoverRow >= 0 Then
+                If tradeQty / aStock.LotSize > CDbl(fgMiniPositions.Item(uncoverRow, 6)) Then MsgBox(LangStr(355), MsgBoxStyle.Exclamation) : Exit Sub
+                advFrom = fgMiniPositions.Item(uncoverRow, 2)
+            ElseIf rmOATS.getNetOutCoverQty(txtAdvOptionAC3.Text, shortStock) < tradeQty Then
+                ' A cover alone takes shares that cover nothing yet.
+                MsgBox(LangStr(380), MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+            If coverRow >= 0 Then advTo = fgMiniPositions.Item(coverRow, 2)
+
+            value2 = rmOATS.checkStockTransfer(Me.txtAdvOptionAC3.Text, 2, advFrom, advTo, shortStock, Me.txtAdvQty3.Text)
+            fmCfm = frmTransferCfm.getInstance
+            fmCfm.Owner = Me
+            fmCfm.whenThisFormClose = AddressOf notifiedFromTransferCfm
+            fmCfm.initForm(2, Me.txtAdvOptionAC3.Text, acctList(Me.txtAdvOptionAC3.Text).Name, advFrom, advTo, shortStock, Me.txtAdvQty3.Text, value2, Today)
+            fmCfm.Show() : fmCfm.BringToFront()
+        Catch ex As Exception
+            writeErrorLog("frmMain", "cmdAdvSubmit2_Click", ex, "", "", False)
+        End Try
+    End Sub
+
+    Private Sub fgInputLog_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgInputLog.Click
+        ' Outstanding and processing rows can be asked to cancel.
+        With fgInputLog
+            cmdAdvCancel.Enabled = .RowSel >= .Rows.Fixed AndAlso .RowSel < .Rows.Count AndAlso
+                (CStr(.Item(.RowSel, 4)) = LangStr(339) OrElse CStr(.Item(.RowSel, 4)) = LangStr(340))
+        End With
+    End Sub
+
+    Private Sub cmdAdvCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdvCancel.Click
+        Dim refNo As String
+        Try
+            With fgInputLog
+                If .RowSel < .Rows.Fixed OrElse .RowSel >= .Rows.Count Then Exit Sub
+                If CStr(.Item(.RowSel, 4)) = LangStr(340) Then MsgBox(LangStr(363), MsgBoxStyle.Exclamation) : Exit Sub
+                refNo = CStr(.Item(.RowSel, 11))
+            End With
+            If MsgBox(LangStr(351) & refNo & ")", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, LangStr(337)) = MsgBoxResult.Yes Then
+                ' The server refuses one that is no longer outstanding.
+                If Not rmOATS.CancelStockTransfer(refNo, LoginAcct) Then MsgBox(LangStr(363), MsgBoxStyle.Exclamation)
+                cmdAdvCancel.Enabled = False
+                fgInputLogRef()
+            End If
+        Catch ex As Exception
+            writeErrorLog("frmMain", "cmdAdvCancel_Click", ex, "", "", False)
+        End Try
     End Sub
 
 #End Region

@@ -67,8 +67,13 @@ Module modGlobal
     Public passOCWarn As Boolean
     Public SkipDisOC As Boolean
     Public MaxDContract As Integer
-    Public maxContractLimit As Integer
     Public contractLimitMgn As Integer
+    ''' <summary>The most the Settings tab may set MaxDContract to: the contractLimitMgn that initGloBalVal sets.</summary>
+    Public ReadOnly Property maxContractLimit As Integer
+        Get
+            Return contractLimitMgn
+        End Get
+    End Property
     Public MM As Double = 1
     Public IM As Double = 1
     Public NotionalValue As New NotionalVal
