@@ -181,7 +181,13 @@ Public Class StoredTests
         UI.Answer = DialogResult.Yes
         Assert.Equal({LangStr(351) & "1)"}, Press(m.cmdAdvCancel))
         UI.Answer = DialogResult.OK
-        UI.Run(Sub() Assert.Equal(LangStr(341), m.fgInputLog(1, 4)))
+        UI.Run(Sub()
+                   Assert.Equal(LangStr(341), m.fgInputLog(1, 4))
+                   m.txtAdvFilterAC.Text = "I2223"
+                   m.chkAdvFilterAC.Checked = True
+                   Assert.Equal(1, m.fgInputLog.Rows.Count)
+                   m.chkAdvFilterAC.Checked = False
+               End Sub)
 
         ' Entered for today; the next day they are past their cut-off: carried out, or refused when the
         ' shares are not there.
