@@ -37,6 +37,9 @@ Public Class OrderSession
                    fMsg.Hide()
                End Sub)
         UI.Answer = DialogResult.OK
+        ' The next test's session starts as a fresh program's would.
+        isFormClosing = False
+        BCMsg.Clear()
         File.Delete(Path.Combine(Application.StartupPath, "config.txt"))
         tradeContracts = New clsContract
         tradeStock = New clsStock
