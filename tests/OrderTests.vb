@@ -242,6 +242,32 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub ApprovalOpensFromTheNeedMyApprovalTabWithTheAccountsFiguresAndNotes()
+        ' Seen as a supervisor sees it, I2224's order waits for approval.
+        IsSupervisor = True
+        Dim no As String = Nothing
+        Try
+            no = Place("DRT380.00M7", "7.25", "2", "I2224", approveList)
+            Dim available = Split(rmOATS.getMarginBalance("I2224"), ",")(1)
+            UI.Run(Sub()
+                       m.sstOrder.SelectedIndex = 2
+                       Press(m.fgONMA, RowOf(m.fgONMA, 10, no))
+                       m.cmdOFunc.PerformClick()
+                       Dim f = Open(Of frmApproval)()
+                       Assert.Equal(no, CStr(f.fgOrder(0, 1)))
+                       Assert.Equal(Format(CDbl(available), "#,##0.00"), CStr(f.fgEquity(8, 1)))
+                       Assert.Equal("Client on leave until Friday: orders by phone only." & vbCrLf & "Approve up to 10 contracts a day.", f.txtNote.Text)
+                       f.Close()
+                       m.sstOrder.SelectedIndex = 0
+                   End Sub)
+        Finally
+            IsSupervisor = False
+            If no IsNot Nothing Then rmOATS.ReduceOrder(CLng(no), 2, LoginAcct)
+        End Try
+        Assert.True(UI.WaitFor(Function() Not approveList.ContainsKey(no)))
+    End Sub
+
+    <Fact>
     Public Sub RecoverReloadsTheListsAndPrintOpensThemForPrinting()
         Dim no = Place("DRT380.00M7", "7.10", "1", "I2222")
         UI.Run(Sub()
