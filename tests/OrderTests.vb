@@ -165,7 +165,7 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub SellToOpenACoveredPutWarnsOfNotionalValueAndMarginThenShowsTheCover()
+    Public Sub SellToOpenACoveredPutWarnsOfNotionalValueAndMarginShowsTheCoverAndIsNotSentInMaintenance()
         UI.Answer = DialogResult.No
         Dim warned = Enter(False, "DRT380.00M7", "7.90", "100", "I2223", True, coverPut:=True)
         UI.Answer = DialogResult.Yes
@@ -181,8 +181,15 @@ Public Class OrderTests
         UI.Run(Sub()
                    Dim c = Open(Of frmOrderCfmSmall)()
                    Assert.Equal({"Y", "3,800,000.00", "79,000.00"}, {c.lblCoverPut.Text, c.lblMargin.Text, c.lblPremium.Text})
-                   c.cmdCancel.PerformClick()
                End Sub)
+
+        ' In a maintenance period the confirmed order is not sent.
+        Dim maintenance = Path.Combine(s.Data.Folder, "maintenance.txt")
+        File.WriteAllText(maintenance, "00:00-23:59:59" & vbLf)
+        Dim sent = s.Data.Accounts("I2223").Orders.Count
+        Assert.Equal({"Maintenance Period!"}, UI.MessagesDuring(Sub() Open(Of frmOrderCfmSmall)().cmdConfirm.PerformClick()))
+        File.Delete(maintenance)
+        Assert.Equal(sent, s.Data.Accounts("I2223").Orders.Count)
     End Sub
 
     <Fact>
