@@ -321,7 +321,7 @@ Partial Public Class frmMain
         Return ""
     End Function
 
-    Private Sub cmdMDMDDft_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDDft_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMDMDDft.Click
         showMDataByDefault()
         ' ExtendSession runs through BeginInvoke, so this click does not wait for it.
         Dim d As New _ExtendSession(AddressOf Me.ExtendSession)

@@ -183,5 +183,52 @@ Partial Public Class frmMain
 
   End Sub
 
+  Private Sub chkDT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDT.CheckedChanged
+    fgMDAVRef()
+  End Sub
+
+  ''' <summary>
+  ''' Loads the position's contract into order entry, as a click on an order row does; with the
+  ''' closable-quantity setting on, the quantity is what can be closed: the long quantity (column
+  ''' 16) of a long position, the short quantity (column 17) of a short one.
+  ''' </summary>
+  Private Sub fgMDAV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgMDAV.Click
+    Try
+      If fgMDAV.RowSel < fgMDAV.Rows.Fixed Or fgMDAV.RowSel >= fgMDAV.Rows.Count Then Exit Sub
+      Dim op_code As String = CType(fgMDAV(fgMDAV.RowSel, fgMDAVColOrder(1)), String)
+      If Not showContract(op_code) Then
+        txt5BAID.Text = ViewingOption
+        txtEOID.Text = ViewingOption
+      Else
+        txt5BAID.Text = op_code
+        txtEOID.Text = op_code
+      End If
+
+      txtEOPrice.Text = "0"
+      If SetQty Then
+        txtEOQty.Text = CStr(IIf(CLng(fgMDAV(fgMDAV.RowSel, fgMDAVColOrder(6))) < 0, fgMDAV(fgMDAV.RowSel, 17), fgMDAV(fgMDAV.RowSel, 16)))
+      Else
+        txtEOQty.Text = CStr(DefQty)
+      End If
+      SetOpenCloseEmpty()
+      chkCvPut.Checked = False
+      chkAdvisory.Checked = False
+    Catch ex As Exception
+      writeErrorLog("frmMain", "fgMDAV_Click", ex, "", "", False)
+    End Try
+  End Sub
+
+  Private Sub cmdMDAVPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDAVPrint.Click
+    Try
+      Dim fPrint As frmPrint = frmPrint.getInstance
+      fPrint.Owner = Me
+      fPrint.initForm(fgMDAV, LangStr(291))
+      fPrint.BringToFront()
+      fPrint.Show()
+    Catch ex As Exception
+      writeErrorLog("frmMain", "cmdMDAVPrint_Click", ex, "", "", False)
+    End Try
+  End Sub
+
 
 End Class

@@ -178,7 +178,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cmdMDMDStUsr_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdMDMDStUsr_Click(sender As System.Object, e As System.EventArgs) Handles cmdMDMDStUsr.Click
         Dim fu As frmUserDefineCon = frmUserDefineCon.getInstance()
 
         fu.Owner = Me

@@ -344,7 +344,7 @@ Partial Public Class frmMain
 
 #Region "div date "
 
-    Private Sub cmdMDMDDivDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDDivDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDDivDate.Click
 
 
         ' One shared instance is reused. TopMost is set after showing it, so it stays above the
@@ -401,26 +401,26 @@ Partial Public Class frmMain
     Private Sub showMDdata(ByVal combinationID As Integer)
 
     End Sub
-    Private Sub cmdMDMDUsr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDUsr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDUsr.Click
         showMDdataByID(0)
         ' Session extension runs asynchronously so the click does not wait on it.
         Dim handler As New _ExtendSession(AddressOf ExtendSession)
         handler.BeginInvoke(Nothing, Nothing)
     End Sub
 
-    Private Sub cmdMDMDUs2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDUs2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDUs2.Click
         showMDdataByID(1)
         Dim handler As New _ExtendSession(AddressOf ExtendSession)
         handler.BeginInvoke(Nothing, Nothing)
     End Sub
 
-    Private Sub cmdMDMDUs3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDUs3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDUs3.Click
         showMDdataByID(2)
         Dim handler As New _ExtendSession(AddressOf ExtendSession)
         handler.BeginInvoke(Nothing, Nothing)
     End Sub
 
-    Private Sub cmdMDMDStUs2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDStUs2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDStUs2.Click
         Dim tmp As frmUserDefineCon = frmUserDefineCon.getInstance()
         tmp.Owner = Me
 
@@ -441,7 +441,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub cmdMDMDStUs3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMDMDStUs3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMDMDStUs3.Click
 
         Dim tmp As frmUserDefineCon = frmUserDefineCon.getInstance()
         tmp.Owner = Me

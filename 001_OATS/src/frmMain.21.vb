@@ -384,6 +384,51 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Bid columns red, ask columns blue, the series column grey; the chosen side of the chosen row
+    ''' (selectrow, selectrowside) in khaki; in the "In-the-money" mode each side's cells blue when
+    ''' the option is in the money against the stock's nominal price and green when it is not.
+    ''' </summary>
+    Private Sub fgMDPGrid_OwnerDrawCell(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.OwnerDrawCellEventArgs) Handles fgMDPGrid.OwnerDrawCell
+        Try
+            Dim gh As C1.Win.C1FlexGrid.C1FlexGrid = CType(sender, C1.Win.C1FlexGrid.C1FlexGrid)
+            If gh.Rows.Fixed > e.Row Then Exit Sub
+            If e.Col = 6 Then
+                e.Style = gh.Styles("Contract")
+                Exit Sub
+            End If
+
+            ' Columns left of 6 are the call's, right of it the put's.
+            Dim side As Integer = IIf(e.Col < 6, 0, 1)
+            Dim kind As String = "Other"
+            Select Case e.Col
+                Case 2, 3, 7, 8
+                    kind = "Bid"
+                Case 4, 5, 9, 10
+                    kind = "Ask"
+            End Select
+
+            Dim rowKind As String = ""
+            If e.Row = selectrow AndAlso side = selectrowside Then
+                rowKind = "CRow"
+            ElseIf cboPrRiskSel.SelectedIndex = 2 AndAlso Not IsNothing(gh.Item(e.Row, 13)) Then
+                Dim stock As clsStock.stock = tradeStock.getCodeItem(gh.Item(e.Row, 15))
+                Dim series As String = gh.Item(e.Row, 13)
+                Dim strike As Double = CDbl(series.Substring(3, series.Length - 5))
+                If Not IsNothing(stock) AndAlso stock.NomiPrc > 0 Then
+                    If (side = 0 AndAlso strike < stock.NomiPrc) OrElse (side = 1 AndAlso strike > stock.NomiPrc) Then
+                        rowKind = "InMoneyRow"
+                    Else
+                        rowKind = "OutMoneyRow"
+                    End If
+                End If
+            End If
+            e.Style = gh.Styles(rowKind & kind)
+        Catch ex As Exception
+            writeErrorLog("frmMain", "fgMDPGrid_OwnerDrawCell", ex, "", "", False)
+        End Try
+    End Sub
+
     Public Sub fgMDPStockRefreshbyTimer()
         Try
 

@@ -512,7 +512,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub cmdMonthCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMonthCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMonthCode.Click, cmdMDMonTab.Click
         Dim myForm As frmMonthCode
 
         myForm = frmMonthCode.getInstance

@@ -158,6 +158,45 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    Private Sub cboMDSC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMDSC.SelectedIndexChanged
+        Try
+            ' The months of the new stock; choosing the first one rebuilds the strikes and the chain.
+            cboOptSelAdd(cboMDSC.SelectedIndex)
+        Catch ex As Exception
+            writeErrorLog("frmMain", "cboMDSC_SelectedIndexChanged", ex, "", "", False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Keys typed less than a second apart make one prefix of a stock number or option code, and
+    ''' the first stock that starts with it is chosen. While typing goes on the chain is not
+    ''' reloaded (cboCenPrice_SelectedIndexChanged reads isStopChange and gkeyTime); Enter shows it.
+    ''' </summary>
+    Private Sub cboMDSC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboMDSC.KeyPress
+        Static typed As String = ""
+        Try
+            If e.KeyChar = ControlChars.Cr Then
+                isStopChange = False
+                showMDataByCombo()
+            ElseIf Char.IsLetterOrDigit(e.KeyChar) Then
+                e.Handled = True
+                If DateDiff(DateInterval.Second, gkeyTime, Now) >= 1 Then typed = ""
+                typed &= Char.ToUpper(e.KeyChar)
+                gkeyTime = Now
+                isStopChange = True
+                For i As Integer = 0 To cboMDSC.Items.Count - 1
+                    Dim row As DataRowView = cboMDSC.Items.Item(i)
+                    If CStr(row(0)).StartsWith(typed) OrElse CStr(row(1)).StartsWith(typed) Then
+                        If cboMDSC.SelectedIndex <> i Then cboMDSC.SelectedIndex = i
+                        Exit For
+                    End If
+                Next
+            End If
+        Catch ex As Exception
+            writeErrorLog("frmMain", "cboMDSC_KeyPress", ex, "", "", False)
+        End Try
+    End Sub
+
     Private Sub cboOptSel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOptSel.SelectedIndexChanged
         Try
             ' Rebuilding the centre-price list is followed by selecting its third entry. The inner
