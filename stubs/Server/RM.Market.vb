@@ -1,11 +1,6 @@
 ' Stands in for the RM web methods of the market-data and positions jobs (Mkt Data and P/L tabs of
-' OATS's frmMain): stock snapshots, the user-defined chain lists, positions and P/L, balances and the
+' OATS's frmMain): stock snapshots, positions and P/L, balances and the
 ' margin-call report, computed from the order book's fills (Model.Orders.vb).
-
-Partial Public Class User
-    ''' <summary>The user's three contract groups as SetDefinedGroup last sent them (kept for the server's life).</summary>
-    Public DefinedGroups As String = ""
-End Class
 
 Partial Public Class ServerData
     ''' <summary>The value of the account's shares (holdings.txt) at a price field of stocks.txt (P5 nominal, P6 previous close).</summary>
@@ -31,21 +26,6 @@ Partial Public Class RM
         Dim r = Data.Tables("stocks").Find(CStr(StockCode))
         If r Is Nothing Then Return ""
         Return String.Join(Sep, r("P5"), r("P6"), r("P32"), r("P33"), r("P14"))
-    End Function
-
-    ''' <summary>The signed-in user's contract groups: groups split by "~%~", the "call / put" entries of a group by "~:~".</summary>
-    Public Function GetDefinedGroup(ByVal accode As String) As String
-        Dim u = LoginUser
-        If u Is Nothing OrElse Not u.ID.Equals(accode, StringComparison.OrdinalIgnoreCase) Then Return ""
-        Return u.DefinedGroups
-    End Function
-
-    ''' <summary>Keeps the signed-in user's contract groups (format of GetDefinedGroup): "T", or "F" for another user.</summary>
-    Public Function SetDefinedGroup(ByVal list As String, ByVal accode As String) As String
-        Dim u = LoginUser
-        If u Is Nothing OrElse Not u.ID.Equals(accode, StringComparison.OrdinalIgnoreCase) Then Return "F"
-        u.DefinedGroups = If(list, "")
-        Return "T"
     End Function
 
     ''' <summary>
