@@ -418,7 +418,7 @@ quit:
                 cboOptSel.Items.Clear()
                 cmdMDShow.Enabled = False
                 ' This stops cboCenPriceSelAdd from building strikes while the months are
-                ' refilled. It is reset at the end.
+                ' refilled.
                 isComboRefresh = True
             Catch ex As Exception
                 writeErrorLog("frmMain", "cboOptSelAdd", ex, "initalize combobox", "", False)
@@ -465,6 +465,8 @@ quit:
                 cboOptSel.Items.Add(LangStr(21 + getMonthIndexFromCode(s.Chars(0))) + " " + getYearFromTMY(s.Chars(1)))
             Next
 
+            ' Reset before the first month is chosen, so that choosing it builds the strikes.
+            isComboRefresh = False
             If cboOptSel.Items.Count > 0 Then
                 cboOptSel.SelectedIndex = 0
 
@@ -473,7 +475,6 @@ quit:
             Else
                 cmdMDShow.Enabled = False
             End If
-            isComboRefresh = False
 
         Catch ex As Exception
             writeErrorLog("frmMain", "cboOptSelAdd", ex, "", "", False)

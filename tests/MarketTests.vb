@@ -1,0 +1,153 @@
+Imports System.Reflection
+Imports C1.Win.C1FlexGrid
+
+''' <summary>
+''' The Mkt Data, P/L, Chart and News jobs of frmMain against the server stand-in: the option chain and
+''' its display modes, the chosen option's quotes, the chain lists and the tab's dialogs, positions,
+''' balances and the margin-call report; then the P/L, volatility and yield rules they rest on.
+''' </summary>
+Public Class MarketTests
+    Implements IDisposable
+
+    Private ReadOnly s As Server.TradingServer
+    Private m As OATS.frmMain
+
+    Public Sub New()
+        s = StartServer()
+        OATS.modSetting.languageChosen = 0
+        OATS.InitLangStr()
+        OATS.rmOATS = New OATS.WebServ.RM With {.Url = "http://127.0.0.1:" & s.Port & "/RM_OATS/RM.asmx", .CookieContainer = New Net.CookieContainer}
+        OATS.LoginAcct = "DEMO"
+        OATS.LoginPwd = "demo123"
+        Assert.EndsWith("P", OATS.rmOATS.CheckLogin_2FA("DEMO", "demo123", "PC"))
+        OATS.acctList.Clear()
+        For Each a In s.Data.Users("DEMO").Accounts
+            OATS.acctList(a.Code) = New OATS.clsAccount(a.Code, "A", "F", a.Row("name"), a.Row("ae"), CDbl(a.Row("balance")), a.Row("mobile"), a.Row("hedged"))
+        Next
+        OATS.tradeStock = New OATS.clsStock
+        OATS.tradeContracts = New OATS.clsContract
+        Dim noDividend As Date
+        For Each r In s.Data.Tables("stocks").Rows
+            OATS.tradeStock.addStock(CLng(r("number")), r("name"), r("optcode"), Val(r("P6")), CInt(r("P15")), noDividend, r("corpaction") = "1")
+        Next
+        For Each r In s.Data.Tables("contracts").Rows
+            OATS.tradeContracts.addContract(r("contract"), Val(r("settle")), 0, 0, 0, 0)
+        Next
+        m = UI.Run(Function()
+                       Dim f As New OATS.frmMain
+                       f.setText()
+                       f.initMDPGrid()
+                       f.initMDPStock()
+                       f.initPrice()
+                       f.initYieldBA()
+                       f.initfgMDAV()
+                       f.initfgMDEqt2()
+                       f.initfgMDPL2()
+                       f.cboPrRiskSelAdd()
+                       f.cboMDSCAdd()
+                       f.Show()
+                       Return f
+                   End Function)
+        OATS.hkfePMP = New OATS.PMPmgr()
+        AddHandler OATS.hkfePMP.OnMsgReceived, AddressOf m.updateFid
+        OATS.idxConnID = OATS.hkfePMP.StartConnect("127.0.0.1:" & s.Feed.Port, False, True)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub() m.Dispose())
+        OATS.hkfePMP.StopPMP()
+        OATS.hkfePMP.Dispose()
+        s.Stop()
+        Directory.Delete(s.Data.Folder, True)
+    End Sub
+
+    ''' <summary>Runs a form's event handler as its control's event would.</summary>
+    Private Shared Sub Raise(f As Object, handler As String, Optional e As EventArgs = Nothing)
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, If(e, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>One tick of frmMain's refresh timer.</summary>
+    Private Sub Tick()
+        GetType(OATS.frmMain).GetMethod("timerRefresh_Elapsed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {Nothing, Nothing})
+    End Sub
+
+    ''' <summary>Clicks a grid's cell with the mouse: moves there, presses, releases, clicks.</summary>
+    Private Shared Sub ClickCell(g As C1FlexGrid, row As Integer, col As Integer)
+        Dim x = Enumerable.Range(0, col).Sum(Function(c) g.Cols(c).Width) + 2
+        Dim y = Enumerable.Range(0, row).Sum(Function(r) g.Rows(r).Height) + 2
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        For Each name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {e})
+        Next
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The style each cell is drawn with, as OwnerDrawCell leaves it.</summary>
+    Private Shared Function DrawnStyles(g As C1FlexGrid) As Dictionary(Of Point, CellStyle)
+        Dim styles As New Dictionary(Of Point, CellStyle)
+        Dim record = Sub(sender As Object, e As OwnerDrawCellEventArgs) styles(New Point(e.Col, e.Row)) = e.Style
+        AddHandler g.OwnerDrawCell, record
+        Using b As New Bitmap(g.Width, g.Height)
+            g.DrawToBitmap(b, New Rectangle(0, 0, g.Width, g.Height))
+        End Using
+        RemoveHandler g.OwnerDrawCell, record
+        Return styles
+    End Function
+
+    Private Function Rows(col As Integer) As String()
+        Return UI.Run(Function() Enumerable.Range(2, m.fgMDPGrid.Rows.Count - 2).Select(Function(r) CStr(m.fgMDPGrid(r, col))).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub ChoosingStockAndMonthFillsTheChainWithTheFeedsPricesInTheModesColours()
+        ' DRT by the mouse: its one month (January), the strikes around the previous close, the chain.
+        UI.Run(Sub() m.cboMDSC.SelectedIndex = OATS.tradeStock.sList.IndexOf(OATS.tradeStock.getCodeItem("DRT")))
+        Assert.Equal({"JAN 2027"}, UI.Run(Function() m.cboOptSel.Items.Cast(Of String).ToArray()))
+        Assert.Equal(9, Rows(13).Length)
+        ' HBK by typing its code: the chain waits for Enter.
+        UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs("h"c)}))
+        Assert.Equal({"FEB 2027", "DRT340.00A7"}, UI.Run(Function() {CStr(m.cboOptSel.Items(0)), CStr(m.fgMDPGrid(2, 13))}))
+        UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs(ControlChars.Cr)}))
+        Assert.Equal({"HBK55.00B7", "HBK57.50B7", "HBK60.00B7", "HBK62.50B7", "HBK65.00B7", "HBK67.50B7"}, Rows(13))
+        Assert.Equal("HBK60.00N7", Rows(14)(2))
+        Assert.Equal("Harbour Bank (HBK)", UI.Run(Function() m.lblMDStockName.Text))
+
+        ' The feed's prices reach the chain on the timer.
+        Assert.True(UI.WaitFor(Function()
+                                   Tick()
+                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13"
+                               End Function))
+        Assert.Equal({"2.13", "2.15", "0.56", "0.58"}, UI.Run(Function() {3, 4, 8, 9}.Select(Function(c) CStr(m.fgMDPGrid(4, c))).ToArray()))
+
+        ' Price mode: bids red, asks blue; in-the-money mode: against the stock's nominal 61.25.
+        UI.Run(Sub()
+                   Dim st = DrawnStyles(m.fgMDPGrid)
+                   Assert.Same(m.fgMDPGrid.Styles("Bid"), st(New Point(3, 2)))
+                   Assert.Same(m.fgMDPGrid.Styles("Ask"), st(New Point(9, 2)))
+                   Assert.Same(m.fgMDPGrid.Styles("Contract"), st(New Point(6, 2)))
+                   m.cboPrRiskSel.SelectedIndex = 2
+                   st = DrawnStyles(m.fgMDPGrid)
+                   Assert.Same(m.fgMDPGrid.Styles("InMoneyRowBid"), st(New Point(3, 4)))
+                   Assert.Same(m.fgMDPGrid.Styles("OutMoneyRowBid"), st(New Point(8, 4)))
+                   Assert.Same(m.fgMDPGrid.Styles("OutMoneyRowAsk"), st(New Point(4, 5)))
+                   Assert.Same(m.fgMDPGrid.Styles("InMoneyRowOther"), st(New Point(11, 5)))
+               End Sub)
+
+        ' The put's bid of the 60 strike: the option, its price, its quotes; its side of the row marked.
+        UI.Run(Sub() ClickCell(m.fgMDPGrid, 4, 8))
+        UI.Run(Sub()
+                   Assert.Equal({"HBK60.00N7", "HBK60.00N7", "0.56"}, {m.ViewingOption, m.txtEOID.Text, m.txtEOPrice.Text})
+                   Dim st = DrawnStyles(m.fgMDPGrid)
+                   Assert.Same(m.fgMDPGrid.Styles("CRowBid"), st(New Point(8, 4)))
+                   Assert.Same(m.fgMDPGrid.Styles("InMoneyRowBid"), st(New Point(3, 4)))
+               End Sub)
+        Assert.True(UI.WaitFor(Function() CStr(m.fg5BA(1, 4)) = "0.56"))
+        Dim days = (New Date(2027, 2, 25) - Today).Days
+        UI.Run(Sub()
+                   Assert.Equal({"0.52", "0.56", "0.58", "0.62"}, {m.fg5BA(1, 0), m.fg5BA(1, 4), m.fg5BA(1, 5), m.fg5BA(1, 9)})
+                   Assert.Equal({"0.67", "0.57"}, {m.fgPrice(1, 0), m.fgPrice(1, 4)})
+                   Assert.Equal(Format(100 * 0.56 / (60 - 0.56) * 365 / days, "#0.0") & "%", m.fgYieldBA(0, 0))
+                   Assert.Equal({"5", "61.25", "60.90"}, {CStr(m.fgMDPStock(1, 0)), m.fgMDPStock(1, 1), m.fgMDPStock(1, 3)})
+               End Sub)
+    End Sub
+End Class
