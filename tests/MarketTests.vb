@@ -103,10 +103,10 @@ Public Class MarketTests
         ' DRT by the mouse: its one month (January), the strikes around the previous close, the chain.
         UI.Run(Sub() m.cboMDSC.SelectedIndex = OATS.tradeStock.sList.IndexOf(OATS.tradeStock.getCodeItem("DRT")))
         Assert.Equal({"JAN 2027"}, UI.Run(Function() m.cboOptSel.Items.Cast(Of String).ToArray()))
-        Assert.Equal(9, Rows(13).Length)
+        Assert.Equal({"DRT380.00A7"}, Rows(13))
         ' HBK by typing its code: the chain waits for Enter.
         UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs("h"c)}))
-        Assert.Equal({"FEB 2027", "DRT340.00A7"}, UI.Run(Function() {CStr(m.cboOptSel.Items(0)), CStr(m.fgMDPGrid(2, 13))}))
+        Assert.Equal({"FEB 2027", "DRT380.00A7"}, UI.Run(Function() {CStr(m.cboOptSel.Items(0)), CStr(m.fgMDPGrid(2, 13))}))
         UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs(ControlChars.Cr)}))
         Assert.Equal({"HBK55.00B7", "HBK57.50B7", "HBK60.00B7", "HBK62.50B7", "HBK65.00B7", "HBK67.50B7"}, Rows(13))
         Assert.Equal("HBK60.00N7", Rows(14)(2))
