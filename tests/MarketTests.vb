@@ -59,6 +59,9 @@ Public Class MarketTests
         OATS.hkfePMP.Dispose()
         s.Stop()
         Directory.Delete(s.Data.Folder, True)
+        ' The other tests' sessions have stocks and contracts of their own.
+        OATS.tradeStock = New OATS.clsStock
+        OATS.tradeContracts = New OATS.clsContract
     End Sub
 
     ''' <summary>Runs a form's event handler as its control's event would.</summary>
