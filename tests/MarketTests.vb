@@ -69,6 +69,15 @@ Public Class MarketTests
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Clicks a control: its Click event, as the mouse raises it.</summary>
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).SingleOrDefault()
+    End Function
+
     ''' <summary>One tick of frmMain's refresh timer.</summary>
     Private Sub Tick()
         GetType(OATS.frmMain).GetMethod("timerRefresh_Elapsed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, {Nothing, Nothing})
@@ -152,5 +161,102 @@ Public Class MarketTests
                    Assert.Equal(Format(100 * 0.56 / (60 - 0.56) * 365 / days, "#0.0") & "%", m.fgYieldBA(0, 0))
                    Assert.Equal({"5", "61.25", "60.90"}, {CStr(m.fgMDPStock(1, 0)), m.fgMDPStock(1, 1), m.fgMDPStock(1, 3)})
                End Sub)
+    End Sub
+
+    ''' <summary>fgMDAV's column of each header (the user may have moved them).</summary>
+    Private Function ColOrder() As ArrayList
+        Return GetType(OATS.frmMain).GetField("fgMDAVColOrder", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m)
+    End Function
+
+    ''' <summary>A position row of fgMDAV by its contract: the columns' texts in header order.</summary>
+    Private Function Position(contract As String) As String()
+        Return UI.Run(Function()
+                          Dim order = ColOrder()
+                          Dim row = Enumerable.Range(1, m.fgMDAV.Rows.Count - 1).FirstOrDefault(Function(r) CStr(m.fgMDAV(r, order(1))) = contract)
+                          If row = 0 Then Return Nothing
+                          Return Enumerable.Range(0, 16).Select(Function(c) CStr(m.fgMDAV(row, order(c)))).ToArray()
+                      End Function)
+    End Function
+
+    <Fact>
+    Public Sub PLTabShowsThePositionsAndBalanceThatTheFillsMadeAndNothingForAnAccountWithout()
+        ' Today: 3 HBK 62.50 calls bought at the ask 0.85, 2 HBK 65.00 calls sold at the bid 0.25 (a lot is 400 shares).
+        Assert.True(OATS.wInputOrder("I2222", "HBK62.50B7", 1, 0.85, 3, "AE01", 1, "DEMO", "demo123", 1, False, 0))
+        Assert.True(OATS.wInputOrder("I2222", "HBK65.00B7", 0, 0.25, 2, "AE01", 1, "DEMO", "demo123", 1, False, 0))
+        Assert.True(UI.WaitFor(Function() s.Data.Accounts("I2222").Fills.Count = 2))
+        UI.Run(Sub()
+                   m.cboMDAVAcct.Text = "I2222"
+                   Click(m.cmdMDAVCng)
+               End Sub)
+        Assert.True(UI.WaitFor(Function() Position("HBK62.50B7") IsNot Nothing))
+        ' Stock, contract, month, C/P, bought, sold, net, last, settlement, long value, short value, margin, covered, average buy, average sell, P/L.
+        Assert.Equal({"5", "HBK62.50B7", "2027-02", OATS.LangStr(106), "3", "0", "3", "0.84", "0.72", "1,008.00", "", "0.00", "0", "0.85", "0.00", "-12.00"}, Position("HBK62.50B7"))
+        Assert.Equal({"0", "2", "-2", "", "-208.00"}, Position("HBK65.00B7").Skip(4).Take(3).Concat(Position("HBK65.00B7").Skip(9).Take(2)))
+        ' Brought forward: 5 short DRT 380 calls, 2 of them covered.
+        Assert.Equal({"0", "5", "-5", "2"}, Position("DRT380.00A7").Skip(4).Take(3).Concat({Position("DRT380.00A7")(12)}))
+        UI.Run(Sub()
+                   ' Cash DR/CR: 200 received less 1,020 paid; the balance brought forward.
+                   Assert.Equal({"-820.00", "500,000.00"}, {m.fgMDEqt2(1, 1), m.fgMDEqt2(1, 2)})
+
+                   ' Day trades only.
+                   m.chkDT.Checked = True
+                   Assert.Equal({"HBK62.50B7", "HBK65.00B7"}, Enumerable.Range(1, m.fgMDAV.Rows.Count - 1).Select(Function(r) CStr(m.fgMDAV(r, ColOrder()(1)))))
+
+                   ' A position's row: its contract, and with closable-quantity fill on, what can be closed.
+                   OATS.SetQty = True
+                   ClickCell(m.fgMDAV, 2, 1)
+                   Assert.Equal({"HBK65.00B7", "HBK65.00B7", "2"}, {m.txt5BAID.Text, m.txtEOID.Text, m.txtEOQty.Text})
+                   ClickCell(m.fgMDAV, 1, 1)
+                   Assert.Equal("3", m.txtEOQty.Text)
+
+                   Click(m.cmdMDAVPrint)
+                   Dim p = Open(Of OATS.frmPrint)()
+                   Assert.Same(m.fgMDAV, p.fg)
+                   Assert.Equal(OATS.LangStr(291), p.docTitle)
+                   p.Close()
+                   m.chkDT.Checked = False
+               End Sub)
+
+        ' An account with no position: an empty list and no message.
+        Assert.Empty(UI.MessagesDuring(Sub()
+                                           m.cboMDAVAcct.Text = "I2224"
+                                           Click(m.cmdMDAVCng)
+                                       End Sub))
+        Assert.True(UI.WaitFor(Function() m.fgMDAV.Rows.Count = 1 AndAlso m.fgMDEqt2(1, 2) = "300,000.00"))
+    End Sub
+
+    <Fact>
+    Public Sub MarginCallReportListsTheAccountsFiguresFiltersThemAndExportsThem()
+        UI.Run(Sub() Click(m.cmdRTMarRpt))
+        UI.Run(Sub()
+                   Dim r = Open(Of OATS.frmMarginCallRpt)()
+                   Dim items = r.lvMarginCall.Items.Cast(Of ListViewItem).ToList()
+                   Assert.Equal({"I2222", "I2223", "I2224"}, items.Select(Function(i) i.Text))
+                   ' Account, AE, name, cash, equity, stock value, IM, MM, available, TCash/MM, remark.
+                   Dim demo = items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text).ToArray()
+                   Assert.Equal({"I2222", "AE01", "Chan Tai Man", "500000"}, demo.Take(4))
+                   Assert.Equal(Math.Round(CDec(demo(3)) / CDec(demo(7)), 3), CDec(demo(9)))
+                   Assert.Equal({"0", "0", "300000", "0.000", ""}, items(2).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(6).Select(Function(i) i.Text))
+                   r.equityTb.Text = "400000"
+                   r.eqCb.Checked = True
+                   Assert.Equal({"I2223", "I2224"}, r.lvMarginCall.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+               End Sub)
+        UI.OnDialog = Sub(d)
+                          d.BeginInvoke(Sub()
+                                            Dim all = New List(Of Control)
+                                            Dim walk As Action(Of Control) = Sub(c)
+                                                                                all.Add(c)
+                                                                                For Each x As Control In c.Controls
+                                                                                    walk(x)
+                                                                                Next
+                                                                            End Sub
+                                            walk(d)
+                                            Console.WriteLine(String.Join(" | ", all.Select(Function(c) c.GetType().Name & ":" & c.Text)))
+                                            d.DialogResult = DialogResult.Cancel
+                                        End Sub)
+                      End Sub
+        UI.Run(Sub() Open(Of OATS.frmMarginCallRpt)().exportBtn.PerformClick())
+        UI.OnDialog = Nothing
+        UI.Run(Sub() Open(Of OATS.frmMarginCallRpt)().Close())
     End Sub
 End Class
