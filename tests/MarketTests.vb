@@ -12,51 +12,34 @@ Public Class MarketTests
     Private ReadOnly s As Server.TradingServer
     Private m As OATS.frmMain
 
+    ''' <summary>DEMO logged in through the login form, the agreement and the messages: the main window.</summary>
     Public Sub New()
         s = StartServer()
+        File.WriteAllText(Path.Combine(Application.StartupPath, "config.txt"), "GUIDANCE_ADDRESS=http://127.0.0.1:" & s.Port & "/ats/oatsip.asp" & vbLf)
         OATS.modSetting.languageChosen = 0
         OATS.InitLangStr()
-        OATS.rmOATS = New OATS.WebServ.RM With {.Url = "http://127.0.0.1:" & s.Port & "/RM_OATS/RM.asmx", .CookieContainer = New Net.CookieContainer}
-        OATS.LoginAcct = "DEMO"
-        OATS.LoginPwd = "demo123"
-        Assert.EndsWith("P", OATS.rmOATS.CheckLogin_2FA("DEMO", "demo123", "PC"))
-        OATS.acctList.Clear()
-        For Each a In s.Data.Users("DEMO").Accounts
-            OATS.acctList(a.Code) = New OATS.clsAccount(a.Code, "A", "F", a.Row("name"), a.Row("ae"), CDbl(a.Row("balance")), a.Row("mobile"), a.Row("hedged"))
-        Next
         OATS.tradeStock = New OATS.clsStock
         OATS.tradeContracts = New OATS.clsContract
-        Dim noDividend As Date
-        For Each r In s.Data.Tables("stocks").Rows
-            OATS.tradeStock.addStock(CLng(r("number")), r("name"), r("optcode"), Val(r("P6")), CInt(r("P15")), noDividend, r("corpaction") = "1")
-        Next
-        For Each r In s.Data.Tables("contracts").Rows
-            OATS.tradeContracts.addContract(r("contract"), Val(r("settle")), 0, 0, 0, 0)
-        Next
-        m = UI.Run(Function()
-                       Dim f As New OATS.frmMain
-                       f.setText()
-                       f.initMDPGrid()
-                       f.initMDPStock()
-                       f.initPrice()
-                       f.initYieldBA()
-                       f.initfgMDAV()
-                       f.initfgMDEqt2()
-                       f.initfgMDPL2()
-                       f.cboPrRiskSelAdd()
-                       f.cboMDSCAdd()
-                       f.Show()
-                       Return f
-                   End Function)
-        OATS.hkfePMP = New OATS.PMPmgr()
-        AddHandler OATS.hkfePMP.OnMsgReceived, AddressOf m.updateFid
-        OATS.idxConnID = OATS.hkfePMP.StartConnect("127.0.0.1:" & s.Feed.Port, False, True)
+        ' As in a fresh program: an earlier test's main window has closed.
+        OATS.isFormClosing = False
+        UI.Run(Sub()
+                   OATS.rmOATS = Nothing
+                   OATS.fLogin.Dispose()
+                   OATS.fLogin.Show()
+                   OATS.fLogin.txtLogin.Text = "DEMO"
+                   OATS.fLogin.txtPwd.Text = "demo123"
+                   OATS.fLogin.cmdLogin.PerformClick()
+                   Application.OpenForms.OfType(Of OATS.frmAgreement).Last(Function(f) f.Visible).cmdAgree.PerformClick()
+                   OATS.fMsg.cmdOK.PerformClick()
+                   OATS.fMsg.Hide()
+               End Sub)
+        m = OATS.fMain
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() m.Dispose())
-        OATS.hkfePMP.StopPMP()
-        OATS.hkfePMP.Dispose()
+        UI.Answer = DialogResult.Yes
+        UI.Run(Sub() m.Close())
+        UI.Answer = DialogResult.OK
         s.Stop()
         Directory.Delete(s.Data.Folder, True)
         ' The other tests' sessions have stocks and contracts of their own.
@@ -184,14 +167,17 @@ Public Class MarketTests
         Assert.True(OATS.wInputOrder("I2222", "HBK62.50B7", 1, 0.85, 3, "AE01", 1, "DEMO", "demo123", 1, False, 0))
         Assert.True(OATS.wInputOrder("I2222", "HBK65.00B7", 0, 0.25, 2, "AE01", 1, "DEMO", "demo123", 1, False, 0))
         Assert.True(UI.WaitFor(Function() s.Data.Accounts("I2222").Fills.Count = 2))
+        ' The market moves: the 62.50 calls trade at 0.95.
+        s.Feed.SetFields("\RealTime\HKFEFeed\HBK62.50B7", New Dictionary(Of String, String) From {{"P11", "0.95"}})
         UI.Run(Sub()
                    m.cboMDAVAcct.Text = "I2222"
                    Click(m.cmdMDAVCng)
                End Sub)
         Assert.True(UI.WaitFor(Function() Position("HBK62.50B7") IsNot Nothing))
         ' Stock, contract, month, C/P, bought, sold, net, last, settlement, long value, short value, margin, covered, average buy, average sell, P/L.
-        Assert.Equal({"5", "HBK62.50B7", "2027-02", OATS.LangStr(106), "3", "0", "3", "0.84", "0.72", "1,008.00", "", "0.00", "0", "0.85", "0.00", "-12.00"}, Position("HBK62.50B7"))
-        Assert.Equal({"0", "2", "-2", "", "-208.00"}, Position("HBK65.00B7").Skip(4).Take(3).Concat(Position("HBK65.00B7").Skip(9).Take(2)))
+        Assert.Equal({"5", "HBK62.50B7", "2027-02", OATS.LangStr(106), "3", "0", "3", "0.95", "0.72", "1,140.00", "", "0.00", "0", "0.850", "0.000", "120.00"}, Position("HBK62.50B7"))
+        ' Short: its value and its margin ((settlement 0.21 + 15% of the close 60.90 less 4.10 out of the money) × 400 a contract).
+        Assert.Equal({"0", "2", "-2", "", "-200.00", "4,196.00"}, Position("HBK65.00B7").Skip(4).Take(3).Concat(Position("HBK65.00B7").Skip(9).Take(3)))
         ' Brought forward: 5 short DRT 380 calls, 2 of them covered.
         Assert.Equal({"0", "5", "-5", "2"}, Position("DRT380.00A7").Skip(4).Take(3).Concat({Position("DRT380.00A7")(12)}))
         UI.Run(Sub()
@@ -241,9 +227,11 @@ Public Class MarketTests
                    r.eqCb.Checked = True
                    Assert.Equal({"I2223", "I2224"}, r.lvMarginCall.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                End Sub)
+        ' Export: the shown rows, quoted, into the file named in the save dialog.
+        Dim csv = Path.Combine(s.Data.Folder, "calls.csv")
         UI.OnDialog = Sub(d)
                           d.BeginInvoke(Sub()
-                                            Dim all = New List(Of Control)
+                                            Dim all As New List(Of Control)
                                             Dim walk As Action(Of Control) = Sub(c)
                                                                                 all.Add(c)
                                                                                 For Each x As Control In c.Controls
@@ -251,12 +239,15 @@ Public Class MarketTests
                                                                                 Next
                                                                             End Sub
                                             walk(d)
-                                            Console.WriteLine(String.Join(" | ", all.Select(Function(c) c.GetType().Name & ":" & c.Text)))
-                                            d.DialogResult = DialogResult.Cancel
+                                            all.Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = csv
+                                            all.OfType(Of Button).First(Function(c) c.Text = "Save").PerformClick()
                                         End Sub)
                       End Sub
         UI.Run(Sub() Open(Of OATS.frmMarginCallRpt)().exportBtn.PerformClick())
         UI.OnDialog = Nothing
+        Dim lines = File.ReadAllLines(csv)
+        Assert.Equal({"""I2223""", """I2224"""}, lines.Select(Function(l) l.Split(","c)(0)))
+        Assert.Equal(11, lines(1).Split(","c).Length)
         UI.Run(Sub() Open(Of OATS.frmMarginCallRpt)().Close())
     End Sub
 End Class

@@ -82,7 +82,7 @@ Public Class StartTests
         Assert.True(acctList("I2223").isHedged)
         Assert.Equal(512.0, tradeContracts.getContractByString("HSI24000.00A7").SettlementPrice)
         Assert.Equal(New Date(2027, 2, 25), clsContract.findExpiredDate("HBK60.00B7"))
-        Assert.Equal({"HSI24000.00A7", "HSI24000.00M7", "DRT380.00A7", "DRT380.00M7"}, defaultContract.Cast(Of String))
+        Assert.Equal({"HSI24000.00A7", "HSI24000.00M7", "DRT380.00A7", "DRT380.00M7", "HBK60.00B7", "HBK60.00N7"}, defaultContract.Cast(Of String).Take(6))
         Assert.True(isPriceFeed And EnableSMS And Not IsSupervisor)
         Assert.Equal(100, MaxDContract)
         Assert.Equal(1.25, IM)
