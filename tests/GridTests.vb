@@ -46,7 +46,7 @@ Public Class GridTests
                    Dim owner As New Form
                    Dim f = OATS.frmMonthCode.getInstance()
                    f.Owner = owner
-                   UI.Load(f)
+                   f.Show()
                    Dim g = f.fgMonthCode
                    Assert.Equal({"", L(21), L(22), L(32)}, {Column(g, 0)(0), Column(g, 0)(1), Column(g, 0)(2), Column(g, 0)(12)})
                    Assert.Equal({L(19), "A", "B", "L"}, {Column(g, 1)(0), Column(g, 1)(1), Column(g, 1)(2), Column(g, 1)(12)})

@@ -18,10 +18,7 @@ Public Class MarketTests
         File.WriteAllText(Path.Combine(Application.StartupPath, "config.txt"), "GUIDANCE_ADDRESS=http://127.0.0.1:" & s.Port & "/ats/oatsip.asp" & vbLf)
         OATS.modSetting.languageChosen = 0
         OATS.InitLangStr()
-        OATS.tradeStock = New OATS.clsStock
-        OATS.tradeContracts = New OATS.clsContract
-        ' As in a fresh program: an earlier test's main window has closed.
-        OATS.isFormClosing = False
+        FreshProgram()
         UI.Run(Sub()
                    OATS.rmOATS = Nothing
                    OATS.fLogin.Dispose()
@@ -42,14 +39,15 @@ Public Class MarketTests
         UI.Answer = DialogResult.OK
         s.Stop()
         Directory.Delete(s.Data.Folder, True)
-        ' The other tests' sessions have stocks and contracts of their own.
-        OATS.tradeStock = New OATS.clsStock
-        OATS.tradeContracts = New OATS.clsContract
+        FreshProgram()
     End Sub
 
-    ''' <summary>Runs a form's event handler as its control's event would.</summary>
-    Private Shared Sub Raise(f As Object, handler As String, Optional e As EventArgs = Nothing)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, If(e, EventArgs.Empty)})
+    ''' <summary>The session globals as a fresh program has them: no stocks, contracts or messages, no window closing.</summary>
+    Private Shared Sub FreshProgram()
+        OATS.tradeStock = New OATS.clsStock
+        OATS.tradeContracts = New OATS.clsContract
+        OATS.BCMsg.Clear()
+        OATS.isFormClosing = False
     End Sub
 
     ''' <summary>Clicks a control: its Click event, as the mouse raises it.</summary>
@@ -249,5 +247,108 @@ Public Class MarketTests
         Assert.Equal({"""I2223""", """I2224"""}, lines.Select(Function(l) l.Split(","c)(0)))
         Assert.Equal(11, lines(1).Split(","c).Length)
         UI.Run(Sub() Open(Of OATS.frmMarginCallRpt)().Close())
+    End Sub
+    <Fact>
+    Public Sub DefaultAndUserDefinedChainsShowTheirListsAndTheServerKeepsTheUsers()
+        UI.Run(Sub() Click(m.cmdMDMDDft))
+        Assert.Equal(OATS.defaultContract.Cast(Of String).Where(Function(c, i) i Mod 2 = 0), Rows(13))
+        Assert.Equal(OATS.LangStr(39), UI.Run(Function() m.lblMDMDShow.Text))
+
+        ' List 2: the HBK 60 pair added in the dialog (all HBK calls listed), confirmed.
+        UI.Run(Sub()
+                   Click(m.cmdMDMDStUs2)
+                   Assert.False(m.cmdMDMDStUsr.Enabled)
+                   Dim u = Open(Of OATS.frmUserDefineCon)()
+                   Assert.Equal("HBK60.00", u.fgSearchList(3, 0))
+                   ClickCell(u.fgSearchList, 3, 0)
+                   u.cmdConfirm.PerformClick()
+               End Sub)
+        Assert.Equal({"HBK60.00B7"}, Rows(13))
+        Assert.Equal({"HBK60.00N7"}, Rows(14))
+        UI.Run(Sub()
+                   Assert.Equal(OATS.LangStr(41) & "2", m.lblMDMDShow.Text)
+                   Assert.True(m.cmdMDMDStUsr.Enabled)
+               End Sub)
+        Assert.Equal("~%~HBK60.00B7 / HBK60.00N7~%~", OATS.rmOATS.GetDefinedGroup("DEMO"))
+
+        ' List 1 is empty; list 2 shows again.
+        UI.Run(Sub() Click(m.cmdMDMDUsr))
+        Assert.Empty(Rows(13))
+        UI.Run(Sub() Click(m.cmdMDMDUs2))
+        Assert.Equal({"HBK60.00B7"}, Rows(13))
+        UI.Run(Sub() Click(m.cmdMDMDUs3))
+        Assert.Equal(OATS.LangStr(41) & "3", UI.Run(Function() m.lblMDMDShow.Text))
+    End Sub
+
+    <Fact>
+    Public Sub TabButtonsOpenTheMonthCodesDividendDatesAndChartAndRefreshTheDelayedStock()
+        UI.Run(Sub()
+                   ' The month codes, from the Mkt Data tab and from Settings.
+                   For Each b In {m.cmdMDMonTab, m.cmdMonthCode}
+                       Click(b)
+                       Dim mc = Open(Of OATS.frmMonthCode)()
+                       Assert.Equal({"C", "O", "H"}, {mc.fgMonthCode(3, 1), mc.fgMonthCode(3, 2), mc.fgMonthCode(3, 3)})
+                       mc.Close()
+                   Next
+                   ' The stocks' dividend dates.
+                   Click(m.cmdMDMDDivDate)
+                   Dim dd = Open(Of OATS.frmDivDate)()
+                   Assert.Equal({"700", "DRT", "Dragon Tech", "15-Jan-2027"}, Enumerable.Range(0, 4).Select(Function(c) CStr(dd.fgDivDate(2, c))))
+                   dd.Close()
+                   ' The viewed stock's chart; the Chart and News tabs' pages.
+                   Click(m.cmdChart)
+                   Assert.StartsWith("http://www.chartvendor.example/", Open(Of OATS.frmChart)().AxWebBrowser.Text)
+                   Open(Of OATS.frmChart)().Close()
+                   Assert.Equal("http://www.quoteservice.example/Meta_oats/MSOtest.asp?code=1", m.AxWebBrowser2.Text)
+                   Assert.EndsWith("method=OATS&Lang=EN", m.AxWebBrowser3.Text)
+               End Sub)
+
+        ' The delayed snapshot: the server's HBK moved with no feed update; Refresh fetches it.
+        SyncLock s.Data
+            s.Data.Tables("stocks").Find("5")("P5") = "62.40"
+        End SyncLock
+        UI.Run(Sub()
+                   Assert.Equal("HBK", m.ViewingStock)
+                   Click(m.cmdDelayShow)
+                   Tick()
+                   Assert.Equal("62.40", m.fgMDPStock(1, 1))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RiskAndYieldModesComputeVolatilityDeltaAndYieldFromTheQuotes()
+        Assert.True(UI.WaitFor(Function()
+                                   Tick()
+                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13"
+                               End Function))
+        ' A put with no bid: no volatility for it.
+        s.Feed.SetFields("\RealTime\HKFEFeed\HBK55.00N7", New Dictionary(Of String, String) From {{"P400", "0"}})
+        Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getContractByString("HBK55.00N7").B_P1 = 0))
+        UI.Run(Sub()
+                   m.cboPrRiskSel.SelectedIndex = 1
+                   Tick()
+                   ' The 60 strike against the stock's mid 61.225: call delta above one half, put delta between -½ and 0, volatilities alike.
+                   Dim callDelta = CDbl(m.fgMDPGrid(4, 0)), callVol = CDbl(m.fgMDPGrid(4, 1))
+                   Dim putVol = CDbl(m.fgMDPGrid(4, 11)), putDelta = CDbl(m.fgMDPGrid(4, 12))
+                   Assert.InRange(callDelta, 0.5, 1)
+                   Assert.InRange(putDelta, -0.5, 0)
+                   Assert.InRange(callVol, 5, 30)
+                   Assert.InRange(putVol, callVol - 5, callVol + 5)
+                   Assert.Equal({"", ""}, {m.fgMDPGrid(2, 11), m.fgMDPGrid(2, 12)})
+                   Assert.NotEqual("", m.fgMDPGrid(2, 1))
+
+                   ' Covered yield: the mid price over the strike less it, a year over the days to expiry.
+                   m.cboPrRiskSel.SelectedIndex = 4
+                   Tick()
+                   Dim days = (New Date(2027, 2, 25) - Today).Days
+                   Assert.Equal({"", Format(100 * 2.14 / (60 - 2.14) * 365 / days, "#0.0")}, {m.fgMDPGrid(4, 0), m.fgMDPGrid(4, 1)})
+                   Assert.Equal(Format(100 * 0.57 / (60 - 0.57) * 365 / days, "#0.0"), m.fgMDPGrid(4, 11))
+               End Sub)
+
+        ' The P/L chart's rule at an underlying price: intrinsic value less premium, a short position's sign flipped.
+        Assert.Equal(-14.0, New OATS.ContractInfo("HBK100.00A7", -2, 3, 100, "Call").CalPL(110))
+        Assert.Equal(6.0, New OATS.ContractInfo("HBK100.00A7", -2, 3, 100, "Call").CalPL(90))
+        Assert.Equal(8.0, New OATS.ContractInfo("HBK90.00M7", 1, 2, 90, "Put").CalPL(80))
+        Assert.Equal(-2.0, New OATS.ContractInfo("HBK90.00M7", 1, 2, 90, "Put").CalPL(95))
     End Sub
 End Class

@@ -44,6 +44,8 @@ Partial Public Class frmMain
             initfgInputLog()
             cboPrRiskSelAdd()
 
+            ' The feeds first: choosing the first stock subscribes its chain and the stock.
+            connectFeeds()
             GetOptCode()
             cboMDSCAdd()
             loadSetEO()
@@ -59,7 +61,6 @@ Partial Public Class frmMain
             lblHKFEFeedIP.Text = HKFEFeedIP
             lblSEHKFeedIP.Text = SEHKFeedIP
             lblOPTADVIP.Text = OrderFeedIP
-            connectFeeds()
 
             timerRefresh.Interval = 1000
             timerRefresh.Enabled = True
