@@ -3,12 +3,10 @@
 ' margin-call report, computed from the order book's fills (Model.Orders.vb).
 
 Partial Public Class ServerData
-    ''' <summary>The value of the account's shares (holdings.txt) at a price field of stocks.txt (P5 nominal, P6 previous close).</summary>
+    ''' <summary>The value of the account's shares (HoldingsOf) at a price field of stocks.txt (P5 nominal, P6 previous close).</summary>
     Public Function StockValue(ByVal a As Account, ByVal fid As String) As Double
-        Dim p = Path.Combine(Folder, "holdings.txt")
-        If Not File.Exists(p) Then Return 0
-        Return New Table(p).Rows.Where(Function(h) h("account").Equals(a.Code, StringComparison.OrdinalIgnoreCase)).
-            Sum(Function(h) Val(h("qty")) * Val(If(Tables("stocks").Find(h("stock"))?(fid), "0")))
+        SettleTransfers()
+        Return HoldingsOf(a.Code).Where(Function(h) StockRow(h.Key) IsNot Nothing).Sum(Function(h) h.Value * Val(StockRow(h.Key)(fid)))
     End Function
 
     ''' <summary>Margin of the account's short positions.</summary>
