@@ -93,14 +93,15 @@ Public Class MarketTests
 
     <Fact>
     Public Sub ChoosingStockAndMonthFillsTheChainWithTheFeedsPricesInTheModesColours()
-        ' DRT by the mouse: its one month (January), the strikes around the previous close, the chain.
+        ' DRT by the mouse: its one month (January) and its chain.
         UI.Run(Sub() m.cboMDSC.SelectedIndex = OATS.tradeStock.sList.IndexOf(OATS.tradeStock.getCodeItem("DRT")))
         Assert.Equal({"JAN 2027"}, UI.Run(Function() m.cboOptSel.Items.Cast(Of String).ToArray()))
         Assert.Equal({"DRT380.00A7"}, Rows(13))
         ' HBK by typing its code: the chain waits for Enter.
-        UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs("h"c)}))
+        Dim key = Sub(c As Char) UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs(c)}))
+        key("h"c)
         Assert.Equal({"FEB 2027", "DRT380.00A7"}, UI.Run(Function() {CStr(m.cboOptSel.Items(0)), CStr(m.fgMDPGrid(2, 13))}))
-        UI.Run(Sub() GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cboMDSC, {New KeyPressEventArgs(ControlChars.Cr)}))
+        key(ControlChars.Cr)
         Assert.Equal({"HBK55.00B7", "HBK57.50B7", "HBK60.00B7", "HBK62.50B7", "HBK65.00B7", "HBK67.50B7"}, Rows(13))
         Assert.Equal("HBK60.00N7", Rows(14)(2))
         Assert.Equal("Harbour Bank (HBK)", UI.Run(Function() m.lblMDStockName.Text))

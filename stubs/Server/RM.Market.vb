@@ -1,6 +1,6 @@
 ' Stands in for the RM web methods of the market-data and positions jobs (Mkt Data and P/L tabs of
-' OATS's frmMain): stock snapshots, positions and P/L, balances and the
-' margin-call report, computed from the order book's fills (Model.Orders.vb).
+' OATS's frmMain): stock snapshots, positions and P/L, balances and the margin-call report, computed
+' from the order book's fills (Model.Orders.vb) and the holdings (RM.Transfers.vb).
 
 Partial Public Class ServerData
     ''' <summary>The value of the account's shares (HoldingsOf) at a price field of stocks.txt (P5 nominal, P6 previous close).</summary>
