@@ -120,7 +120,11 @@ Public Class DialogsTests
             UI.Run(Sub()
                        Assert.Equal("DRT380.00M7", OATS.storedOrderList(0).OCont)
                        Assert.Equal({1, 2}, {OATS.storedOrderList.Count, m.fgSO.Rows.Count})
+                       m.fgSO.RowSel = 1
                    End Sub)
+            ' The tab's Remove button.
+            Assert.Equal({OATS.LangStr(35)}, UI.MessagesDuring(Sub() Raise(m, "cmdSOCdRmv_Click")))
+            Assert.Equal({0, 1}, UI.Run(Function() {OATS.storedOrderList.Count, m.fgSO.Rows.Count}))
         Finally
             UI.Answer = DialogResult.OK
             OATS.storedOrderList.Clear()

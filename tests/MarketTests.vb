@@ -109,7 +109,7 @@ Public Class MarketTests
         ' The feed's prices reach the chain on the timer.
         Assert.True(UI.WaitFor(Function()
                                    Tick()
-                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13"
+                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13" AndAlso CStr(m.fgMDPGrid(4, 8)) = "0.56"
                                End Function))
         Assert.Equal({"2.13", "2.15", "0.56", "0.58"}, UI.Run(Function() {3, 4, 8, 9}.Select(Function(c) CStr(m.fgMDPGrid(4, c))).ToArray()))
 
@@ -142,6 +142,11 @@ Public Class MarketTests
                    Assert.Equal({"0.67", "0.57"}, {m.fgPrice(1, 0), m.fgPrice(1, 4)})
                    Assert.Equal(Format(100 * 0.56 / (60 - 0.56) * 365 / days, "#0.0") & "%", m.fgYieldBA(0, 0))
                    Assert.Equal({"5", "61.25", "60.90"}, {CStr(m.fgMDPStock(1, 0)), m.fgMDPStock(1, 1), m.fgMDPStock(1, 3)})
+                   ' A click on a quote takes its price; the volume column takes the last.
+                   ClickCell(m.fg5BA, 1, 5)
+                   Assert.Equal("0.58", m.txtEOPrice.Text)
+                   ClickCell(m.fgPrice, 1, 5)
+                   Assert.Equal("0.57", m.txtEOPrice.Text)
                End Sub)
     End Sub
 
@@ -320,7 +325,7 @@ Public Class MarketTests
     Public Sub RiskAndYieldModesComputeVolatilityDeltaAndYieldFromTheQuotes()
         Assert.True(UI.WaitFor(Function()
                                    Tick()
-                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13"
+                                   Return CStr(m.fgMDPGrid(4, 3)) = "2.13" AndAlso CStr(m.fgMDPGrid(4, 8)) = "0.56"
                                End Function))
         ' A put with no bid: no volatility for it.
         s.Feed.SetFields("\RealTime\HKFEFeed\HBK55.00N7", New Dictionary(Of String, String) From {{"P400", "0"}})

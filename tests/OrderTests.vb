@@ -335,6 +335,100 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub DoneOrderRowLoadsItsContractAndItsDoubleClickSendsTheSMS()
+        Assert.Empty(Enter(True, "HBK62.50B7", "0.85", "1", "I2222", True))
+        UI.Run(Sub() frmOrderCfmSmall.getInstance().cmdConfirm.PerformClick())
+        ' Bought at the ask: filled at once, with the done pop-up.
+        Assert.True(UI.WaitFor(Function() RowOf(m.fgODone, 0, "HBK62.50B7") > 0 AndAlso Open(Of frmOrderDnNot)() IsNot Nothing))
+        UI.Run(Sub()
+                   For Each f In Application.OpenForms.OfType(Of frmOrderDnNot).ToList()
+                       f.Close()
+                   Next
+                   m.txtEOID.Text = ""
+                   Press(m.fgODone, RowOf(m.fgODone, 0, "HBK62.50B7"), twice:=True)
+                   Assert.Equal({"HBK62.50B7", "I2222"}, {m.txtEOID.Text, m.txtFilterAC.Text})
+                   m.txtFilterAC.Text = ""
+               End Sub)
+        Assert.True(UI.WaitFor(Function() Open(Of frmOrderDnNot)() IsNot Nothing))
+        UI.Run(Sub()
+                   Dim d = Open(Of frmOrderDnNot)()
+                   Assert.Equal({"HBK62.50B7", "0.85", "1", "I2222"}, {d.lblDnCont.Text, d.lblDnEPrice.Text, d.lblDnQty.Text, d.lblDnAC.Text})
+                   d.txtTelSMS.Text = "98765432"
+                   d.cmdSMS.PerformClick()
+               End Sub)
+        Assert.Contains("98765432: I2222 BUY OPEN HBK62.50B7 2/C 0.85 x 1 done", s.Data.SentSMS)
+    End Sub
+
+    <Fact>
+    Public Sub QuoteBoxTakesAContractByEnterAndTheEntryBoxesStepAndCheck()
+        Dim key = Sub(c As Control, k As Char) GetType(Control).GetMethod("OnKeyPress", Hidden).Invoke(c, {New KeyPressEventArgs(k)})
+        Dim stepQty = QtyEOQty
+        Assert.Equal({LangStr(7)}, UI.MessagesDuring(Sub()
+                                                           m.txt5BAID.Text = "DRT999.00A7"
+                                                           key(m.txt5BAID, ControlChars.Cr)
+                                                       End Sub))
+        UI.Run(Sub()
+                   m.txt5BAID.Text = "DRT380.00A7"
+                   key(m.txt5BAID, ControlChars.Cr)
+                   Assert.Equal({"DRT380.00A7", "0"}, {m.txtEOID.Text, m.txtEOQty.Text})
+                   m.cboEOSetQty.Text = "5"
+                   key(m.cboEOSetQty, ControlChars.Cr)
+                   m.txtEOQty.Text = "2"
+                   m.cmdEOQtyP.PerformClick()
+                   m.cmdEOQtyP.PerformClick()
+                   m.cmdEOQtyM.PerformClick()
+                   Assert.Equal({"+ 5", "5"}, {m.cmdEOQtyP.Text, m.txtEOQty.Text})
+                   m.cboEOAcct.Text = "I2223"
+                   key(m.cboEOAcct, ControlChars.Cr)
+                   Assert.Equal("Chan Siu Ming", m.lblAcctName2.Text)
+                   m.cboEOAcct.Text = "I9999"
+               End Sub)
+        Try
+            Assert.Equal({LangStr(14)}, UI.MessagesDuring(Sub() GetType(Control).GetMethod("OnLostFocus", Hidden).Invoke(m.cboEOAcct, {EventArgs.Empty})))
+            Assert.Equal("", UI.Run(Function() m.cboEOAcct.Text))
+        Finally
+            QtyEOQty = stepQty
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AdvisoryIsRefusedToUserType1AndAskedOfOthers()
+        Dim tick = Function() UI.MessagesDuring(Sub() m.chkAdvisory.Checked = True)
+        usertype = "1"
+        Try
+            Assert.Equal({LangStr(463)}, tick())
+        Finally
+            usertype = ""
+        End Try
+        Assert.False(UI.Run(Function() m.chkAdvisory.Checked))
+        UI.Answer = DialogResult.No
+        Assert.Equal({LangStr(464)}, tick())
+        Assert.False(UI.Run(Function() m.chkAdvisory.Checked))
+        UI.Answer = DialogResult.Yes
+        Assert.Equal({LangStr(464)}, tick())
+        UI.Answer = DialogResult.OK
+        Assert.True(UI.Run(Function() m.chkAdvisory.Checked))
+        UI.Run(Sub() m.chkAdvisory.Checked = False)
+    End Sub
+
+    <Fact>
+    Public Sub ExcelRealTimeThatCannotStartOpensItsPromotion()
+        Dim shown As String = Nothing
+        UI.OnDialog = Sub(d)
+                          If TypeOf d Is frmPromote Then
+                              shown = CType(d, frmPromote).lblMsg.Text
+                              d.Close()
+                          End If
+                      End Sub
+        Try
+            UI.Run(Sub() m.cmdExcelRT.PerformClick())
+        Finally
+            UI.OnDialog = Nothing
+        End Try
+        Assert.Equal(LangStr(436), shown)
+    End Sub
+
+    <Fact>
     Public Sub QuoteRequestShowsTheReplyInItsPopup()
         UI.Run(Sub()
                    m.txt5BAID.Text = "DRT380.00A7"

@@ -187,6 +187,10 @@ Public Class StoredTests
                    m.chkAdvFilterAC.Checked = True
                    Assert.Equal(1, m.fgInputLog.Rows.Count)
                    m.chkAdvFilterAC.Checked = False
+                   m.cmdAdvPrt.PerformClick()
+                   Dim p = Application.OpenForms.OfType(Of frmPrint).Single()
+                   Assert.Equal({m.fgInputLog, LangStr(322)}, {p.fg, p.docTitle})
+                   p.Close()
                End Sub)
 
         ' Entered for today; the next day they are past their cut-off: carried out, or refused when the
