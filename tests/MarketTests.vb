@@ -148,6 +148,19 @@ Public Class MarketTests
                    ClickCell(m.fgPrice, 1, 5)
                    Assert.Equal("0.57", m.txtEOPrice.Text)
                End Sub)
+
+        ' One strike either side of the centre typed in; a range over 20 is cut to 20.
+        Dim typed = Sub(c As Control, text As String)
+                        c.Text = text
+                        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ControlChars.Cr)})
+                    End Sub
+        UI.Run(Sub()
+                   typed(m.cboCenPrice, "60")
+                   typed(m.txtCenStrikeNo, "1")
+               End Sub)
+        Assert.Equal({"HBK57.50B7", "HBK60.00B7", "HBK62.50B7"}, Rows(13))
+        Assert.Equal({OATS.LangStr(387)}, UI.MessagesDuring(Sub() typed(m.txtCenStrikeNo, "25")))
+        Assert.Equal(6, Rows(13).Length)
     End Sub
 
     ''' <summary>fgMDAV's column of each header (the user may have moved them).</summary>

@@ -143,6 +143,27 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub PasswordReminderAtLoginChangesThePasswordOfTheSession()
+        UI.OnDialog = Sub(d)
+                          Dim c = TryCast(d, frmChgPwd)
+                          If c Is Nothing Then Return
+                          c.BeginInvoke(Sub()
+                                            c.txtNPwd.Text = "newpass8"
+                                            c.txtCNPwd.Text = "newpass8"
+                                            c.cmdConfirm.PerformClick()
+                                        End Sub)
+                      End Sub
+        ' TRADER2 changed the password on 2026-06-01.
+        UI.Answer = DialogResult.Yes
+        Dim shown = Login("TRADER2", "trade456")
+        UI.Answer = DialogResult.OK
+        Assert.Equal({String.Format(LangStr(455), CInt((Today - #6/1/2026#).TotalDays)), LangStr(85)}, shown)
+        Assert.Equal("newpass8", LoginPwd)
+        UI.Run(Sub() Agreement().Hide())
+        Assert.Equal("newpass8", server.Data.Users("TRADER2").Password)
+    End Sub
+
+    <Fact>
     Public Sub AgreedLoginOpensTheMainWindowWithTheSessionAndItsOrdersAndClosingLogsOut()
         ' An order of the day on DEMO's account, entered by a supervisor before DEMO logs in.
         Dim url = "http://127.0.0.1:" & server.Port & "/RM_OATS/RM.asmx"
