@@ -148,6 +148,7 @@ Public Class MarketTests
                    ClickCell(m.fgPrice, 1, 5)
                    Assert.Equal("0.57", m.txtEOPrice.Text)
                End Sub)
+        Assert.Equal({OATS.LangStr(470)}, UI.MessagesDuring(Sub() Click(m.cmdYieldInfo)))
 
         ' One strike either side of the centre typed in; a range over 20 is cut to 20.
         Dim typed = Sub(c As Control, text As String)

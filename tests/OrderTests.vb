@@ -275,7 +275,7 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub RecoverReloadsTheListsAndPrintOpensThemForPrinting()
+    Public Sub RecoverReloadsTheListsPrintOpensThemAndCancelWithdrawsOne()
         Dim no = Place("DRT380.00M7", "7.10", "1", "I2222")
         UI.Run(Sub()
                    outList.Clear()
@@ -299,7 +299,11 @@ Public Class OrderTests
                    Assert.Same(m.fgODone, p.fg)
                    Assert.Equal(LangStr(205), p.docTitle)
                    p.Close()
+                   ' CANCEL on the Outstanding tab withdraws the selected order.
+                   Press(m.fgOO, RowOf(m.fgOO, 10, no))
+                   m.cmdOFunc.PerformClick()
                End Sub)
+        Assert.True(UI.WaitFor(Function() Not outList.ContainsKey(no) AndAlso RowOf(m.fgOO, 10, no) < 0))
     End Sub
 
     <Fact>
