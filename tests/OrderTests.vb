@@ -283,6 +283,12 @@ Public Class OrderTests
                    m.cmdAdv.PerformClick()
                End Sub)
         Assert.True(UI.WaitFor(Function() outList.ContainsKey(no) AndAlso Not comList.ContainsKey("1") AndAlso m.fgOO.Rows.Count = outList.Count + 1))
+        ' CANCEL on the Outstanding tab withdraws the selected order.
+        UI.Run(Sub()
+                   Press(m.fgOO, RowOf(m.fgOO, 10, no))
+                   m.cmdOFunc.PerformClick()
+               End Sub)
+        Assert.True(UI.WaitFor(Function() Not outList.ContainsKey(no) AndAlso RowOf(m.fgOO, 10, no) < 0))
 
         UI.Run(Sub()
                    m.cmdPrintOut.PerformClick()
@@ -299,11 +305,7 @@ Public Class OrderTests
                    Assert.Same(m.fgODone, p.fg)
                    Assert.Equal(LangStr(205), p.docTitle)
                    p.Close()
-                   ' CANCEL on the Outstanding tab withdraws the selected order.
-                   Press(m.fgOO, RowOf(m.fgOO, 10, no))
-                   m.cmdOFunc.PerformClick()
                End Sub)
-        Assert.True(UI.WaitFor(Function() Not outList.ContainsKey(no) AndAlso RowOf(m.fgOO, 10, no) < 0))
     End Sub
 
     <Fact>

@@ -44,6 +44,9 @@ Public Class StoredTests
         tradeStock = New clsStock
         storedOrderList.Clear()
         BCMsg.Clear()
+        ' The Settings tab's values as a fresh program has them.
+        DefQty = 1 : QtyEOQty = 1 : StartUpList = 0 : SetQty = False
+        lockWarnPoint = False : lockWarnPercent = False : warnPoint = 0 : warnPercent = 0
         File.Delete(Path.Combine(Application.StartupPath, "config.txt"))
         server.Stop()
         Directory.Delete(server.Data.Folder, True)

@@ -93,11 +93,17 @@ Public Module UI
             End Function)
     End Sub
 
-    ''' <summary>Waits, while the UI thread works, until the condition holds.</summary>
+    ''' <summary>
+    ''' Waits, while the UI thread works, until the condition holds. A condition that throws (a grid read
+    ''' while the program's background threads rebuild it) is tried again.
+    ''' </summary>
     Public Function WaitFor(cond As Func(Of Boolean), Optional timeoutMs As Integer = 10000) As Boolean
         Dim limit = Now.AddMilliseconds(timeoutMs)
         Do
-            If Run(cond) Then Return True
+            Try
+                If Run(cond) Then Return True
+            Catch ex As TargetInvocationException
+            End Try
             Thread.Sleep(50)
         Loop While Now < limit
         Return False
