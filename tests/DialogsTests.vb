@@ -123,7 +123,7 @@ Public Class DialogsTests
                        m.fgSO.RowSel = 1
                    End Sub)
             ' The tab's Remove button.
-            Assert.Equal({OATS.LangStr(35)}, UI.MessagesDuring(Sub() Raise(m, "cmdSOCdRmv_Click")))
+            Assert.Equal({OATS.LangStr(35)}, UI.MessagesDuring(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m.cmdSOCdRmv, {EventArgs.Empty})))
             Assert.Equal({0, 1}, UI.Run(Function() {OATS.storedOrderList.Count, m.fgSO.Rows.Count}))
         Finally
             UI.Answer = DialogResult.OK
