@@ -306,6 +306,9 @@ Public Class OrderTests
                    Assert.Equal(LangStr(205), p.docTitle)
                    p.Close()
                End Sub)
+        ' The recovery that Print started is over (its "Loading..." shown, then cleared) before the next test.
+        Assert.True(UI.WaitFor(Function() m.lblLoad.Text <> ""))
+        Assert.True(UI.WaitFor(Function() m.lblLoad.Text = "" AndAlso m.cmdPrintDone.Enabled))
     End Sub
 
     <Fact>
