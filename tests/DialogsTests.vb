@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The dialogs frmMain opens, each through the frmMain code that opens it and takes its result.</summary>
 Public Class DialogsTests
     Private Shared Sub Session()

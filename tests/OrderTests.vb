@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports OATS
 
 ''' <summary>DEMO signed in through the login form on the server stand-in, with the main window open.</summary>

@@ -1,9 +1,3 @@
-Option Strict Off
-Option Explicit On
-
-Imports System.Net
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' The login (global fLogin): finds the server through the guidance page, checks the login name and
 ''' password, and the two-factor passcode where the server asks for one, then loads the session into

@@ -1,6 +1,3 @@
-Option Strict Off
-Option Explicit On
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' The settings kept in CONFIG\ beside the program: the language (globeSetting.txt, which the
 ''' launcher reads too), the account list (ACCOUNT.TXT), the order-entry settings (SETTING.TXT),

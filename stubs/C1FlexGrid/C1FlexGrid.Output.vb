@@ -1,5 +1,4 @@
 ' Stand-in for the grid control library C1.Win.C1FlexGrid: how C1FlexGrid paints, sorts, saves and prints its cells.
-Imports System.Drawing.Printing
 
 Namespace C1.Win.C1FlexGrid
 

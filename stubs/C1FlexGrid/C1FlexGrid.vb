@@ -1,7 +1,6 @@
 ' Stand-in for the grid control library C1.Win.C1FlexGrid: the grid control C1FlexGrid, with the members OATS uses.
 ' Cells hold values and are painted with the designer's ColumnInfo/StyleInfo styles; fixed rows and columns are
 ' headers; OwnerDrawCell is raised for each painted cell; selection follows the mouse and the keyboard.
-Imports System.ComponentModel
 
 Namespace C1.Win.C1FlexGrid
 

@@ -5,7 +5,6 @@
 '   client → server  SUB <topic> <fids>, UNSUB <topic>, QUERY <topic> <fids>  (fids: P11,P12… or empty = all)
 ' Topics: \RealTime\HKFEFeed\<contract> (contracts.txt), \RealTime\SEHKFeed\<stock> (stocks.txt): their
 ' P… columns; \RealTime\OrderFeed\<user>: P1 = an order record pushed by PushOrder.
-Imports System.Net.Sockets
 
 Public Class FeedServer
     Public Port As Integer

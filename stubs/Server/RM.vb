@@ -1,7 +1,6 @@
 ' Stands in for the RM web service (proxy WebServ.RM of OATS and the launcher). One instance answers one
 ' call; every Public instance method is a web method, named and typed as in the proxy. Each job group adds its
 ' web methods in a file of its own (RM.<group>.vb) as more of this Partial class.
-Imports System.Security.Cryptography
 
 Partial Public Class RM
     Friend Server As TradingServer

@@ -1,9 +1,6 @@
 ' Stands in for the trading server that the launcher and OATS talk to over HTTP: the guidance page
 ' (/ats/oatsip.asp), the RM web service (SOAP 1.1, document/literal, answered by the class RM), the
 ' update files and the 2FA pages. It listens on 127.0.0.1 only and runs the feed (FeedServer) beside it.
-Imports System.Drawing
-Imports System.Globalization
-Imports System.Reflection
 
 Public Class TradingServer
     Public Const Ns As String = "http://tempuri.org/RM_OATS/RM"
