@@ -61,29 +61,12 @@ Public Class frmSearchCont
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Fills cboMthYr with "All" and the months that the chosen stock has contracts in, in month
-    ''' order; a put month (M-X) counts as its call month (A-L).
-    ''' </summary>
+    ''' <summary>Fills cboMthYr with "All" and the months that the chosen stock has contracts in.</summary>
     Private Sub cboMthYrAdd()
         Try
-            optList.Clear()
             cboMthYr.Items.Clear()
             cboMthYr.Items.Add(LangStr(280))
-            Dim comm As Hashtable = cont.getComm(stkList(cboCommodity.SelectedIndex).OptCode)
-            If Not IsNothing(comm) Then
-                For Each key As String In comm.Keys
-                    Dim mth As String = IIf(key(0) = "C", key.Substring(1), Chr(Asc(key(1)) - 12) & key(2))
-                    If Not optList.Contains(mth) Then optList.Add(mth)
-                Next
-            End If
-            Dim factors(optList.Count - 1) As Double
-            For i As Integer = 0 To optList.Count - 1
-                factors(i) = New clsOptMthCmp().getMthCompareFactor("C" & optList(i))
-            Next
-            Dim sorted() As Object = optList.ToArray()
-            Array.Sort(factors, sorted)
-            optList = New ArrayList(sorted)
+            optList = stockMonths(cont, stkList(cboCommodity.SelectedIndex).OptCode)
             For Each mth As String In optList
                 cboMthYr.Items.Add(LangStr(21 + getMonthIndexFromCode(mth(0))) & " " & getYearFromTMY(mth(1)))
             Next

@@ -210,4 +210,26 @@ Module modGlobal
         Next
         Return -1
     End Function
+
+    ''' <summary>
+    ''' The months a stock has contracts in, as call month letter and year digit ("B7"), in month
+    ''' order; a put month (M-X) counts as its call month (A-L).
+    ''' </summary>
+    Public Function stockMonths(ByVal cont As clsContract, ByVal optCode As String) As ArrayList
+        Dim months As New ArrayList
+        Dim comm As Hashtable = cont.getComm(optCode)
+        If Not IsNothing(comm) Then
+            For Each key As String In comm.Keys
+                Dim mth As String = IIf(key(0) = "C", key.Substring(1), Chr(Asc(key(1)) - 12) & key(2))
+                If Not months.Contains(mth) Then months.Add(mth)
+            Next
+        End If
+        Dim factors(months.Count - 1) As Double
+        For i As Integer = 0 To months.Count - 1
+            factors(i) = New clsOptMthCmp().getMthCompareFactor("C" & months(i))
+        Next
+        Dim sorted() As Object = months.ToArray()
+        Array.Sort(factors, sorted)
+        Return New ArrayList(sorted)
+    End Function
 End Module
