@@ -53,6 +53,7 @@ Public Class StartTests
     Public Sub LanguageChoiceLoadsItsTextsAndOpensTheLoginOnTheServer()
         UI.Run(Sub()
                    Dim f As New frmLangSel
+                   Assert.Equal(Diagnostics.Process.GetCurrentProcess.Id, getProcessIDFromRegistry("OATS"))
                    f.opt_tradchi.Checked = True
                    GetType(frmLangSel).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.cmdOK, EventArgs.Empty})
                    Assert.Equal(1, modSetting.languageChosen)

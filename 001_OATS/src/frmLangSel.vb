@@ -7,7 +7,12 @@ Public Class frmLangSel
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-
+        ' The launcher reads this id to tell a running copy from a stale one.
+        Try
+            writeProcessIDToRegistry("OATS", Process.GetCurrentProcess.Id)
+        Catch ex As Exception
+            writeErrorLog("frmLangSel", "New", ex, "writeProcessIDToRegistry", "", False)
+        End Try
     End Sub
 
     Private Sub frmLangSel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -12,12 +12,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            writeProcessIDToRegistry("OATS", Process.GetCurrentProcess.Id)
-        Catch ex As Exception
-            writeErrorLog("frmMain", "frmMain_Load", ex, "writeProcessIDToRegistry", "", False)
-        End Try
-
-        Try
             AVPrev = New ArrayList
             AVDTList = New ArrayList
             AVAllList = New ArrayList
