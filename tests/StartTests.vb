@@ -184,13 +184,15 @@ Public Class StartTests
                    Assert.Equal(url, fMain.lblWebservices.Text)
                End Sub)
 
-        ' Closing asks, then logs out and ends the program.
+        ' Closing asks once, then logs out and ends the program: Mono's Application.Exit would ask every
+        ' form still open again.
         Dim exits = UI.ExitCalls
         UI.Answer = DialogResult.Yes
         Dim asked = UI.MessagesDuring(Sub() fMain.Close())
         UI.Answer = DialogResult.OK
-        Assert.Equal(LangStr(359), asked(0))
+        Assert.Equal({LangStr(359)}, asked)
         Assert.Equal(exits + 1, UI.ExitCalls)
+        Assert.DoesNotContain(fMain, UI.ExitForms)
         Assert.EndsWith("P", New WebServ.RM With {.Url = url, .CookieContainer = New Net.CookieContainer}.CheckLogin_2FA("DEMO", "demo123", "PC"))
         UI.Run(Sub() fMsg.Hide())
     End Sub

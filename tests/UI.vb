@@ -17,6 +17,8 @@ Public Module UI
     Public OnDialog As Action(Of Form)
     ''' <summary>How many times the program asked to end (Application.Exit); refused, so the tests go on.</summary>
     Public ExitCalls As Integer
+    ''' <summary>The forms that the last refused Application.Exit would have asked and closed next.</summary>
+    Public ExitForms As New List(Of Form)
 
     Private Sub EnsureStarted()
         SyncLock started
@@ -40,6 +42,7 @@ Public Module UI
                                          If e.CloseReason = CloseReason.ApplicationExitCall Then
                                              e.Cancel = True
                                              ExitCalls += 1
+                                             ExitForms = Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot host).ToList()
                                          End If
                                      End Sub
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}

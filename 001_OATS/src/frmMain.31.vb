@@ -97,8 +97,11 @@ Partial Public Class frmMain
         End SyncLock
     End Sub
 
-    ''' <summary>The window closed (frmMain_Closing let it): the session ends and so does the program.</summary>
-    Private Sub frmMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    ''' <summary>
+    ''' The window closed (frmMain_Closing let it): the session ends and so does the program. FormClosed comes
+    ''' once the window has left the open forms, which Application.Exit would otherwise ask again.
+    ''' </summary>
+    Private Sub frmMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         Try
             rmOATS.LogOut(LoginAcct)
             For Each m As PMPmgr In {hkfePMP, stkPMP, optPMP}
