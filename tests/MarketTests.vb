@@ -200,6 +200,8 @@ Public Class MarketTests
         UI.Run(Sub()
                    ' Cash DR/CR: 200 received less 1,020 paid; the balance brought forward.
                    Assert.Equal({"-820.00", "500,000.00"}, {m.fgMDEqt2(1, 1), m.fgMDEqt2(1, 2)})
+                   ' P/L (DT): that cash and what today's positions are worth (1,140 long, 200 short).
+                   Assert.Equal("120", m.fgMDPL2(1, 5))
 
                    ' Day trades only.
                    m.chkDT.Checked = True
@@ -220,12 +222,19 @@ Public Class MarketTests
                    m.chkDT.Checked = False
                End Sub)
 
+        ' Previous Net Amt.: the positions brought forward at their last price (3 short DRT 380 puts at 7.55, a lot is 100 shares).
+        UI.Run(Sub()
+                   m.cboMDAVAcct.Text = "I2223"
+                   Click(m.cmdMDAVCng)
+               End Sub)
+        Assert.True(UI.WaitFor(Function() m.fgMDPL2(1, 3) = "-2,265.00"))
+
         ' An account with no position: an empty list and no message.
         Assert.Empty(UI.MessagesDuring(Sub()
                                            m.cboMDAVAcct.Text = "I2224"
                                            Click(m.cmdMDAVCng)
                                        End Sub))
-        Assert.True(UI.WaitFor(Function() m.fgMDAV.Rows.Count = 1 AndAlso m.fgMDEqt2(1, 2) = "300,000.00"))
+        Assert.True(UI.WaitFor(Function() m.fgMDAV.Rows.Count = 1 AndAlso m.fgMDEqt2(1, 2) = "300,000.00" AndAlso m.fgMDPL2(1, 3) = "0.00"))
     End Sub
 
     <Fact>

@@ -35,6 +35,7 @@ Public Class StoredTests
         UI.OnDialog = Nothing
         CloseMain()
         UI.Answer = DialogResult.OK
+        Directory.CreateDirectory(config)
         For Each f In files
             File.Delete(Path.Combine(config, f))
             If kept.ContainsKey(f) Then File.WriteAllBytes(Path.Combine(config, f), kept(f))
@@ -272,6 +273,8 @@ Public Class StoredTests
 
     <Fact>
     Public Sub SettingsSavedOnTheSettingsTabHoldAtTheNextStart()
+        ' A first start: no CONFIG folder beside the program.
+        Directory.Delete(config, True)
         Dim m = LogIn()
         UI.Run(Sub()
                    m.sstMisc.SelectedIndex = 6
@@ -316,6 +319,7 @@ Public Class StoredTests
                    Assert.Equal({"BOSS", "I2223", "91234568"}, Enumerable.Range(0, 3).Select(Function(c) CStr(m.fgSetAC(1, c))))
                    Assert.Equal({"I2223", "I2222"}, m.cboAdvAcct.Items.Cast(Of String))
                    Assert.Equal({"5", "20", "0.50", "10"}, {m.txtSetEODfQty.Text, m.txtSetEOMDfQty.Text, m.txtIPDevWarn.Text, m.txtPerWarn.Text})
+                   Assert.Equal({"+ 5", "- 5"}, {m.cmdEOQtyP.Text, m.cmdEOQtyM.Text})
                    Assert.Equal({True, True, True, False}, {m.chkIPWarn.Checked, m.chkPerWarn.Checked, m.chkSetEODnPop.Checked, m.txtIPDevWarn.ReadOnly})
                    Raise(m.chkIPWarn, "OnClick", EventArgs.Empty)
                    Assert.True(m.txtIPDevWarn.ReadOnly)

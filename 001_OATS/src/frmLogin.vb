@@ -232,7 +232,7 @@ Public Class frmLogin
                     If paraArray.Length = 3 AndAlso paraArray(1) <> String.Empty Then
                         f2FA = New frm2FA(paraArray(1), paraArray(2), keyAppName, guideUrl)
                         f2FA.ShowDialog()
-                    ElseIf paraArray.Length = 2 And paraArray(1) = "F" Then
+                    ElseIf paraArray.Length = 2 AndAlso paraArray(1) = "F" Then
                         MessageBox.Show("Failed to check 2FA user status")
                     End If
                 ElseIf rets.Length > 1 AndAlso rets(1) = LOGIN_PW_EXP Then

@@ -56,6 +56,8 @@ Partial Public Class frmMain
             Dim lists(1) As ArrayList
             Dim kinds() As String = {"D", "A"}
             PLLongOpt = 0 : PLShortOpt = 0 : PLNetDT = 0 : PLNewAll = 0
+            ' The positions brought forward: the grid's "Previous Net Amt." (PLNetP1).
+            loadAPPrev(curAcct)
             For k As Integer = 0 To 1
                 lists(k) = New ArrayList
                 Dim v() As String = Split(rmOATS.GetAvgPrice(curAcct, kinds(k)), ",")
@@ -81,7 +83,7 @@ Partial Public Class frmMain
                     End With
                     lists(k).Add(ap)
                     If k = 0 Then
-                        PLNetDT += ap.PL
+                        PLNetDT += ap.MV
                     Else
                         If ap.MV >= 0 Then PLLongOpt += ap.MV Else PLShortOpt += ap.MV
                         PLNewAll += ap.PL

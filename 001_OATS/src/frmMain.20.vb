@@ -86,6 +86,7 @@ Partial Public Class frmMain
             ' save file
             Dim objEncoding As New System.Text.UnicodeEncoding
             strSAC = Application.StartupPath & "\CONFIG\ACCOUNT.TXT"
+            Directory.CreateDirectory(Application.StartupPath & PATH_CONFIG)
             ' Only visible rows and columns are written to ACCOUNT.TXT, in UTF-16
             ' (UnicodeEncoding).
             fgSetAC.SaveGrid(strSAC, C1.Win.C1FlexGrid.FileFormatEnum.TextComma, C1.Win.C1FlexGrid.FileFlags.VisibleOnly, objEncoding)
@@ -177,6 +178,8 @@ Partial Public Class frmMain
         Try
             ' Take data from Setting Screen
             loadSetEOFile()
+            cmdEOQtyP.Text = "+ " & CStr(QtyEOQty)
+            cmdEOQtyM.Text = "- " & CStr(QtyEOQty)
             txtSetEODfQty.Text = CInt(DefQty)
             txtSetEOMDfQty.Text = CInt(MaxDContract)
             If DnPopup = True Then
