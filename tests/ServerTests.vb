@@ -22,16 +22,16 @@ Public Class FeedTests
     Public Sub SubscribedContractGetsTheDataFilePriceAndItsChangesThroughPMPmgr()
         Dim s = StartServer()
         Try
-            OATS.tradeContracts.addContract("HSI24000.00A7", 512, 0, 0, 0, 0)
+            OATS.tradeContracts.addContract("PIF2400.00A7", 51.2, 0, 0, 0, 0)
             OATS.hkfePMP = New OATS.PMPmgr()
             ' frmMain.updateFid's dispatch of the HKFE connection
             AddHandler OATS.hkfePMP.OnMsgReceived, Sub(id, feeder, key, fid, value) OATS.tradeContracts.updateField(key, fid, value)
             OATS.idxConnID = OATS.hkfePMP.StartConnect("127.0.0.1:" & s.Feed.Port, False, True)
-            OATS.tradeContracts.addMonitorContract("HSI24000.00A7")
-            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("HSI24000.00A7", "P11") = 520))
+            OATS.tradeContracts.addMonitorContract("PIF2400.00A7")
+            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("PIF2400.00A7", "P11") = 52))
             Dim p = Path.Combine(s.Data.Folder, "contracts.txt")
-            File.WriteAllText(p, File.ReadAllText(p).Replace("HSI24000.00A7|512|3250|2027|1|28|520|", "HSI24000.00A7|512|3250|2027|1|28|533|"))
-            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("HSI24000.00A7", "P11") = 533))
+            File.WriteAllText(p, File.ReadAllText(p).Replace("PIF2400.00A7|51.20|3250|2027|1|28|52.00|", "PIF2400.00A7|51.20|3250|2027|1|28|53.30|"))
+            Assert.True(UI.WaitFor(Function() OATS.tradeContracts.getField("PIF2400.00A7", "P11") = 53.3))
             OATS.hkfePMP.StopPMP()
             OATS.hkfePMP.Dispose()
         Finally
