@@ -523,4 +523,14 @@ Public Class OrderTests
             Feed("900051", "WDOG", "900050", 10)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AnnouncementAddedOnTheServerOpensItsPopup()
+        File.AppendAllText(Path.Combine(s.Data.Folder, "systemmsg.txt"), "2|Trading resumes at 14:30." & vbLf)
+        Assert.True(UI.WaitFor(Function() Open(Of frmSysMsg)() IsNot Nothing))
+        UI.Run(Sub()
+                   Assert.Equal("Trading resumes at 14:30.", Open(Of frmSysMsg)().txtMsg.Text)
+                   Open(Of frmSysMsg)().cmdOK.PerformClick()
+               End Sub)
+    End Sub
 End Class

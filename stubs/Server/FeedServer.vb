@@ -4,7 +4,8 @@
 '                    MSG <topic> <error code or empty> <fid>=<value>…  (values URL-escaped)
 '   client → server  SUB <topic> <fids>, UNSUB <topic>, QUERY <topic> <fids>  (fids: P11,P12… or empty = all)
 ' Topics: \RealTime\HKFEFeed\<contract> (contracts.txt), \RealTime\SEHKFeed\<stock> (stocks.txt): their
-' P… columns; \RealTime\OrderFeed\<user>: P1 = an order record pushed by PushOrder.
+' P… columns; \RealTime\OrderFeed\<user>: P1 = an order record pushed by PushOrder, or an announcement
+' (systemmsg.txt): its latest on subscribe, each one added later to every signed-in user's feed.
 
 Public Class FeedServer
     Public Port As Integer
@@ -15,6 +16,8 @@ Public Class FeedServer
     Private listener As TcpListener
     Private poll As Timer
     Private lastID As Integer
+    Private notices As Table
+    Private noticesStamp As DateTime
 
     Public Sub New(ByVal data As ServerData)
         Me.data = data
@@ -25,6 +28,8 @@ Public Class FeedServer
             stamps(name) = File.GetLastWriteTimeUtc(FileOf(name))
             loaded(name) = New Table(FileOf(name))
         Next
+        noticesStamp = File.GetLastWriteTimeUtc(FileOf("systemmsg"))
+        notices = New Table(FileOf("systemmsg"))
         listener = New TcpListener(IPAddress.Loopback, port)
         listener.Start()
         Me.Port = CType(listener.LocalEndpoint, IPEndPoint).Port
@@ -65,6 +70,14 @@ Public Class FeedServer
         End SyncLock
     End Sub
 
+    ''' <summary>
+    ''' An announcement as an order record of status MGMG: its number stands as the order number, which the
+    ''' client hands to GetSystemMsg.
+    ''' </summary>
+    Private Shared Function Announcement(ByVal id As String) As String
+        Return String.Join("|", {id, "", "", Now.ToString("yyyy-MM-dd HH:mm:ss"), "0", "0", "0", "0", "", "MG", "", id, "0", "MG", "", "", "0", ""})
+    End Function
+
     Private Function FileOf(ByVal table As String) As String
         Return Path.Combine(data.Folder, table & ".txt")
     End Function
@@ -95,6 +108,22 @@ Public Class FeedServer
                 stamps(f.Value) = Nothing ' being written: read it again on the next tick
             End Try
         Next
+        Try
+            If File.GetLastWriteTimeUtc(FileOf("systemmsg")) = noticesStamp Then Return
+            noticesStamp = File.GetLastWriteTimeUtc(FileOf("systemmsg"))
+            Dim fresh As New Table(FileOf("systemmsg"))
+            SyncLock data
+                Dim users = data.Sessions.Values.Where(Function(s) s.LoggedIn).Select(Function(s) s.User.ID).Distinct().ToList()
+                For Each row In fresh.Rows.Where(Function(r) notices.Find(r("id")) Is Nothing)
+                    For Each u In users
+                        PushOrder(u, Announcement(row("id")))
+                    Next
+                Next
+                notices = fresh
+            End SyncLock
+        Catch ex As Exception
+            noticesStamp = Nothing
+        End Try
     End Sub
 
     Private Sub Publish(ByVal topic As String, ByVal fields As IEnumerable(Of KeyValuePair(Of String, String)))
@@ -105,6 +134,9 @@ Public Class FeedServer
     End Sub
 
     Private Function Current(ByVal topic As String, ByVal fids As List(Of String)) As IEnumerable(Of KeyValuePair(Of String, String))
+        If topic.StartsWith(ServerData.OrderFeed, StringComparison.OrdinalIgnoreCase) AndAlso notices.Rows.Count > 0 AndAlso (fids.Count = 0 OrElse fids.Contains("P1")) Then
+            Return {New KeyValuePair(Of String, String)("P1", Announcement(notices.Rows.Last()("id")))}
+        End If
         Dim row = data.FeedRow(topic)
         If row Is Nothing Then Return {}
         Return row.Where(Function(kv) IsFid(kv.Key) AndAlso (fids.Count = 0 OrElse fids.Contains(kv.Key))).ToList()
