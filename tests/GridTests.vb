@@ -93,6 +93,30 @@ Public Class GridTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PrintFormPrintsTheGridsPageAndLeavesTheGridAsItWas()
+        OATS.LoginAcct = "U1"
+        Dim folder = Path.Combine(Application.StartupPath, "PRINT")
+        Dim known = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
+        Dim owner As New Form, dates As New OATS.frmDivDate
+        UI.Run(Sub()
+                   dates.initForm(Stocks().sList)
+                   Dim g = dates.fgDivDate
+                   Dim widths = Enumerable.Range(0, g.Cols.Count).Select(Function(c) g.Cols(c).Width).ToArray()
+                   Dim p = OATS.frmPrint.getInstance()
+                   p.Owner = owner
+                   p.Show()
+                   p.initForm(g, "DivDate")
+                   p.optPrint.Checked = True
+                   p.cmdConfirm.PerformClick()
+                   Assert.Equal(widths, Enumerable.Range(0, g.Cols.Count).Select(Function(c) g.Cols(c).Width))
+                   Assert.True(g.Redraw)
+                   dates.Dispose()
+                   owner.Dispose()
+               End Sub)
+        Assert.Single(Directory.GetFiles(folder, "*.png").Except(known))
+    End Sub
+
     ' Presses the Save button of the save dialog, as a user accepting the suggested file would.
     Private Shared Sub PressSave(c As Control)
         For Each k As Control In c.Controls

@@ -208,7 +208,7 @@ Namespace C1.Win.C1FlexGrid
         ''' the fixed rows at the top of each page, the columns scaled down to the page width where wider.
         ''' </summary>
         Public Sub PrintGrid(docName As String, flags As Integer, header As String, footer As String)
-            Dim doc As PrintDocument = _printer.PrintDocument
+            Dim doc As PagePrinter = _printer.PrintDocument
             doc.DocumentName = docName
             _printHeader = header : _printFooter = footer
             _printRow = _rows.Fixed

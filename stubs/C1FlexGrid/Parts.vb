@@ -390,11 +390,11 @@ Namespace C1.Win.C1FlexGrid
 
     ''' <summary>The printing settings behind PrintParameters: the document PrintGrid prints through.</summary>
     Public Class GridPrinter
-        Private _doc As Printing.PrintDocument
+        Private _doc As PagePrinter
 
-        Public ReadOnly Property PrintDocument As Printing.PrintDocument
+        Public ReadOnly Property PrintDocument As PagePrinter
             Get
-                If _doc Is Nothing Then _doc = New Printing.PrintDocument()
+                If _doc Is Nothing Then _doc = New PagePrinter()
                 Return _doc
             End Get
         End Property
