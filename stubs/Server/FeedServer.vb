@@ -86,7 +86,10 @@ Public Class FeedServer
         Return column.Length > 1 AndAlso column(0) = "P"c AndAlso column.Substring(1).All(AddressOf Char.IsDigit)
     End Function
 
-    ''' <summary>A price file that changed on disk: the cells that differ from its last load are set and sent.</summary>
+    ''' <summary>
+    ''' A price file that changed on disk: the cells that differ from its last load are set and sent; the lines
+    ''' added to systemmsg.txt go to the order feeds of the signed-in users.
+    ''' </summary>
     Private Sub CheckFiles(ByVal state As Object)
         For Each f In ServerData.FeedTables
             Try
