@@ -114,7 +114,9 @@ Public Class GridTests
                    dates.Dispose()
                    owner.Dispose()
                End Sub)
-        Assert.Single(Directory.GetFiles(folder, "*.png").Except(known))
+        Dim pages = Directory.GetFiles(folder, "*.png").Except(known).ToList()
+        Assert.Single(pages)
+        File.Delete(pages(0))
     End Sub
 
     ' Presses the Save button of the save dialog, as a user accepting the suggested file would.
