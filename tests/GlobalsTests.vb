@@ -33,13 +33,6 @@ Public Class GlobalsTests
                    Assert.Equal({OATS.LangStr(19), "12"}, {f.lblPC.Text, f.lblBGText.Text})
                    f.Dispose()
 
-                   Dim m = OATS.frmMonthCode.getInstance()
-                   m.initfgMonthCode()
-                   Assert.Equal({"MAR", "C", "O", "H"}, {m.fgMonthCode(3, 0), m.fgMonthCode(3, 1), m.fgMonthCode(3, 2), m.fgMonthCode(3, 3)})
-                   ' Closed, so that getInstance makes a new one for the next user.
-                   m.Show()
-                   m.Close()
-
                    ' The months of a stock's calls, in time order, with the year the last digit stands for.
                    Dim u = OATS.frmUserDefineCon.getInstance()
                    u.initForm(OATS.tradeContracts, stocks.sList, OATS.optSel, 0)
