@@ -1,6 +1,7 @@
 Public Class GuidanceConnector
 	Public Shared addressIsSet As Boolean = False
 	Public Shared successGuidanceAddress As String = ""
+	Private Shared ReadOnly addressLock As New Object()
 
 	Public wh As System.Threading.AutoResetEvent
 	Public address As String = ""
@@ -30,10 +31,12 @@ Public Class GuidanceConnector
 
 			' Only the first probe to answer records its address; later successes leave it
 			' unchanged.
-			If Not addressIsSet Then
-				addressIsSet = True
-				successGuidanceAddress = address
-			End If
+			SyncLock addressLock
+				If Not addressIsSet Then
+					addressIsSet = True
+					successGuidanceAddress = address
+				End If
+			End SyncLock
 
 			wh.Set()
 			sr.Close()
