@@ -98,12 +98,14 @@ Partial Public Class PMPmgr
     Public Sub StopPMP()
         SyncLock lockObj
             pmpClient.Close()
-            If Me.OnClosedEvent IsNot Nothing AndAlso _connID <> "0" Then
-                RaiseEvent OnClosed(Me.uID, 2)
-            End If
-            ' A close callback that arrives after _connID is "0" takes the reconnect branch in
-            ' OnCloseRecieved.
-            _connID = "0"
+            SyncLock clsLockObj
+                If Me.OnClosedEvent IsNot Nothing AndAlso _connID <> "0" Then
+                    RaiseEvent OnClosed(Me.uID, 2)
+                End If
+                ' A close callback that arrives after _connID is "0" takes the reconnect branch in
+                ' OnCloseRecieved.
+                _connID = "0"
+            End SyncLock
         End SyncLock
     End Sub
 
@@ -205,12 +207,12 @@ Partial Public Class PMPmgr
 
                 ' Topic paths are split on backslashes. The last segment is raised as topicName
                 ' and the remainder, with its trailing backslash, as feeder. Example: "A\B\C"
-                ' gives "C" and "A\B\". Replace removes every occurrence of the last segment, so a
-                ' path that repeats it earlier loses that part too.
+                ' gives "C" and "A\B\". Only the trailing segment is cut off, so earlier parts
+                ' that repeat its text are kept.
                 topicNameString = data.TopicName
                 topicNameParts = topicNameString.Split("\"c)
                 topicName = topicNameParts(topicNameParts.Length - 1)
-                topicNameString = data.TopicName.Replace(topicName, String.Empty)
+                topicNameString = data.TopicName.Substring(0, data.TopicName.Length - topicName.Length)
 
                 ' One OnMsgReceived is raised per field, in the order the field list yields them.
                 Do While (Not fields.IsEof)
