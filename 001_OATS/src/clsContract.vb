@@ -115,12 +115,12 @@ Public Class clsContract
             lastDigit = Integer.Parse(inputYearLastDigit)
 
             Dim firstDigit As Long
-            ' Puts the digit in the current decade. If that lands 5 or more years from now, it
+            ' Puts the digit in the current decade. If that lands 5 or more years before now, it
             ' moves forward one decade. For example, in 2027 digit 9 gives 2029, while digit 1
             ' gives 2031. A year is never moved back a decade.
             firstDigit = Year(Now) - Year(Now) Mod 10 + lastDigit
 
-            If Math.Abs(DateAndTime.Year(Now) - firstDigit) < 5 Then
+            If DateAndTime.Year(Now) - firstDigit < 5 Then
                 Return CInt(firstDigit)
             Else
                 Return CInt(firstDigit + 10)
