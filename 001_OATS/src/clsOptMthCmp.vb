@@ -9,7 +9,7 @@ Public Class clsOptMthCmp
         If o2 Is Nothing Then Return -1
         Dim f1 As Integer = getMthCompareFactor(o1.ToString)
         Dim f2 As Integer = getMthCompareFactor(o2.ToString)
-        Return (f1 < f2)
+        Return f1.CompareTo(f2)
     End Function
 
     ''' <summary>
