@@ -35,17 +35,22 @@ Public Class frm2FA
         Try
             Dim oWebClient As System.Net.WebClient
             Dim oImage As Bitmap
-            oWebClient = New System.Net.WebClient
-            ' A download or image failure is logged and skips the steps below, so the key label
-            ' keeps its bare caption without the code.
-            oImage = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(oWebClient.DownloadData(bindUrl)))
-            ' Scales the QR image to the picture box size, 150 by 150 as designed.
-            oImage = New System.Drawing.Bitmap(oImage, New Size(qrPBox.Width, qrPBox.Height))
-            qrPBox.Image = oImage
-
             bCodeTxtLbl.Text = LangStr(446) + ": " + bindCode
 
             downloadBtn.Text = String.Format(LangStr(453), keyName)
+
+            oWebClient = New System.Net.WebClient
+            ' A download or image failure is logged and skips the steps below; the key label
+            ' and button caption are already set above.
+            Using oWebClient
+                Using oStream As New System.IO.MemoryStream(oWebClient.DownloadData(bindUrl))
+                    Using oOriginal As System.Drawing.Image = System.Drawing.Bitmap.FromStream(oStream)
+                        ' Scales the QR image to the picture box size, 150 by 150 as designed.
+                        oImage = New System.Drawing.Bitmap(oOriginal, New Size(qrPBox.Width, qrPBox.Height))
+                    End Using
+                End Using
+            End Using
+            qrPBox.Image = oImage
 
         Catch ex As Exception
             writeErrorLog("frm2FA", "frm2FA_Load", ex, "", "", False)
