@@ -106,18 +106,15 @@ Public Class frmCOrder
                 If rmOATS.ReduceOrder(CLng(txtOdrNo.Text), CInt(txtOQty.Text), LoginAcct) = False Then
                     MsgBox(LangStr(54), MsgBoxStyle.Exclamation) ' Fail to reduce order.
                 Else
-                    cmdExit.PerformClick()
+                    If Not IsNothing(whenThisFormClose) Then
+                        Call whenThisFormClose(ACTION_WITHD)
+                    End If
                 End If
 
                 cmdAmend.Enabled = True
                 cmdWdrw.Enabled = True
             End If
 
-            ' On success the Exit click has already sent ACTION_EXIT and closed the form; this
-            ' callback still follows.
-            If Not IsNothing(whenThisFormClose) Then
-                Call whenThisFormClose(ACTION_WITHD)
-            End If
         Catch ex As Exception
             Call writeErrorLog("frmCOrder", "cmdWdrw_Click", ex, "Cancel:" & txtOQty.Text, "", False)
         Finally
@@ -125,6 +122,7 @@ Public Class frmCOrder
         End Try
     End Sub
     Private Sub cmdAmend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAmend.Click
+        Dim amended As Boolean = False
         Try
             If CheckTB() Then
                 cmdAmend.Enabled = False
@@ -164,6 +162,8 @@ Public Class frmCOrder
                     If CLng(txtOQty.Text) > CLng(txtQty.Text) Then
                         If (rmOATS.ReduceOrder(CLng(txtOdrNo.Text), CInt(txtOQty.Text) - CInt(txtQty.Text), LoginAcct) = False) Then
                             MsgBox(LangStr(93), MsgBoxStyle.Exclamation)
+                        Else
+                            amended = True
                         End If
                         Me.Close()
                     Else
@@ -197,13 +197,14 @@ Public Class frmCOrder
                         End With
 
                         amdOrderList.Add(cAmendOrder.RefNo, cAmendOrder)
+                        amended = True
                     End If
 
                     Me.Close()
                 End If
             End If
 
-            If Not IsNothing(whenThisFormClose) Then
+            If amended AndAlso Not IsNothing(whenThisFormClose) Then
                 Call whenThisFormClose(ACTION_AMEND)
             End If
         Catch ex As Exception
@@ -335,9 +336,9 @@ Public Class frmCOrder
 
         winBordWdth = (Me.Width - Me.ClientSize.Width) / 2
         winCaptionHt = Me.Height - Me.ClientSize.Height - 2 * winBordWdth
-        ' Owner.Width - Owner.Width is always 0, so frm_Top is the owner's full height minus
-        ' its client height. Owner must be set before showing, or this line throws.
-        frm_Left = (Owner.Width - Owner.Width) / 2
+        ' frm_Left is the owner's border width and frm_Top its caption height. Owner must be
+        ' set before showing, or this line throws.
+        frm_Left = (Owner.Width - Owner.ClientSize.Width) / 2
         frm_Top = Owner.Height - Owner.ClientSize.Height - 2 * frm_Left
         ' new location of form based on caller form's position.
         Me.Left = 400 + Owner.Left + frm_Left + winBordWdth
