@@ -9,7 +9,7 @@ Public Class ChartTests
                    Dim f = OATS.frmChart.getInstance()
                    f.initForm(5, "HSBC")
                    f.Show()
-                   Assert.Equal("http://www.chartvendor.example/FlashChart/stock_oats.asp?code=1&color=black", f.AxWebBrowser.Text)
+                   Assert.Equal("http://www.chartvendor.example/FlashChart/stock_oats.asp?code=5&color=black", f.AxWebBrowser.Text)
                    f.Close()
                End Sub)
     End Sub

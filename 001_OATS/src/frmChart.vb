@@ -50,7 +50,7 @@ Public Class frmChart
 
             AxWebBrowser.Silent = True
 
-            AxWebBrowser.Navigate("http://www.chartvendor.example/FlashChart/stock_oats.asp?code=1&color=black")
+            AxWebBrowser.Navigate("http://www.chartvendor.example/FlashChart/stock_oats.asp?code=" & stock.ToString() & "&color=black")
         Catch ex As Exception
             writeErrorLog("frmChart", "frmChart_Load", ex, "web browser", "", False)
         End Try
