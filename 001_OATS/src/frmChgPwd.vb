@@ -67,6 +67,7 @@ Public Class frmChgPwd
                         ' Clearing the flag sends the next Confirm back through the full
                         ' validation path.
                         twoFAStep = False
+                        Update2FAStateLayout()
                     Case "U"
                         MessageBox.Show(LangStr(451), title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Update2FAStateLayout()
@@ -211,6 +212,7 @@ Public Class frmChgPwd
                 ElseIf isValid = "T" Then
                     machinename = Environment.MachineName
                     Dim checkLogin As String = rmOATS.CheckLogin_2FA(txtLogin.Text, txtOPwd.Text, machinename)
+                    cmdConfirm.Enabled = True
                     ' Single-letter status codes are matched on the first character; anything else
                     ' is split into "~:~" fields.
                     Select Case checkLogin(0)
@@ -251,7 +253,7 @@ Public Class frmChgPwd
                                     If paraArray.Length = 3 AndAlso paraArray(1) <> String.Empty Then
                                         f2FA = New frm2FA(paraArray(1), paraArray(2), keyAppName, guideUrl)
                                         f2FA.ShowDialog()
-                                    ElseIf paraArray.Length = 2 And paraArray(1) = "F" Then
+                                    ElseIf paraArray.Length = 2 AndAlso paraArray(1) = "F" Then
                                         MessageBox.Show("Failed to check 2FA user status")
                                     End If
                                 Else
@@ -314,6 +316,10 @@ Public Class frmChgPwd
             lblOPwd.BackColor = Color.Yellow
             cmdConfirm.Enabled = True
         Else
+            txtLogin.Enabled = Not afLogin
+            txtNPwd.Enabled = True
+            txtCNPwd.Enabled = True
+            txtOPwd.Text = String.Empty
             lblOPwd.Text = LangStr(149)
             lblOPwd.BackColor = SystemColors.Control
         End If
