@@ -127,4 +127,13 @@ Public Class frmCustomMsg
     Private Sub closeTimer_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
         Me.Close()
     End Sub
+
+    Private Sub frmCustomMsg_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If Not closeTimer Is Nothing Then
+            closeTimer.Stop()
+            RemoveHandler closeTimer.Elapsed, AddressOf closeTimer_Elapsed
+            closeTimer.Dispose()
+            closeTimer = Nothing
+        End If
+    End Sub
 End Class
