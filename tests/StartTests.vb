@@ -54,6 +54,9 @@ Public Class StartTests
         UI.Run(Sub()
                    Dim f As New frmLangSel
                    Assert.Equal(Diagnostics.Process.GetCurrentProcess.Id, getProcessIDFromRegistry("OATS"))
+                   ' The runner's command line ("Tests.dll") holds no login~:~password~:~language: the choice waits.
+                   UI.Load(f)
+                   Assert.False(f.tmrAutoLogin.Enabled)
                    f.opt_tradchi.Checked = True
                    GetType(frmLangSel).GetMethod("cmdOK_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.cmdOK, EventArgs.Empty})
                    Assert.Equal(1, modSetting.languageChosen)

@@ -33,6 +33,7 @@ Public Class frmLangSel
 
         If tempAutoLogin <> "" Then
             arrAutoLogin = Split(tempAutoLogin, "~:~")
+            If UBound(arrAutoLogin) < 2 Then Exit Sub
             tempStr = CStr(arrAutoLogin(2))
             Select Case tempStr
                 Case "0"
