@@ -431,6 +431,7 @@ quit:
             End Try
             lList = tradeContracts.getComm(Aname)
             If IsNothing(lList) = True Then
+                isComboRefresh = False
                 Exit Sub
             End If
 
@@ -482,6 +483,7 @@ quit:
             End If
 
         Catch ex As Exception
+            isComboRefresh = False
             writeErrorLog("frmMain", "cboOptSelAdd", ex, "", "", False)
         End Try
     End Sub
