@@ -432,9 +432,8 @@ Partial Public Class frmMain
 
         Try
             j = 0
-            ' The loop ends at fgYieldBA.Col, the grid's current cursor column, so only columns 0
-            ' through that column get "-".
-            For j = 0 To fgYieldBA.Col
+            ' The loop covers every column of the grid, so all columns in row 0 get "-".
+            For j = 0 To fgYieldBA.Cols.Count - 1
                 fgYieldBA(0, j) = "-"
             Next
 
