@@ -113,7 +113,11 @@ Partial Public Class frmMain
 				v7 = array1(6)
 				v8 = array1(7)
 				
-				v9 = array1(8)
+				If UBound(array1) >= 8 Then
+					v9 = array1(8)
+				Else
+					v9 = 0
+				End If
 				
 				' The tenth and eleventh fields are optional and count as 0 when absent.
 				If UBound(array1) >= 9 Then
