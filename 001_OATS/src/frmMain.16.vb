@@ -9,6 +9,8 @@ Imports System.Threading
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+    Private ReadOnly recoverAllOrderGate As New Object()
+
     Private Sub fgStkRef()
         Dim STKList As String
         Try
@@ -385,13 +387,15 @@ Partial Public Class frmMain
     Public Sub RecoverAllOrder()
         ' A reload already in progress makes this call return at once instead of starting a second
         ' one.
-        If Thread.VolatileRead(orderUpdateBlock) Then Return
+        SyncLock recoverAllOrderGate
+            If Thread.VolatileRead(orderUpdateBlock) Then Return
+            Thread.VolatileWrite(orderUpdateBlock, True)
+        End SyncLock
 
         Try
-            Thread.VolatileWrite(orderUpdateBlock, True)
             Thread.MemoryBarrier()
 
-            lblLoad.Text = LangStr(307)
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub() lblLoad.Text = LangStr(307)))
 
             ' All four lists are emptied before the fetch. If the fetch fails, they stay empty
             ' until the next reload.
@@ -451,12 +455,12 @@ Partial Public Class frmMain
         Try
             ' The loading text stays visible for at least one second before it is cleared.
             Thread.Sleep(1000)
-            lblLoad.Text = ""
             'Retrieves the delegate.
             Dim recoverOrder As _RecoverAllOrder = CType(result.AsyncState, _RecoverAllOrder)
 
             'Ends the Asynchronous Event.
             recoverOrder.EndInvoke(result)
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub() lblLoad.Text = ""))
         Catch ex As Exception
             writeErrorLog("frmMain", "recoverOrderCallback", ex, "", "", False)
         End Try
