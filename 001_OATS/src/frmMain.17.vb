@@ -17,6 +17,10 @@ Partial Public Class frmMain
     ''' row clearing below cannot wipe them.
     ''' </summary>
     Private Sub LStkFilterRows(ByVal ac As Boolean, ByVal my As Boolean, ByVal dn As Boolean)
+        If Me.InvokeRequired Then
+            Me.Invoke(New _LStkFilterRows(AddressOf LStkFilterRows), ac, my, dn)
+            Return
+        End If
         Try
             ' These controls are re-enabled only in postFilterRowsCallback, so the user cannot
             ' change filters while the grids are being rebuilt.
@@ -121,14 +125,17 @@ Partial Public Class frmMain
             muxUpdateBuffer.WaitOne()   'apply mutex 
             ' Updates are applied in the order they were queued.
             For i = 0 To orderUpdateBuffer.Count - 1
-                Call updateTrade(orderUpdateBuffer.Item(i))
+                Try
+                    Call updateTrade(orderUpdateBuffer.Item(i))
+                Catch ex As Exception
+                    Call writeErrorLog("frmMain", "ResumeBuffer", ex, "", "", False)
+                End Try
             Next
 
         Catch ex As Exception
             Call writeErrorLog("frmMain", "ResumeBuffer", ex, "", "", False)
         Finally
-            ' The buffer is cleared even when an update throws, so updates after the failing one
-            ' are dropped.
+            ' The buffer is cleared once every queued update has been tried.
             orderUpdateBuffer.Clear()
             ' The flag is cleared while the mutex is still held. A thread that next takes the
             ' mutex sees the empty buffer and the cleared flag together.
@@ -201,9 +208,8 @@ Partial Public Class frmMain
             End If
             If ok Then
                 If Me.chkFilterAC.Checked Then
-                    ' The match is exact against the untrimmed text, whereas fgOPRef trims it, so
-                    ' a stray space hides every order here.
-                    If Ord.a_acno = Me.txtFilterAC.Text Then
+                    ' The match is exact against the trimmed text, as in fgOPRef.
+                    If Ord.a_acno = Trim(Me.txtFilterAC.Text) Then
                         ok = True
                     Else
                         ok = False
