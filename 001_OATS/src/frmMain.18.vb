@@ -440,49 +440,56 @@ EndLoop:
                                     row(5) = "U"
                                 End If
                                 row(6) = recvOrd.a_acno   'acno
+                                If acctList.Contains(recvOrd.a_acno) Then
+                                    row(7) = acctList.Item(recvOrd.a_acno).name    'account group
+                                Else
+                                    row(7) = "-"
+                                End If
 
                                 Select Case recvOrd.status2
                                     Case "OPNO"
-                                        row(7) = "Received"
+                                        row(8) = "Received"
                                     Case "PANO"
-                                        row(7) = "Approving"
+                                        row(8) = "Approving"
                                     Case "OPOG"
-                                        row(7) = "Processing"
+                                        row(8) = "Processing"
                                     Case "OSOG"
-                                        row(7) = "Outstanding"
+                                        row(8) = "Outstanding"
                                     Case "RJOG"
-                                        row(7) = "Rejected"
+                                        row(8) = "Rejected"
                                     Case "PDOG"
-                                        row(7) = "Outstanding"
+                                        row(8) = "Outstanding"
                                     Case "WDOG"
-                                        row(7) = "Withdrawn"
+                                        row(8) = "Withdrawn"
                                     Case "DNOG"
-                                        row(7) = "Done"
+                                        row(8) = "Done"
                                     Case Else
-                                        row(7) = "Unknown"
+                                        row(8) = "Unknown"
                                 End Select   'status
 
-                                row(8) = recvOrd.InputBy    'input by
-                                row(9) = recvOrd.WithdrawBy    'withdraw by
+                                row(10) = recvOrd.InputBy    'input by
+                                row(11) = recvOrd.WithdrawBy    'withdraw by
 
                                 If Len(recvOrd.order_time) > 11 Then
                                     Dim idxDate As Integer
                                     idxDate = InStr(recvOrd.order_time, " ")
-                                    row(10) = recvOrd.order_time.Substring(idxDate)
+                                    row(12) = recvOrd.order_time.Substring(idxDate)
                                 Else
-                                    row(10) = recvOrd.order_time
+                                    row(12) = recvOrd.order_time
                                 End If
 
                                 If Len(recvOrd.executed_time) > 11 Then
                                     Dim idxDate As Integer
                                     idxDate = InStr(recvOrd.executed_time, " ")
-                                    row(11) = recvOrd.executed_time.Substring(idxDate)
+                                    row(13) = recvOrd.executed_time.Substring(idxDate)
                                 Else
-                                    row(11) = recvOrd.executed_time
+                                    row(13) = recvOrd.executed_time
                                 End If
 
-                                row(12) = recvOrd.order_no    'order no
-                                row(13) = recvOrd.ref_no    'ref no
+                                row(14) = recvOrd.order_no    'order no
+                                row(15) = recvOrd.ref_no    'ref no
+                                row(9) = recvOrd.c_ae   'order by
+                                row(16) = recvOrd.Message
 
                                 idxCount += 1
                             Else
