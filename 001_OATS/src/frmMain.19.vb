@@ -478,7 +478,7 @@ Partial Public Class frmMain
     Private Sub cmdPrintDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintDone.Click
         Try
             ' Order recovery starts in the background and is not awaited. The print form gets
-            ' fgODone as it stands when opened. Any exception in this handler is swallowed.
+            ' fgODone as it stands when opened. Any exception in this handler is logged.
             Dim recoverOrder As New _RecoverAllOrder(AddressOf RecoverAllOrder)
             recoverOrder.BeginInvoke(AddressOf recoverOrderCallback, recoverOrder)
 
@@ -492,7 +492,7 @@ Partial Public Class frmMain
 
 
         Catch ex As Exception
-
+            writeErrorLog("frmMain", "cmdPrintDone_Click", ex, "", "", False)
         End Try
     End Sub
 #End Region
