@@ -323,7 +323,12 @@ Public Class StoredTests
                    Assert.Equal({True, True, True, False}, {m.chkIPWarn.Checked, m.chkPerWarn.Checked, m.chkSetEODnPop.Checked, m.txtIPDevWarn.ReadOnly})
                    Raise(m.chkIPWarn, "OnClick", EventArgs.Empty)
                    Assert.True(m.txtIPDevWarn.ReadOnly)
+                   m.txtPerWarn.Text = "2.5"
                End Sub)
+        ' A part of a percent is shown as it was saved, so saving again keeps it.
+        Assert.Equal({LangStr(64)}, Press(m.cmdSetEOOK))
+        m = Restart()
+        Assert.Equal("2.5", UI.Run(Function() m.txtPerWarn.Text))
     End Sub
 
     <Fact>

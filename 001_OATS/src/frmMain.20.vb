@@ -213,9 +213,9 @@ Partial Public Class frmMain
 
             If lockWarnPercent = True Then
                 chkPerWarn.Checked = True
-                ' warnPercent is held as a fraction and shown as a whole percent. For example,
-                ' 0.05 shows as 5, and CInt rounds 0.025 (2.5) to 2.
-                txtPerWarn.Text = CInt(warnPercent * 100)
+                ' warnPercent is held as a fraction and shown as a percent. For example,
+                ' 0.05 shows as 5, and 0.025 shows as 2.5.
+                txtPerWarn.Text = CStr(warnPercent * 100)
                 txtPerWarn.ReadOnly = False
                 txtPerWarn.BackColor = Color.White
             Else
@@ -344,7 +344,7 @@ Partial Public Class frmMain
                     End With
                     Exit Sub
                 End If
-                ' The percentage is entered as a whole number and stored as a fraction, for
+                ' The percentage is entered as a percent and stored as a fraction, for
                 ' example 5 becomes 0.05.
                 warnPercent = CDbl(txtPerWarn.Text) / 100
                 lockWarnPercent = True
