@@ -71,7 +71,7 @@ Partial Public Class frmMain
 
                     ' If the balance reply has too few comma fields, every balance and marginTotal
                     ' stay 0. Field 4 is not used.
-                    If UBound(tmp1) >= 7 Then
+                    If UBound(tmp1) >= 8 Then
                         oatsBalancdOS = CDbl(tmp1(0))
 
                         oatsBalanceMR = CDbl(tmp1(1))
@@ -315,7 +315,11 @@ Partial Public Class frmMain
 
                 Dim stock As clsStock.stock
                 stock = tradeStock.getCodeItem(.Item(.RowSel, 15))
-                lblMDStockName.Text = stock.StockName & " (" & stock.OptCode & ")"
+                If IsNothing(stock) Then
+                    lblMDStockName.Text = ""
+                Else
+                    lblMDStockName.Text = stock.StockName & " (" & stock.OptCode & ")"
+                End If
 
                 If ViewingStock <> "" Then
                     If ViewingStock <> .Item(.RowSel, 15) Then
@@ -449,6 +453,7 @@ Partial Public Class frmMain
                         fgMDPStock.Item(1, 2) = "-"
                         fgMDPStock.Item(1, 3) = "-"
                         fgMDPStock.Item(1, 4) = "-"
+                        fgMDPStock.Item(1, 5) = "-"
                         fg5BA.Item(1, 6) = "-"
                         fg5BA.Item(1, 7) = "-"
                         fg5BA.Item(1, 8) = "-"
