@@ -26,10 +26,10 @@ Partial Public Class frmMain
                         c = tradeContracts.getContractByString(fgMDPGrid.Item(i, 13)) 'ctas_call
                         cP = tradeContracts.getContractByString(fgMDPGrid.Item(i, 14)) 'ctas_put
 
-                        ' A failed lookup ends the whole refresh, so later rows stay stale until
-                        ' the next tick. Finally still runs first.
-                        If IsNothing(c) Then Exit Sub
-                        If IsNothing(cP) Then Exit Sub
+                        ' A failed lookup skips that row only; later rows still refresh.
+                        ' Finally still runs first.
+                        If IsNothing(c) Then Continue For
+                        If IsNothing(cP) Then Continue For
 
                         ' For index 1 the turnover and last-price columns 0, 1, 11 and 12 are not
                         ' updated.
@@ -198,11 +198,11 @@ Partial Public Class frmMain
     Private Sub showMDataByCombo()
 
         ' The strike count per side is kept between 1 and 20.
-        If CDbl(txtCenStrikeNo.Text) > 20 Then
+        If Val(txtCenStrikeNo.Text) > 20 Then
             MsgBox(LangStr(387))
             txtCenStrikeNo.Text = 20
         End If
-        If CDbl(txtCenStrikeNo.Text) = 0 Then txtCenStrikeNo.Text = 1
+        If Val(txtCenStrikeNo.Text) = 0 Then txtCenStrikeNo.Text = 1
 
         selectrow = -1
         selectrowside = -1
@@ -261,6 +261,7 @@ Partial Public Class frmMain
                 tradeStock.removeMonitorStock(fgMDPGrid.Item(j, 15))
 
             Catch ex As Exception
+                writeErrorLog("frmMain", "showMDataByCombo", ex, "Unmonitor contract", "", False)
             End Try
         Next
         System.Threading.Thread.MemoryBarrier()
@@ -350,6 +351,7 @@ Partial Public Class frmMain
 
             For m = down To up
                 k = keysArr(m)
+                If IsNothing(ViewingPut.Item(k)) Then Continue For
                 fgMDPGrid.Rows.Add()
                 fgMDPGrid.Item(count_Call + 2, 6) = ViewingCall.Item(k).Name.Substring(0, ViewingCall.Item(k).name.length - 2) & LongTileString
                 fgMDPGrid.Item(count_Call + 2, 13) = ViewingCall.Item(k).Name
