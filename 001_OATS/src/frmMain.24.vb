@@ -514,6 +514,7 @@ Partial Public Class frmMain
             If CheckStoredOE Then CheckStoredOE = ForcePriceWarn(inSO.OCont, inSO.OPrice)
 
         Catch ex As Exception
+            CheckStoredOE = False
             writeErrorLog("frmMain", "CheckStoredOE", ex, "", "", False)
             MsgBox(LangStr(18), MsgBoxStyle.Exclamation)
 
