@@ -287,7 +287,7 @@ Partial Public Class frmMain
                         End If
                     Else
                         If Qty > (tOpenBalS) Then
-                            If MsgBox(LangStr(49) & tOpenS - tD1 & LangStr(50), MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, LangStr(46)) = MsgBoxResult.No Then
+                            If MsgBox(LangStr(49) & tOpenBalS & LangStr(50), MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, LangStr(46)) = MsgBoxResult.No Then
                                 CheckOCWarn = False
                             End If
                         End If
@@ -308,7 +308,7 @@ Partial Public Class frmMain
                         End If
                     Else
                         If Qty > (tOpenBalL) Then
-                            If MsgBox(LangStr(49) & tOpenL - tD2 & LangStr(53), MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, LangStr(46)) = MsgBoxResult.No Then
+                            If MsgBox(LangStr(49) & tOpenBalL & LangStr(53), MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, LangStr(46)) = MsgBoxResult.No Then
                                 CheckOCWarn = False
                             End If
                         End If
@@ -330,7 +330,7 @@ Partial Public Class frmMain
                         CheckOCWarn = False
                     Else
                         If Qty > (tOpenBalS) Then
-                            MsgBox(LangStr(49) & tOpenS - tD1 & LangStr(123), MsgBoxStyle.Exclamation, LangStr(46))
+                            MsgBox(LangStr(49) & tOpenBalS & LangStr(123), MsgBoxStyle.Exclamation, LangStr(46))
                             CheckOCWarn = False
                         End If
                     End If
@@ -348,7 +348,7 @@ Partial Public Class frmMain
                         CheckOCWarn = False
                     Else
                         If Qty > (tOpenBalL) Then
-                            MsgBox(LangStr(49) & tOpenL - tD2 & LangStr(126), MsgBoxStyle.Exclamation, LangStr(46))
+                            MsgBox(LangStr(49) & tOpenBalL & LangStr(126), MsgBoxStyle.Exclamation, LangStr(46))
                             CheckOCWarn = False
                         End If
                     End If
