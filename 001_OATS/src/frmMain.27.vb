@@ -125,15 +125,21 @@ Partial Public Class frmMain
 
 #Region "fgODone"
 
+    Private fgODoneRightPress As Boolean
+
+    Private Sub fgODone_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles fgODone.MouseDown
+        fgODoneRightPress = (e.Button = Windows.Forms.MouseButtons.Right)
+    End Sub
+
     Private Sub fgODone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fgODone.Click
         Dim SelectedGrid As C1FlexGrid
         SelectedGrid = CType(sender, C1FlexGrid)
 
         If SelectedGrid.RowSel < SelectedGrid.Rows.Fixed Then Exit Sub
         If SelectedGrid.RowSel >= SelectedGrid.Rows.Count Then Exit Sub
-        ' Right clicks are ignored. This grid has no MouseDown handler, so RowSel is whatever the
-        ' grid itself selected.
-        If Control.MouseButtons = Windows.Forms.MouseButtons.Right Then Exit Sub
+        ' Right clicks are ignored. This grid's MouseDown handler only records the button, so
+        ' RowSel is whatever the grid itself selected.
+        If fgODoneRightPress Then Exit Sub
 
         Dim op_code As String
         op_code = CType(SelectedGrid.Rows(SelectedGrid.RowSel)(0), String)
@@ -163,7 +169,7 @@ Partial Public Class frmMain
         If SelectedGrid.RowSel >= SelectedGrid.Rows.Count Then Exit Sub
 
         ''no_add_popup_notify   ''avoid too much popups
-        If Control.MouseButtons = Windows.Forms.MouseButtons.Right Then Exit Sub
+        If fgODoneRightPress Then Exit Sub
 
         Dim status As String = CType(SelectedGrid.Rows(SelectedGrid.RowSel)(8), String)
         Dim u_ac As String = ""
@@ -198,6 +204,7 @@ Partial Public Class frmMain
                     If tel = "" Then tel = "-"
 
                     Dim co As clsOrder
+                    Dim found As clsOrder = Nothing
                     ' Looks for the order whose number matches column 14 and whose status2 is
                     ' "DNOG".
                     Dim comDic As IDictionaryEnumerator = comList.GetEnumerator()
@@ -206,13 +213,15 @@ Partial Public Class frmMain
                             co = CType(comDic.Value, clsOrder)
                             With co
                                 If .order_no = SelectedGrid(SelectedGrid.RowSel, 14) AndAlso .status2 = "DNOG" Then
+                                    found = co
                                     Exit While
                                 End If
                             End With
                         End While
                     End If
 
-                    f.initForm(co, tel)
+                    If found Is Nothing Then Exit Sub
+                    f.initForm(found, tel)
 
                     ' BeginInvoke queues the popup, so it shows after this double-click handler
                     ' has returned.
