@@ -316,6 +316,7 @@ Partial Public Class frmMain
             Catch ex As Exception
                 Me.txtAdvQty1.Clear()
                 Me.txtAdvQty1.Focus()
+                Exit Sub
 
             End Try
 
@@ -360,6 +361,7 @@ Partial Public Class frmMain
             Catch ex As Exception
                 Me.txtAdvQty2.Clear()
                 Me.txtAdvQty2.Focus()
+                Exit Sub
             End Try
             Try
 
