@@ -77,6 +77,7 @@ Partial Public Class frmMain
             fPrint.BringToFront()
             fPrint.Show()
         Catch ex As Exception
+            writeErrorLog("frmMain", "cmdAdvPrt_Click", ex, "", "", False)
 
         End Try
     End Sub
@@ -159,7 +160,7 @@ Partial Public Class frmMain
             If Not (e.KeyChar = Chr(Keys.Back)) And Not (e.KeyChar = ControlChars.Cr) Then
                 e.Handled = True
             ElseIf e.KeyChar = ControlChars.Cr Then
-                If CDbl(txtCenStrikeNo.Text) > 20 Then
+                If Val(txtCenStrikeNo.Text) > 20 Then
                     MsgBox(LangStr(387))
                     txtCenStrikeNo.Text = 20
                 End If
@@ -233,7 +234,9 @@ Partial Public Class frmMain
             If Not (e.KeyChar = ".") And Not (e.KeyChar = Chr(Keys.Back)) And Not (e.KeyChar = ControlChars.Cr) Then
                 e.Handled = True
             ElseIf e.KeyChar = ControlChars.Cr Then
-                cboCenPrice.Text = Format(CDbl(cboCenPrice.Text), "#,##0.00#")
+                If IsNumeric(cboCenPrice.Text) Then
+                    cboCenPrice.Text = Format(CDbl(cboCenPrice.Text), "#,##0.00#")
+                End If
                 showMDataByCombo()
             End If
         End If
@@ -382,6 +385,7 @@ Partial Public Class frmMain
             fprint.Show()
 
         Catch ex As Exception
+            writeErrorLog("frmMain", "cmdPrintOut_Click", ex, "", "", False)
 
         End Try
     End Sub
