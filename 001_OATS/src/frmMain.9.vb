@@ -565,8 +565,9 @@ Partial Public Class frmMain
                                 ' object moves to outstanding with its accumulated part_quan.
                                 outList.Add(ComObj.ref_no, penList(ComObj.ref_no))
 
-                                ' The outstanding notice is shown here whatever InputBy or
-                                ' chkMyOdrOnly are, and no fgOORef call is made on this path.
+                                ' The outstanding grid is refreshed and the notice is shown here
+                                ' whatever InputBy or chkMyOdrOnly are.
+                                fgOORef()
                                 If Me.sstOrder.SelectedIndex <> 0 Then
                                     panel_notifyOutstand.Show()
 
