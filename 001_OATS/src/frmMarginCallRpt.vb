@@ -344,7 +344,7 @@ Partial Public Class frmMarginCallRpt
             For Each subItem In item.SubItems()
                 'quotify string
                 strBuilder.Append(Chr(34))
-                strBuilder.Append(subItem.Text())
+                strBuilder.Append(subItem.Text().Replace(Chr(34), Chr(34) & Chr(34)))
                 strBuilder.Append(Chr(34)).Append(",")
             Next
 
