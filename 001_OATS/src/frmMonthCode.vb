@@ -34,7 +34,7 @@ Public Class frmMonthCode
         ' Height minus client height minus both borders leaves the title bar height.
         cntVOffset = Me.Height - Me.ClientSize.Height - (2 * cntHOffset)
 
-        parentHOffset = (Me.Owner.Width - Me.Owner.Width) / 2 'Window border is the same for both horizontal and vertical
+        parentHOffset = (Me.Owner.Width - Me.Owner.ClientSize.Width) / 2 'Window border is the same for both horizontal and vertical
         parentVOffset = Me.Owner.Height - Me.Owner.ClientSize.Height - (2 * parentHOffset)
 
         ' Owner must be set before the window loads, or these lines throw.
