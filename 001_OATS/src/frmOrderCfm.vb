@@ -132,20 +132,24 @@ Public Class frmOrderCfm
         cmdCancel.Enabled = False
 
         ' "T" or "F" is expected; any other reply is shown and logged as an error.
-        Dim isMaintainPeriod As String = rmOATS.IsMaintenancePeriod()
-        If isMaintainPeriod = "T" Then
-            MsgBox(LangStr(438), MsgBoxStyle.Exclamation)
-        ElseIf isMaintainPeriod = "F" Then
-            ' Price and quantity are parsed back from the label text, so the order uses the
-            ' displayed value: price 0.12345 shows as "0.123" and is submitted as 0.123.
-            If Not wInputOrder(lblAC.Text, outCont, CInt(buysell), CDbl(lblPrice.Text), CLng(lblQty.Text), CStr(acctList.Item(lblAC.Text).AECode), 1, _
-                              LoginAcct, LoginPwd, openclose, cvPut, orderFlag) Then
-                MsgBox(LangStr(100), MsgBoxStyle.Exclamation)
+        Try
+            Dim isMaintainPeriod As String = rmOATS.IsMaintenancePeriod()
+            If isMaintainPeriod = "T" Then
+                MsgBox(LangStr(438), MsgBoxStyle.Exclamation)
+            ElseIf isMaintainPeriod = "F" Then
+                ' Price and quantity are parsed back from the label text, so the order uses the
+                ' displayed value: price 0.12345 shows as "0.123" and is submitted as 0.123.
+                If Not wInputOrder(lblAC.Text, outCont, CInt(buysell), CDbl(lblPrice.Text), CLng(lblQty.Text), CStr(acctList.Item(lblAC.Text).AECode), 1, _
+                                  LoginAcct, LoginPwd, openclose, cvPut, orderFlag) Then
+                    MsgBox(LangStr(100), MsgBoxStyle.Exclamation)
+                End If
+            Else
+                MsgBox(LangStr(439), MsgBoxStyle.Exclamation)
+                writeErrorLog("frmOrderCfm", "cmdConfirm_Click", New Exception("error on IsMaintenancePeriod() " & isMaintainPeriod), "", "", False)
             End If
-        Else
-            MsgBox(LangStr(439), MsgBoxStyle.Exclamation)
-            writeErrorLog("frmOrderCfm", "cmdConfirm_Click", New Exception("error on IsMaintenancePeriod() " & isMaintainPeriod), "", "", False)
-        End If
+        Catch ex As Exception
+            writeErrorLog("frmOrderCfm", "cmdConfirm_Click", ex, "", "", False)
+        End Try
 
         ' The caller always receives ACTION_OK once confirm is pressed, whichever branch ran
         ' above; cancel never invokes the callback.
