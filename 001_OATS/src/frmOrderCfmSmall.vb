@@ -37,6 +37,7 @@ Public Class frmOrderCfmSmall
 
         Try
 
+            cmdConfirm.Enabled = True
             outCont = cont
 
 
@@ -122,6 +123,7 @@ Public Class frmOrderCfmSmall
         Catch ex As Exception
             ' If an exception is raised partway, the labels not yet set keep their previous text.
             writeErrorLog("frmOrderCfmSmall", "initForm", ex, "", "", False)
+            cmdConfirm.Enabled = False
 
         End Try
     End Sub
@@ -139,36 +141,40 @@ Public Class frmOrderCfmSmall
         ' the maintenance check and submission run.
         cmdConfirm.Enabled = False
         cmdCancel.Enabled = False
-        Dim isMaintenance As String
-        isMaintenance = rmOATS.IsMaintenancePeriod()
-        ' Submission happens only on exactly "F". Any other reply skips it silently, but the form
-        ' still closes.
-        If String.Equals(isMaintenance, "T") Then
-                MsgBox("Maintenance Period!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
-        ElseIf String.Equals(isMaintenance, "F") Then
-            Dim result As Boolean
+        Try
+            Dim isMaintenance As String
+            isMaintenance = rmOATS.IsMaintenancePeriod()
+            ' Submission happens only on exactly "F". Any other reply skips it silently, but the form
+            ' still closes.
+            If String.Equals(isMaintenance, "T") Then
+                    MsgBox("Maintenance Period!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+            ElseIf String.Equals(isMaintenance, "F") Then
+                Dim result As Boolean
 
-            ' Price and quantity are passed as the formatted label text, so a price shows as
-            ' "1,234.50" with grouping commas.
-            result = wInputOrder( _
-                                    lblAC.Text, _
-                                    outCont, _
-                                    CInt(buysell), _
-                                    lblPrice.Text, _
-                                    lblQty.Text, _
-                                    acctList.Item(lblAC.Text).AECode, _
-                                    1, _
-                                    LoginAcct, _
-                                    LoginPwd, _
-                                    openclose, _
-                                    cvPut, _
-                                    orderFlag)
+                ' Price and quantity are passed as the formatted label text, so a price shows as
+                ' "1,234.50" with grouping commas.
+                result = wInputOrder( _
+                                        lblAC.Text, _
+                                        outCont, _
+                                        CInt(buysell), _
+                                        lblPrice.Text, _
+                                        lblQty.Text, _
+                                        acctList.Item(lblAC.Text).AECode, _
+                                        1, _
+                                        LoginAcct, _
+                                        LoginPwd, _
+                                        openclose, _
+                                        cvPut, _
+                                        orderFlag)
 
-            If Not result Then
-                MsgBox(LangStr(100), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+                If Not result Then
+                    MsgBox(LangStr(100), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+                End If
+
             End If
-
-        End If
+        Catch ex As Exception
+            writeErrorLog("frmOrderCfmSmall", "cmdConfirm_Click", ex, "", "", False)
+        End Try
         ' The callback always receives ACTION_OK once Confirm is pressed, whether the period is
         ' maintenance, the submission fails or it succeeds. Only Cancel closes without calling it.
         Try
@@ -204,7 +210,7 @@ Public Class frmOrderCfmSmall
 
         bw = (Me.Width - Me.ClientSize.Width) / 2
         bh = Me.Height - Me.ClientSize.Height - 2 * bw
-        pw = (Me.Owner.Width - Me.Owner.Width) / 2
+        pw = (Me.Owner.Width - Me.Owner.ClientSize.Width) / 2
         ' Load reads Me.Owner, so the form must be shown with an owner.
         ph = Me.Owner.Height - Me.Owner.ClientSize.Height - 2 * pw
 
