@@ -66,24 +66,27 @@ Public Class frmPrint
                         End Try
                     Next
 
-                    fg.AutoSizeCols()
-                    fg.PrintParameters.PrintDocument.DefaultPageSettings.Margins.Left = 0
-                    fg.PrintParameters.PrintDocument.DefaultPageSettings.Margins.Right = 50
-                    fg.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
-                    ' strHeader is passed both as the document name and as the page header.
-                    fg.PrintGrid(strHeader, 9, strHeader, strFooter)
+                    Try
+                        fg.AutoSizeCols()
+                        fg.PrintParameters.PrintDocument.DefaultPageSettings.Margins.Left = 0
+                        fg.PrintParameters.PrintDocument.DefaultPageSettings.Margins.Right = 50
+                        fg.PrintParameters.PrintDocument.DefaultPageSettings.Landscape = True
+                        ' strHeader is passed both as the document name and as the page header.
+                        fg.PrintGrid(strHeader, 9, strHeader, strFooter)
+                    Finally
 
-                    'retrive original col width
-                    Dim e2 As Exception
+                        'retrive original col width
+                        Dim e2 As Exception
 
-                    For i = 0 To fg.Cols.Count - 1
-                        Try
-                            fg.Cols(i).Width = cw(i)
-                        Catch e2
+                        For i = 0 To fg.Cols.Count - 1
+                            Try
+                                fg.Cols(i).Width = cw(i)
+                            Catch e2
 
-                        End Try
-                    Next
-                    fg.Redraw = True
+                            End Try
+                        Next
+                        fg.Redraw = True
+                    End Try
                 Catch ex As Exception
                     writeErrorLog("frmPrint", "cmdConfirm_Click", ex, "print", "", False)
                 End Try
@@ -95,7 +98,7 @@ Public Class frmPrint
                     If Not System.IO.Directory.Exists(Application.StartupPath & "\REPORT") Then
                         System.IO.Directory.CreateDirectory(Application.StartupPath & "\REPORT")
                     End If
-                    Me.SaveFileDialog1.Filter = "Text files (*.txt)|*.txt"
+                    Me.SaveFileDialog1.Filter = "CSV files (*.csv)|*.csv|Text files (*.txt)|*.txt"
                     Me.SaveFileDialog1.FileName = Application.StartupPath & "\REPORT\" & LoginAcct & "_" & docTitle & "_" & Now.ToLongDateString & ".CSV"
                     Me.SaveFileDialog1.AddExtension = True
                     If Me.SaveFileDialog1.ShowDialog = DialogResult.OK Then
