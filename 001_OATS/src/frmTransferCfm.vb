@@ -72,7 +72,7 @@ Public Class frmTransferCfm
         Dim formGap, screenHeight, centerX, centerY As Integer
         formGap = (Me.Width - Me.ClientSize.Width) / 2
         screenHeight = Me.Height - Me.ClientSize.Height - 2 * formGap
-        centerX = (Me.Owner.Width - Me.Owner.Width) / 2
+        centerX = (Me.Owner.Width - Me.Owner.ClientSize.Width) / 2
         centerY = Me.Owner.Height - Me.Owner.ClientSize.Height - 2 * centerX
         Me.Left = 8 + Me.Owner.Left + centerX + formGap
         Me.Top = 10 + Me.Owner.Top + centerY + formGap
