@@ -174,7 +174,7 @@ errCall:
         XP = iXP
         tDate = iTDate
         ' tDate has to be assigned before this call because OPInitialize reads it.
-        OPInitialize(todayDate)
+        OPInitialize(Today)
         TheoPrice0 = OPriceBS(iCP, sigma0)
         Price0 = Math.Abs(TheoPrice0)
         TheoPrice1 = OPriceBS(iCP, sigma1)
