@@ -229,7 +229,7 @@ Module modLogFile
             fw = Nothing
 
             'write to server log
-            writeServerLog(description)
+            writeServerLog(desc)
 
             Exit Sub
 
