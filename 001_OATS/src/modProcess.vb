@@ -10,13 +10,15 @@ Module modProcess
         Dim subKey As RegistryKey
         subKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities")
         If IsNothing(subKey) Then
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
+            subKey = Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
         End If
+        If Not IsNothing(subKey) Then subKey.Close()
 
         subKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET")
         If IsNothing(subKey) Then
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\OATS.NET")
+            subKey = Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\OATS.NET")
         End If
+        If Not IsNothing(subKey) Then subKey.Close()
     End Sub
 
     ''' <summary>
@@ -28,7 +30,11 @@ Module modProcess
 
         createRegistryKey()
         subKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", True)
-        subKey.SetValue(key, id)
+        Try
+            subKey.SetValue(key, id)
+        Finally
+            subKey.Close()
+        End Try
     End Sub
 
     Public Function getProcessIDFromRegistry(ByVal key As String) As Integer
@@ -36,8 +42,15 @@ Module modProcess
         Dim id As Integer
 
         subKey = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", False)
+        If IsNothing(subKey) Then
+            Return 0
+        End If
         ' A missing value name gives Nothing here, which CInt turns into 0.
-        id = CInt(subKey.GetValue(key))
+        Try
+            id = CInt(subKey.GetValue(key))
+        Finally
+            subKey.Close()
+        End Try
 
         Return id
     End Function

@@ -14,16 +14,18 @@ Module modProcess
 
         If IsNothing(rk) Then
             ''# Create company key
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
+            rk = Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities")
         End If
+        If Not IsNothing(rk) Then rk.Close()
 
         ''# Check if "OATS.NET" key under company key has been created
         rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET")
 
         If IsNothing(rk) Then
             ''# Create "OATS.NET" key under company key
-            Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\OATS.NET")
+            rk = Registry.LocalMachine.CreateSubKey("Software\Cyrirel Securities\OATS.NET")
         End If
+        If Not IsNothing(rk) Then rk.Close()
     End Sub
 
     Public Sub writeProcessIDToRegistry(ByVal key As String, ByVal id As Integer)
@@ -35,16 +37,27 @@ Module modProcess
         ' Opened for writing; createRegistryKey has just made sure the key exists.
         rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", True)
 
-        rk.SetValue(key, id)
+        Try
+            rk.SetValue(key, id)
+        Finally
+            rk.Close()
+        End Try
     End Sub
 
     Public Function getProcessIDFromRegistry(ByVal key As String) As Integer
         Dim rk As RegistryKey
 
         rk = Registry.LocalMachine.OpenSubKey("Software\Cyrirel Securities\OATS.NET", False)
+        If IsNothing(rk) Then
+            Return 0
+        End If
 
         ' A value that was never written comes back as Nothing, which CInt turns into 0.
-        getProcessIDFromRegistry = CInt(rk.GetValue(key))
+        Try
+            getProcessIDFromRegistry = CInt(rk.GetValue(key))
+        Finally
+            rk.Close()
+        End Try
     End Function
 
     ''' <summary>
