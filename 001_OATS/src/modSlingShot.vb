@@ -150,7 +150,8 @@ Module modSlingShot
 	''' return value. The return value is always True.
 	''' </summary>
 	Public Function SLS_GetListOfFields(ByVal id As Integer, ByVal svcStr As String, ByVal key As String, ByVal address As FieldListUpdateCallBack) As Boolean
-		GetFieldList(id, svcStr, key, address)
+		m_myFieldListUpdateCallBack = address
+		GetFieldList(id, svcStr, key, m_myFieldListUpdateCallBack)
 		Return True
 	End Function
 
@@ -201,7 +202,7 @@ Module modSlingShot
 	Public Function SLS_ResumeUpdate(ByVal id As Integer, ByVal SvcStr As String, ByVal StrKey As String) As Integer
 		Dim retval As Integer
 		Try
-			ResumeUpdate(id, SvcStr, StrKey)
+			retval = ResumeUpdate(id, SvcStr, StrKey)
 		Catch ex As Exception
 		End Try
 		Return retval
@@ -210,7 +211,7 @@ Module modSlingShot
 	Public Function SLS_SetFidPrefixString(ByVal SvcId As Integer, ByVal StrPrefix As String, ByVal Len As Integer) As Integer
 		Dim retval As Integer
 		Try
-			SetFidPrefixString(SvcId, StrPrefix, Len)
+			retval = SetFidPrefixString(SvcId, StrPrefix, Len)
 		Catch ex As Exception
 		End Try
 		Return retval
@@ -223,7 +224,7 @@ Module modSlingShot
 	Public Function Pmp_SubscribeRequest(ByVal SvcId As Integer, ByVal Feed As String, ByVal IsEnable As Integer, ByVal Param As String) As Integer
 		Dim retval As Integer
 		Try
-			PmpSubscribeRequest(SvcId, Feed, IsEnable, Param)
+			retval = PmpSubscribeRequest(SvcId, Feed, IsEnable, Param)
 		Catch ex As Exception
 		End Try
 		Return retval
