@@ -6,8 +6,8 @@ Module modWinAPI
 	'Name: modWinAPI
 	'Description: This module includes all declarations for APIs and documents if changes were made to the function call
 	'********************************************************************************************************************
-	Public Declare Auto Sub PlaySound Lib "winmm.dll" Alias "PlaySound" (ByVal filename As String, ByVal hmodule As Long, ByVal dword As Integer)
-	Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
+	Public Declare Auto Sub PlaySound Lib "winmm.dll" Alias "PlaySound" (ByVal filename As String, ByVal hmodule As IntPtr, ByVal dword As Integer)
+	Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
 	Private Const MAX_PATH As Long = 260
 	Public Declare Unicode Function GetShortPathName _
 	Lib "kernel32.dll" Alias "GetShortPathNameW" (ByVal lpszLongPath As String, _
@@ -23,7 +23,8 @@ Module modWinAPI
 			' SND_FILENAME makes PlaySound treat filename as a path. SND_ASYNC makes the call
 			' return at once, and a new PlaySound call stops any sound still playing.
 			winmmcode = OATS.modWinAPI.SND_ASYNC Or OATS.modWinAPI.SND_FILENAME
-			PlaySound(filename, 0, winmmcode)
+			PlaySound(filename, IntPtr.Zero, winmmcode)
+			playSoundFile = True
 		Catch ex As Exception
 		End Try
 	End Function
@@ -68,7 +69,7 @@ Module modWinAPI
         Try
             playSound = "play " & getShortFileName(filename)
 
-            Call mciSendString(playSound, returnString, 0, 0)
+            Call mciSendString(playSound, returnString, 0, IntPtr.Zero)
         Catch ex As Exception
         End Try
 
