@@ -15,6 +15,7 @@ Public Class GuidanceConnector
 
     Public Shared addressIsSet As Boolean = False
     Public Shared successGuidanceAddress As String = ""
+    Private Shared ReadOnly addressLock As New Object()
 
     Public wh As AutoResetEvent
 
@@ -51,10 +52,12 @@ Public Class GuidanceConnector
 
             ' Only the first connector to read a line records its address; later ones leave it
             ' unchanged.
-            If Not addressIsSet Then
-                addressIsSet = True
-                successGuidanceAddress = address
-            End If
+            SyncLock addressLock
+                If Not addressIsSet Then
+                    addressIsSet = True
+                    successGuidanceAddress = address
+                End If
+            End SyncLock
 
             ' wh is signalled on success and on failure, so a waiter must check addressIsSet; wh
             ' must be assigned before connect is called.
