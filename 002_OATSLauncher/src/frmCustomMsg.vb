@@ -91,18 +91,28 @@ Public Class frmCustomMsg
 
     Private Sub llbLink1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbLink1.LinkClicked
         ' Process.Start opens the target with whatever program the system associates with it.
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        OpenLinkTarget(e.Link.LinkData.ToString())
     End Sub
 
     Private Sub llbLink2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbLink2.LinkClicked
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        OpenLinkTarget(e.Link.LinkData.ToString())
     End Sub
 
     Private Sub llbLink3_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbLink3.LinkClicked
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        OpenLinkTarget(e.Link.LinkData.ToString())
     End Sub
 
     Private Sub llbLink4_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbLink4.LinkClicked
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        OpenLinkTarget(e.Link.LinkData.ToString())
+    End Sub
+
+    Private Sub OpenLinkTarget(ByVal target As String)
+        Try
+            System.Diagnostics.Process.Start(target)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Windows.Forms.MessageBox.Show(Me, ex.Message, title)
+        Catch ex As System.IO.FileNotFoundException
+            System.Windows.Forms.MessageBox.Show(Me, ex.Message, title)
+        End Try
     End Sub
 End Class
