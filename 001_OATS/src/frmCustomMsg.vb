@@ -129,11 +129,6 @@ Public Class frmCustomMsg
     End Sub
 
     Private Sub frmCustomMsg_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If Not closeTimer Is Nothing Then
-            closeTimer.Stop()
-            RemoveHandler closeTimer.Elapsed, AddressOf closeTimer_Elapsed
-            closeTimer.Dispose()
-            closeTimer = Nothing
-        End If
+        If Not closeTimer Is Nothing Then closeTimer.Dispose()
     End Sub
 End Class

@@ -395,7 +395,7 @@ Partial Public Class frmMain
         Try
             Thread.MemoryBarrier()
 
-            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub() lblLoad.Text = LangStr(307)))
+            Me.BeginInvoke(New MethodInvoker(Sub() lblLoad.Text = LangStr(307)))
 
             ' All four lists are emptied before the fetch. If the fetch fails, they stay empty
             ' until the next reload.
@@ -460,7 +460,7 @@ Partial Public Class frmMain
 
             'Ends the Asynchronous Event.
             recoverOrder.EndInvoke(result)
-            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(Sub() lblLoad.Text = ""))
+            Me.BeginInvoke(New MethodInvoker(Sub() lblLoad.Text = ""))
         Catch ex As Exception
             writeErrorLog("frmMain", "recoverOrderCallback", ex, "", "", False)
         End Try

@@ -109,10 +109,8 @@ Public Class frmCustomMsg
     Private Sub OpenLinkTarget(ByVal target As String)
         Try
             System.Diagnostics.Process.Start(target)
-        Catch ex As System.ComponentModel.Win32Exception
-            System.Windows.Forms.MessageBox.Show(Me, ex.Message, title)
-        Catch ex As System.IO.FileNotFoundException
-            System.Windows.Forms.MessageBox.Show(Me, ex.Message, title)
+        Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, title)
         End Try
     End Sub
 End Class
