@@ -42,6 +42,19 @@ Public Class GlobalsTests
                End Sub)
     End Sub
 
+    ''' <summary>clsStock's lookups: a stock by option code once sorted, a field of a stock by its number.</summary>
+    <Fact>
+    Public Sub StockLookupsFindOnlyTheStockAskedFor()
+        Dim noDividend As Date
+        Dim stocks As New OATS.clsStock
+        stocks.addStock(7, "XYZ Co", "XYZ", 50, 1000, noDividend, False)
+        stocks.addStock(3, "ABC Co", "ABC", 100, 500, noDividend, False)
+        stocks.sort()
+        Assert.Equal(7L, stocks.getSortedItem("XYZ").StockNum)
+        Assert.Null(stocks.getSortedItem("QQQ"))
+        Assert.Equal({"500", "-100"}, {CStr(stocks.getField("3", "P15")), CStr(stocks.getField("9", "P15"))})
+    End Sub
+
     <Fact>
     Public Sub AmendAsksAboutEachPriceDeviationBeforeGoingOn()
         Session()

@@ -115,7 +115,7 @@ Public Class clsStock
     End Function
     Public Function getSortedItem(ByVal opt As String) As stock
         Try
-            If opt.Length = 0 Then
+            If opt.Length = 0 OrElse Not code2idx.ContainsKey(opt) Then
                 Return Nothing
             Else
                 Return sList(code2idx(opt))
@@ -237,14 +237,14 @@ Public Class clsStock
             writeErrorLog("clsStock", "removeMonitorStock", ex)
         End Try
     End Sub
-    Public Function getField(ByVal stk As String, ByVal fid As Integer)
+    Public Function getField(ByVal stk As String, ByVal fid As String)
         Try
             stk = Trim(stk)
-            ' Returns -100 when the code is not numeric or not found in code2idx.
+            ' Returns -100 when the code is not numeric or no stock has this number.
             If Not IsNumeric(Trim(stk)) Then Return -100
             Dim stknum As Long = CLng(stk)
-            If (Not code2idx.ContainsKey(stknum)) Then Return -100
-            Dim stkItem As stock = sList(code2idx(stknum))
+            If Not sList.Cast(Of stock)().Any(Function(s) s.StockNum = stknum) Then Return -100
+            Dim stkItem As stock = sList.Cast(Of stock)().First(Function(s) s.StockNum = stknum)
             If IsNothing(stkItem) Then Return Nothing
             With stkItem
                 Select Case fid
@@ -277,7 +277,7 @@ Public Class clsStock
 
     ''' <summary>
     ''' Refreshes every stock with this number from a snapshot split on "~:~". Field 0 is the
-    ''' nominal price, 2 is bid, 3 is ask and 4 is turnover; field 1 is not read.
+    ''' nominal price, 2 is bid, 3 is ask and 4, when sent, is turnover; field 1 is not read.
     ''' </summary>
     Public Sub updateSnapshotField(ByVal stknum As Integer)
         Dim enumerator As IEnumerator = Me.sList.GetEnumerator
@@ -296,7 +296,7 @@ Public Class clsStock
                         .NomiPrc = data(0)
                         .BidPrc = data(2)
                         .AskPrc = data(3)
-                        trunover = CType(data(4), String)
+                        trunover = If(UBound(data) >= 4, CType(data(4), String), .Turnover)
                         ' data(4) =Trunover
                         If IsNumeric(trunover) Then
                             ' Abbreviates turnover by digit count and keeps the first three
