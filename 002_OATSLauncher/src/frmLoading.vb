@@ -1,7 +1,7 @@
 Partial Public Class frmLoading
     Inherits System.Windows.Forms.Form
 
-	Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As Long) As Long
+	Public Declare Function SetForegroundWindow Lib "user32" Alias "SetForegroundWindow" (ByVal hwnd As IntPtr) As Long
 
 
     Protected webConn As WebServ.RM
