@@ -243,9 +243,8 @@ Public Class clsStock
             ' Returns -100 when the code is not numeric or no stock has this number.
             If Not IsNumeric(Trim(stk)) Then Return -100
             Dim stknum As Long = CLng(stk)
-            If Not sList.Cast(Of stock)().Any(Function(s) s.StockNum = stknum) Then Return -100
-            Dim stkItem As stock = sList.Cast(Of stock)().First(Function(s) s.StockNum = stknum)
-            If IsNothing(stkItem) Then Return Nothing
+            Dim stkItem As stock = sList.Cast(Of stock)().FirstOrDefault(Function(s) s.StockNum = stknum)
+            If IsNothing(stkItem) Then Return -100
             With stkItem
                 Select Case fid
                     Case "P9"
